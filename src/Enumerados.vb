@@ -1,0 +1,5 @@
+''' <summary>
+''' Enumeraciones del sistema.
+''' </summary>
+Public Module Enumerados
+End Module
