@@ -1,3 +1,4 @@
+Imports System.Data.SqlClient
 Imports System.Globalization
 Imports System.Threading
 
@@ -11,6 +12,25 @@ Public Class MdiPrincipal
         CultureInfo.DefaultThreadCurrentCulture = New CultureInfo("es-MX")
         Thread.CurrentThread.CurrentCulture = CultureInfo.DefaultThreadCurrentCulture
         LblUsuario.Text = "Usuario: " & Glb_Usuario & "   Perfil: " & Glb_TipoPerfil
+        Conexiones.pubRellenarCboEmpresas(CboEmpresas, False)
+        If CboEmpresas.Items.Count > 0 Then CboEmpresas.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' La empresa elegida es la empresa de trabajo de todas las formas.
+    ''' </summary>
+    Private Sub CboEmpresas_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboEmpresas.SelectedIndexChanged
+        Glb_Id_Empresa = Trim(CboEmpresas.Text)
+        Using Cmd As New SqlCommand("Select Nombre, Rfc From Empresas Where Id_Empresa = @Id_Empresa", Glb_cnnServer)
+            Cmd.Parameters.AddWithValue("@Id_Empresa", Glb_Id_Empresa)
+            Using Dr As SqlDataReader = Cmd.ExecuteReader()
+                If Dr.Read() Then
+                    GLb_NombreEmpresa = Trim(Dr("Nombre"))
+                    Glb_Rfc_Empresa = Trim(Dr("Rfc"))
+                End If
+            End Using
+        End Using
+        LblNombreEmpresa.Text = GLb_NombreEmpresa & "   RFC: " & Glb_Rfc_Empresa
     End Sub
 
     Private Sub AbrirForma(Forma As Form)

@@ -29,7 +29,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("ADMINISTRADOR")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("INCLUYENTE")> _
         Public ReadOnly Property Perfil() As String
             Get
                 Return CType(Me("Perfil"), String)
