@@ -11,4 +11,13 @@ Public Module NetVariables
     Public GlbRutaAccesoReportes As String = My.Settings.RutaReportes
     Public GlbRUTA_ARCHIVOS_SAT As String = My.Settings.RutaArchivosSAT
     Public GlbRUTA_BALANZA_SAT As String = My.Settings.RutaBalanzaSAT
+
+    'Tipo de las sucursales que llevan contabilidad (Sucursales.Tipo).
+    Public Glb_TipoSucursales_Contabilidad As String = "CONTABILIDAD"
+    'True mientras el puntero está sobre Cancelar o Salir: las validaciones de LostFocus no corren.
+    Public BtnCancelar As Boolean
+    'Archivo .rpt del último reporte abierto.
+    Public NombreReporteCrystal As String = ""
+    'Cuenta elegida en FrmSelCuentaContable ("" si se canceló).
+    Public NumCuentaContable As String = ""
 End Module
