@@ -45,6 +45,7 @@ Public Class CFDI_x33
         Get
             Dim cSchemma As New Hashtable
             cSchemma.Add("CFDv33", "http://www.sat.gob.mx/cfd/3  http://www.sat.gob.mx/sitio_internet/cfd/3/cfdv33.xsd")
+            cSchemma.Add("Pagos10", "http://www.sat.gob.mx/Pagos http://www.sat.gob.mx/sitio_internet/cfd/Pagos/Pagos10.xsd")
             Return cSchemma
         End Get
     End Property
@@ -69,6 +70,7 @@ Public Class CFDI_x33
             'si se trata d ecomplemento se indica si es pago
             If cComplementoPagos IsNot Nothing Then
                 .Complemento = cComplementoPagos
+                .schemaLocation = String.Join(" ", Me.Schemma("CFDv33"), Me.Schemma("Pagos10"))
             Else
                 .Complemento = cComplemento
             End If
@@ -92,9 +94,8 @@ Public Class CFDI_x33
                 .MetodoPagoSpecified = True
                 .MetodoPago = c_MetodoPago
             End If
-            ' FormaPago is written whenever a voucher type is given, whatever the value of
-            ' cFormaDePago.
-            If Len(Trim(c_TipoDeComprobante)) > 0 Then
+            ' FormaPago is written only when one is given (a payment receipt "P" has none).
+            If Len(Trim(cFormaDePago)) > 0 Then
                 .FormaPagoSpecified = True
                 .FormaPago = cFormaDePago
             End If
@@ -194,8 +195,8 @@ Public Class CFDI_x33
             concepImpuestos = New ComprobanteConceptoImpuestosv3
             ' TasaOCuota arrives as text and goes through CDec, so it must be numeric, e.g.
             ' "0.160000".
-            concepImpuestosTraslados.Add(New ComprobanteConceptoImpuestosTrasladov3 With {.ImporteSpecified = True, .Importe = t_ImpImporte, _
-            .TasaOCuotaSpecified = True, .TasaOCuota = CDec(t_c_TasaOCuota), .TipoFactor = t_c_TipoFactor, .Impuesto = t_c_Impuesto, .Base = t_Base})
+            concepImpuestosTraslados.Add(New ComprobanteConceptoImpuestosTrasladov3 With {.ImporteSpecified = (t_c_TipoFactor <> "Exento"), .Importe = t_ImpImporte, _
+            .TasaOCuotaSpecified = (t_c_TipoFactor <> "Exento"), .TasaOCuota = CDec(t_c_TasaOCuota), .TipoFactor = t_c_TipoFactor, .Impuesto = t_c_Impuesto, .Base = t_Base})
             concepImpuestos.Traslados = concepImpuestosTraslados.ToArray()
         Else
             concepImpuestosTraslados = Nothing
@@ -205,7 +206,7 @@ Public Class CFDI_x33
             ' node.
             If concepImpuestos Is Nothing Then concepImpuestos = New ComprobanteConceptoImpuestosv3
             concepImpuestosRetenciones.Add(New ComprobanteConceptoImpuestosRetencionv3 With {.Importe = r_ImpImporte, .TasaOCuota = CDec(r_c_TasaOCuota), _
-            .TipoFactor = r_c_TipoFactor, .Impuesto = r_c_Impuesto, .Base = t_Base})
+            .TipoFactor = r_c_TipoFactor, .Impuesto = r_c_Impuesto, .Base = r_Base})
             concepImpuestos.Retenciones = concepImpuestosRetenciones.ToArray()
         Else
             concepImpuestosRetenciones = Nothing
@@ -304,9 +305,10 @@ Public Class CFDI_x33
             Else
                 .TipoCambioPSpecified = False
             End If
-            ' Takes every related document added so far on this instance.
-            ' AgregaPagoDoctoRelacionado must therefore run before this call.
+            ' Takes the related documents added since the previous payment, so
+            ' AgregaPagoDoctoRelacionado must run before this call.
             .DoctoRelacionado = Me.cPagoDoctoRelacionado.ToArray()
+            Me.cPagoDoctoRelacionado.Clear()
         End With
 
         'se agrega el objeto
@@ -413,10 +415,9 @@ Public Class CFDI_x33
         ' Reloaded as an XDocument so the certificate and seal attributes can be set before the
         ' final save.
         Dim XMLstring As XDocument = XDocument.Load(ArchivoXml)
-        SellarXML(KeyFile, Pass, CerFile, XMLstring)
-        ' Returns True once sealing returns. Errors inside sealing are shown by message box and do
-        ' not change the result.
-        CreaFacturaXML = True
+        ' Returns True only when sealing succeeds; otherwise Errores tells why.
+        Errores = SellarXML(KeyFile, Pass, CerFile, XMLstring)
+        CreaFacturaXML = (Errores = "")
         XMLstring.Save(ArchivoXml)
     End Function
 
@@ -470,6 +471,7 @@ Public Class CFDI_x33
         settings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
         AddHandler settings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
 
+        TotErrores.Clear()
         Dim tempPath As String = IO.Path.GetTempFileName
         xml.Save(tempPath)
 
@@ -479,9 +481,8 @@ Public Class CFDI_x33
             Do While reader.Read
             Loop
         End Using
+        File.Delete(tempPath)
 
-        ' TotErrores is never cleared here, so on the same instance messages from an earlier call
-        ' are still reported.
         If TotErrores.ToString <> "" Then
             result = False
             Errores = TotErrores.ToString
@@ -535,12 +536,14 @@ L0:
         Return GetCadenaOriginalv3
     End Function
 
-    Private Sub SellarXML(ByVal KeyFile As String, ByVal Pass As String, _
-                          ByVal CerFile As String, ByRef XMLstring As XDocument)
+    ''' <summary>Returns "" once sealed, otherwise the text of the first failure.</summary>
+    Private Function SellarXML(ByVal KeyFile As String, ByVal Pass As String, _
+                          ByVal CerFile As String, ByRef XMLstring As XDocument) As String
 
         ' Runs before the original string is built so that NoCertificado and Certificado are in
         ' the document the XSLT reads.
-        AgregaCertificado(CerFile, XMLstring)  'se obtiene el XMLString y se agrega el No. de Certificado y el Certificado
+        Dim sError As String = AgregaCertificado(CerFile, XMLstring)  'se obtiene el XMLString y se agrega el No. de Certificado y el Certificado
+        If sError <> "" Then Return sError
 
         Dim rutaAplicacion As String = AppDomain.CurrentDomain.BaseDirectory
         Dim fileXSLT As String = Path.Combine(NetVariables.GlbRUTA_ARCHIVOS_SAT, "cadenaoriginal_3_3.xslt")
@@ -553,6 +556,7 @@ L0:
 
 
         Dim Cadena_Original As String = GetCadenaOriginalv3(XMLstring, fileXSLT) 'se obtiene la Cadena Original
+        If Cadena_Original Is Nothing Then Return "No se obtuvo la cadena original con " & fileXSLT
 
 
         ' Kept in shared variables so other parts of the program can use the original string and
@@ -562,16 +566,15 @@ L0:
 
         Dim Charset = "utf-8"
         Dim DigestHash = "SHA-256"
-        Dim EncodingMode = "SHA256"
+        Dim EncodingMode = "base64"
         Dim PrivateKey As CHILKATCERTIFICATELib.privateKey = New CHILKATCERTIFICATELib.privateKey
         Dim Success As Boolean
         Dim Qstring As String
 
-        ' Failures below are only shown, and execution continues. A bad key or password surfaces
-        ' later as an empty or failing signature.
+        ' The first failure below ends the sealing, and its text is returned.
         Success = PrivateKey.LoadPkcs8EncryptedFile(KeyFile, Pass)
         If Not Success Then
-            MsgBox(PrivateKey.LastErrorText)
+            Return "Llave privada: " & PrivateKey.LastErrorText
         End If
 
         Qstring = PrivateKey.GetXml()
@@ -580,12 +583,12 @@ L0:
         Dim UnlockCode As String = "YOUR_CHILKAT_UNLOCK_CODE"
         Success = rsa.UnlockComponent(UnlockCode)
         If Not Success Then
-            MsgBox(rsa.LastErrorText)
+            Return "RSA: " & rsa.LastErrorText
         End If
 
         Success = rsa.ImportPrivateKey(Qstring)
         If Not Success Then
-            MsgBox(rsa.LastErrorText)
+            Return "Llave privada: " & rsa.LastErrorText
         End If
 
         rsa.Charset = Charset
@@ -596,7 +599,7 @@ L0:
         Dim Cert As CHILKATCERTIFICATELib.ChilkatCert = New CHILKATCERTIFICATELib.ChilkatCert
         Success = Cert.LoadFromFile(CerFile)
         If Not Success Then
-            MsgBox(Cert.LastErrorText)
+            Return "Certificado: " & Cert.LastErrorText
         End If
 
 
@@ -620,11 +623,11 @@ L0:
         Dim rsaPublic As CHILKATRSALib.ChilkatRsa = New CHILKATRSALib.ChilkatRsa
         Success = rsaPublic.ImportPublicKey(pubkey.GetXml())
         If Not Success Then
-            MsgBox(rsaPublic.LastErrorText)
+            Return "Certificado: " & rsaPublic.LastErrorText
         End If
 
         rsaPublic.Charset = Charset
-        rsa.EncodingMode = Charset
+        rsaPublic.EncodingMode = EncodingMode
         rsaPublic.LittleEndian = 0
 
         Dim result As Boolean
@@ -635,8 +638,7 @@ L0:
 
 
         If result = False Then
-            Console.Write(rsaPublic.LastErrorText)
-            Console.Read()
+            Return "El sello no corresponde al certificado: " & rsaPublic.LastErrorText
         Else
             KeyFile = Nothing
             CerFile = Nothing
@@ -648,24 +650,24 @@ L0:
             DigestHash = Nothing
             xCop = Nothing
         End If
-    End Sub
+        Return ""
+    End Function
 
-    Private Sub AgregaCertificado(ByVal CerFile As String, ByRef XMLstring As XDocument)
+    ''' <summary>Returns "" once NoCertificado and Certificado are set, otherwise the failure.</summary>
+    Private Function AgregaCertificado(ByVal CerFile As String, ByRef XMLstring As XDocument) As String
         Dim cert As CHILKATCERTIFICATELib.ChilkatCert = New CHILKATCERTIFICATELib.ChilkatCert
         Dim Success As Boolean
         Dim b64 As String
 
         Success = cert.LoadFromFile(CerFile)
         If Not Success Then
-            MsgBox(cert.LastErrorText)
-            Exit Sub
+            Return "Certificado: " & cert.LastErrorText
         End If
 
 
         ' The COM property uses -1 for True.
         If cert.Expired = -1 Then
-            MsgBox("El Certificado ya está Caducado: " & cert.ValidTo)
-            Exit Sub
+            Return "El Certificado ya está Caducado: " & cert.ValidTo
         End If
 
         Dim serial As String = cert.SerialNumber
@@ -686,7 +688,7 @@ L0:
         b64 = cert.GetEncoded().Replace(vbCrLf, "")
         XMLstring.Root.SetAttributeValue("Certificado", b64)
 
-        Exit Sub
-    End Sub
+        Return ""
+    End Function
 
 End Class

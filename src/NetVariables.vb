@@ -9,7 +9,7 @@ Public Module NetVariables
     Public Glb_Usuario As String = My.Settings.Usuario
     Public Glb_TipoPerfil As String = My.Settings.Perfil
     Public GlbRutaAccesoReportes As String = My.Settings.RutaReportes
-    Public GlbRUTA_ARCHIVOS_SAT As String = My.Settings.RutaArchivosSAT
+    Public GlbRUTA_ARCHIVOS_SAT As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, My.Settings.RutaArchivosSAT)
     Public GlbRUTA_BALANZA_SAT As String = My.Settings.RutaBalanzaSAT
 
     'Tipo de las sucursales que llevan contabilidad (Sucursales.Tipo).
@@ -20,4 +20,8 @@ Public Module NetVariables
     Public NombreReporteCrystal As String = ""
     'Cuenta elegida en FrmSelCuentaContable ("" si se canceló).
     Public NumCuentaContable As String = ""
+    'Cadena original, número de certificado y sello del último CFDI sellado por CFDI_x33.
+    Public XmlCadenaOriginal As String = ""
+    Public XmlCertificado As String = ""
+    Public XmlSello As String = ""
 End Module
