@@ -25,6 +25,7 @@ Partial Class MdiPrincipal
         Me.MnuContabilidad = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuReportes = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuDevolucionesIva = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -55,6 +56,7 @@ Partial Class MdiPrincipal
         '
         'MnuContabilidad
         '
+        Me.MnuContabilidad.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuDevolucionesIva})
         Me.MnuContabilidad.Name = "MnuContabilidad"
         Me.MnuContabilidad.Text = "&Contabilidad"
         '
@@ -67,6 +69,11 @@ Partial Class MdiPrincipal
         '
         Me.MnuSAT.Name = "MnuSAT"
         Me.MnuSAT.Text = "S&AT"
+        '
+        'MnuDevolucionesIva
+        '
+        Me.MnuDevolucionesIva.Name = "MnuDevolucionesIva"
+        Me.MnuDevolucionesIva.Text = "&Devoluciones de IVA"
         '
         'PanelEmpresa
         '
@@ -133,6 +140,7 @@ Partial Class MdiPrincipal
     Friend WithEvents MnuContabilidad As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuReportes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuDevolucionesIva As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PanelEmpresa As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox

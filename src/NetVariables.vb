@@ -20,4 +20,11 @@ Public Module NetVariables
     Public NombreReporteCrystal As String = ""
     'Cuenta elegida en FrmSelCuentaContable ("" si se canceló).
     Public NumCuentaContable As String = ""
+    'Modo de la captura de frmAbcDevoluciones (Enumerados.ENTIPOACCION).
+    Public AccionDevoluciones As Integer
+    'Estatus y número del movimiento de devolución elegido en el grid de frmAbcDevoluciones.
+    Public EstatusMov As String = ""
+    Public NumMovimiento As String = ""
+    'Proveedor elegido en frmSelProveedor ("" si se canceló).
+    Public Glb_Proveedor As String = ""
 End Module

@@ -95,4 +95,56 @@ Public Module VOficina
             End Using
         End Using
     End Function
+
+    ''' <summary>
+    ''' Resalta el texto de la caja al recibir el foco (lo deja seleccionado para reescribirlo).
+    ''' </summary>
+    Public Sub pubResalta(Caja As TextBox)
+        Caja.SelectionStart = 0
+        Caja.SelectionLength = Len(Caja.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Nombre del proveedor ("" si no existe). El segundo y el tercer argumento ("" y "PROVEEDOR" en
+    ''' las llamadas) no cambian la búsqueda: todos están en Proveedores. Usa su propia conexión.
+    ''' </summary>
+    Public Function TraeProveedor(Proveedor As String, Extra As String, Tipo As String) As String
+        TraeProveedor = ""
+        Using Cnn As New SqlConnection(My.Settings.CadenaConexion)
+            Cnn.Open()
+            Using Cmd As New SqlCommand("Select Nombre From Proveedores Where Proveedor = @Proveedor", Cnn)
+                Cmd.Parameters.AddWithValue("@Proveedor", Trim(Proveedor))
+                Dim Nombre As Object = Cmd.ExecuteScalar()
+                If Nombre IsNot Nothing AndAlso Not IsDBNull(Nombre) Then TraeProveedor = Trim(Nombre)
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Cuántos proveedores tienen la clave dada (0 si no existe). Usa su propia conexión.
+    ''' </summary>
+    Public Function ExisteProveedor(Proveedor As String) As Integer
+        Using Cnn As New SqlConnection(My.Settings.CadenaConexion)
+            Cnn.Open()
+            Using Cmd As New SqlCommand("Select Count(*) From Proveedores Where Proveedor = @Proveedor", Cnn)
+                Cmd.Parameters.AddWithValue("@Proveedor", Trim(Proveedor))
+                Return CInt(Cmd.ExecuteScalar())
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Nombre de la empresa ("" si no existe). Usa su propia conexión.
+    ''' </summary>
+    Public Function TraerNombreEmpresa(Empresa As String) As String
+        TraerNombreEmpresa = ""
+        Using Cnn As New SqlConnection(My.Settings.CadenaConexion)
+            Cnn.Open()
+            Using Cmd As New SqlCommand("Select Nombre From Empresas Where Id_Empresa = @Empresa", Cnn)
+                Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+                Dim Nombre As Object = Cmd.ExecuteScalar()
+                If Nombre IsNot Nothing AndAlso Not IsDBNull(Nombre) Then TraerNombreEmpresa = Trim(Nombre)
+            End Using
+        End Using
+    End Function
 End Module

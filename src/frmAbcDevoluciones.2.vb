@@ -10,7 +10,7 @@ Partial Public Class frmAbcDevoluciones
     Private WithEvents BtnExporta_a_Excel As System.Windows.Forms.Button
 
 #Region "Formularios"
-    Private Sub frmAbcDevoluciones_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmAbcDevoluciones_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         VOficina.btnMostrar(cmdRefrescar)
 
@@ -28,7 +28,7 @@ Partial Public Class frmAbcDevoluciones
     ''' Resizes the tab control to fill the window below the options frame, then the grid to fill
     ''' the tab below the query frame, so the table grows and shrinks with the window.
     ''' </summary>
-    Private Sub frmAbcDevoluciones_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub frmAbcDevoluciones_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
         ' Any error in either assignment is ignored and execution moves to the next line, so a
         ' failed tab resize still lets the grid line run against whatever tab height is current.
         On Error Resume Next

@@ -54,8 +54,8 @@ Partial Public Class frmAbcDevoluciones
     Private Sub DesActivaOpciones()
         cmdAceptar.Enabled = False
         cmdCancela.Enabled = False
-        ' cmdSalir is disabled here, while ActivaOpciones only enables Accept and Cancel.
-        cmdSalir.Enabled = False
+        ' Back on the query tab, so cmdSalir (disabled while a movement is open) is enabled again.
+        cmdSalir.Enabled = True
     End Sub
 
     Private Sub ActivaControles()
@@ -195,15 +195,15 @@ Partial Public Class frmAbcDevoluciones
                 ' fields are filled. A lookup in any other mode only returns the name.
                 If AccionDevoluciones = "1" Or AccionDevoluciones = "2" Then
                     ' With an empty RFC, frmActualizarRFC opens modally while this reader is still
-                    ' open. The values copied below come from the row as it was read before the
-                    ' dialog.
+                    ' open; the RFC shown is then the one captured in the dialog.
+                    txtRFC.Text = Trim(rsT.Item("RFC"))
                     If Len(Trim(rsT.Item("RFC"))) = 0 Then
                         My.Forms.frmActualizarRFC.txtCodProveedor.Text = txtCodProveedor.Text
                         My.Forms.frmActualizarRFC.ShowDialog()
+                        txtRFC.Text = Trim(My.Forms.frmActualizarRFC.txtRFC.Text)
                         txtCodProveedor.Focus()
                     End If
                     txtCurp.Text = Trim(rsT.Item("Email"))
-                    txtRFC.Text = Trim(rsT.Item("RFC"))
                 End If
             End While
         End If
@@ -213,6 +213,7 @@ Partial Public Class frmAbcDevoluciones
         Exit Function
 L0:
         DatosProveedorRfc = "ERROR"
+        If Not rsT Is Nothing Then rsT.Close()
         rsT = Nothing
         cmm = Nothing
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( DatosProveedorRfc )")
@@ -325,8 +326,8 @@ L0:
     End Sub
 
     Private Sub cmdModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModificar.Click
-        ' Guards an empty grid. The rows below are reached through CurrentCell.
-        If Grid.Rows.Count < 1 Then
+        ' Guards an empty grid and the totals row. The rows below are reached through CurrentCell.
+        If Grid.CurrentRow Is Nothing OrElse Grid.CurrentRow.Cells("ColEstatus").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If

@@ -117,14 +117,14 @@ Partial Public Class frmAbcDevoluciones
         Exit Sub
 ' Reached only on error, because Exit Sub above skips it on success.
 Problemas:
+        If Not dr Is Nothing Then dr.Close()
         Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (RellenaGrid)")
     End Sub
 
     Private Sub cmdConsultar_Click(sender As Object, e As EventArgs) Handles cmdConsultar.Click
-        ' The totals row counts toward Rows.Count, so once a query has succeeded this check passes
-        ' even with no data rows.
-        If Grid.Rows.Count < 1 Then
+        ' The totals row has no status, so it is refused here like an empty grid.
+        If Grid.CurrentRow Is Nothing OrElse Grid.CurrentRow.Cells("ColEstatus").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
@@ -139,7 +139,7 @@ Problemas:
         ' the last refresh.
         If TraerDatosMov(NumMovimiento) Then
             Select Case UCase(EstatusMov)
-                Case "ACTUALIZADO"
+                Case "ACTUALIZAD"
                     MsgBox("El Movimiento Seleccionado ya Ha Sido Actualizado, No Es Posible Modificarlo", MsgBoxStyle.Critical, "Movimiento Actualizado")
                 Case "CANCELADO"
                     MsgBox("El Movimiento Esta Cancelado, No es Posible Modificarlo", MsgBoxStyle.Critical, "Movimiento Cancelado")
@@ -356,7 +356,7 @@ Problemas:
     End Sub
 
     Private Sub cmdEliminar_Click(sender As Object, e As EventArgs) Handles cmdEliminar.Click
-        If Grid.Rows.Count < 1 Then
+        If Grid.CurrentRow Is Nothing OrElse Grid.CurrentRow.Cells("ColEstatus").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
@@ -388,7 +388,7 @@ Problemas:
     End Sub
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
-        If Grid.Rows.Count < 1 Then
+        If Grid.CurrentRow Is Nothing OrElse Grid.CurrentRow.Cells("ColEstatus").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
@@ -417,7 +417,7 @@ Problemas:
     End Sub
 
     Private Sub cmdActualizar_Click(sender As Object, e As EventArgs) Handles CmdActualizar.Click
-        If Grid.Rows.Count < 1 Then
+        If Grid.CurrentRow Is Nothing OrElse Grid.CurrentRow.Cells("ColEstatus").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If

@@ -104,6 +104,7 @@ Partial Public Class frmAbcDevoluciones
 ' function name.
 Error_Renamed:
         Cmd = Nothing
+        If Not dtr Is Nothing Then dtr.Close()
         dtr = Nothing
         Cursor = Cursors.Default
         GeneraReporteIVA = False
@@ -154,6 +155,7 @@ Error_Renamed:
 
 Error_Renamed:
         Cmd = Nothing
+        If Not dtr Is Nothing Then dtr.Close()
         dtr = Nothing
         Cursor = Cursors.Default
         GeneraReporteIVADet = False
@@ -206,6 +208,7 @@ Error_Renamed:
 
 Error_Renamed:
         Cmd = Nothing
+        If Not dtr Is Nothing Then dtr.Close()
         dtr = Nothing
         Cursor = Cursors.Default
         GeneraReporteIVADetCheque = False

@@ -100,7 +100,7 @@ Partial Public Class frmAbcDevoluciones
 
         Select Case AccionDevoluciones
 
-            Case Enumerados.ENTIPOACCION.Altas, Enumerados.ENTIPOACCION.Modificar, Enumerados.ENTIPOACCION.Eliminar, Enumerados.ENTIPOACCION.Cancelar
+            Case Enumerados.ENTIPOACCION.Altas, Enumerados.ENTIPOACCION.Modificar, Enumerados.ENTIPOACCION.Eliminar, Enumerados.ENTIPOACCION.Cancelar, Enumerados.ENTIPOACCION.Actualizar, Enumerados.ENTIPOACCION.DesActualiza
                 MsgBox("Accion Cancelada", MsgBoxStyle.Exclamation, "Cancelar")
                 Call Reset()
                 SStab.SelectedTab = TabConsulta
@@ -196,8 +196,8 @@ Partial Public Class frmAbcDevoluciones
 
 
     Private Sub CmdDesactualizar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdDesactualizar.Click
-        ' Without rows there is no current cell to read the movement number and status from.
-        If Me.Grid.Rows.Count < 1 Then
+        ' Without a movement row (or on the totals row) there is no movement number and status to read.
+        If Me.Grid.CurrentRow Is Nothing OrElse Grid.CurrentRow.Cells("ColEstatus").Value Is Nothing Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If

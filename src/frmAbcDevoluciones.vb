@@ -73,10 +73,10 @@ Partial Public Class frmAbcDevoluciones
     Friend WithEvents ColUsuario As System.Windows.Forms.DataGridViewTextBoxColumn
 
     ''' <summary>
-    ''' DtCuentas is Nothing until assigned. Its typed table enforces the column names and types of
-    ''' the dataset schema, so values put into its rows must match that schema.
+    ''' Its typed table enforces the column names and types of the dataset schema, so values put
+    ''' into its rows must match that schema.
     ''' </summary>
-    Private DtCuentas As dsContabilidad.rptReporteIVADataTable
+    Private DtCuentas As New dsContabilidad.rptReporteIVADataTable
     ''' <summary>
     ''' RowTemp is Nothing until assigned. A DataRow belongs to the table that created it and cannot
     ''' be added to another table. Any row kept here must come from the table it is later added to.
