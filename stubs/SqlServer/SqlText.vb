@@ -185,6 +185,9 @@ Module SqlText
                 RewriteConvert(toks, i)
             ElseIf t.Is_("top") AndAlso i > 0 AndAlso (toks(i - 1).Is_("select") OrElse toks(i - 1).Is_("distinct")) Then
                 RewriteTop(toks, i)
+            ElseIf t.Is_("like") Then
+                ' SQL Server's usual collation is case-insensitive: its LIKE is PostgreSQL's ILIKE.
+                toks(i) = New Tok("X"c, "ILIKE") With {.Pre = t.Pre}
             End If
         Next
 
