@@ -130,4 +130,134 @@ Public Module Conexiones
             Caja.Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Clave de la forma (origen de los movimientos) con que se guardan las cuentas de un concepto
+    ''' de flujo: 1 (y 0, sin forma elegida) cobranza de clientes, 2 pagos, 3 otros movimientos y
+    ''' 4 traspasos de tesorería.
+    ''' </summary>
+    Private Function FormaFlujo(Forma As Integer) As String
+        Select Case Forma
+            Case 2 : Return "SolPago"
+            Case 3 : Return "SolOtrosMovtos"
+            Case 4 : Return "TrasCtaBancos"
+            Case Else : Return "RegistroCobranza"
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' Alta (4) = 1, cambio (4) = 2 o baja (4) = 3 de un concepto de flujo de efectivo de la empresa.
+    ''' Parámetros: (0) Id_Concepto (vacío en el alta, que toma el siguiente), (1) Concepto,
+    ''' (2) Clasificacion, (3) Orden en el cambio y, en el alta, 1 si el orden va en blanco (queda
+    ''' al final) o 0 si se da en (5). Si el orden dado ya lo tiene otro concepto, los de orden igual
+    ''' o mayor se recorren uno. La baja quita también sus cuentas asignadas.
+    ''' Resultado (0) = "0" si se hizo, "1" si no ((1) trae el error).
+    ''' </summary>
+    Public Function EEFF_SPR_Flujo_ABCConceptos(sParams() As String) As String()
+        Dim Resultado(4) As String
+        Dim Tx As SqlTransaction = Glb_cnnServer.BeginTransaction()
+        Try
+            Dim Cmd As New SqlCommand("", Glb_cnnServer, Tx)
+            Cmd.Parameters.AddWithValue("@Id_Empresa", Trim(Glb_Id_Empresa))
+            Dim Id_Concepto As String = Trim(sParams(0))
+            Select Case Val(sParams(4))
+                Case 1, 2
+                    Dim Orden As Integer
+                    If Val(sParams(4)) = 1 Then
+                        Cmd.CommandText = "Select Coalesce(Max(Id_Concepto), 0) + 1 From eeff.Flujo_Rpt_Conceptos Where Id_Empresa = @Id_Empresa"
+                        Id_Concepto = CStr(Cmd.ExecuteScalar())
+                        If Trim(sParams(3)) = "1" Then
+                            Cmd.CommandText = "Select Coalesce(Max(Orden), 0) + 1 From eeff.Flujo_Rpt_Conceptos Where Id_Empresa = @Id_Empresa"
+                            Orden = CInt(Cmd.ExecuteScalar())
+                        Else
+                            Orden = Val(sParams(5))
+                        End If
+                    Else
+                        Orden = Val(sParams(3))
+                    End If
+                    Cmd.Parameters.AddWithValue("@Id_Concepto", Id_Concepto)
+                    Cmd.Parameters.AddWithValue("@Orden", Orden)
+                    Cmd.Parameters.AddWithValue("@Concepto", Trim(sParams(1)))
+                    Cmd.Parameters.AddWithValue("@Clasificacion", Trim(sParams(2)))
+                    Cmd.Parameters.AddWithValue("@Id_Usuario", Trim(Glb_Usuario))
+                    Cmd.CommandText = "Update eeff.Flujo_Rpt_Conceptos Set Orden = Orden + 1 Where Id_Empresa = @Id_Empresa And Orden >= @Orden And Id_Concepto <> @Id_Concepto " &
+                                      "And Exists (Select 1 From eeff.Flujo_Rpt_Conceptos X Where X.Id_Empresa = @Id_Empresa And X.Orden = @Orden And X.Id_Concepto <> @Id_Concepto)"
+                    Cmd.ExecuteNonQuery()
+                    If Val(sParams(4)) = 1 Then
+                        Cmd.CommandText = "Insert Into eeff.Flujo_Rpt_Conceptos (Id_Empresa, Id_Concepto, Concepto, Clasificacion, Orden, Id_Usuario, Fum) " &
+                                          "Values (@Id_Empresa, @Id_Concepto, @Concepto, @Clasificacion, @Orden, @Id_Usuario, CURRENT_TIMESTAMP)"
+                    Else
+                        Cmd.CommandText = "Update eeff.Flujo_Rpt_Conceptos Set Concepto = @Concepto, Clasificacion = @Clasificacion, Orden = @Orden, " &
+                                          "Id_Usuario = @Id_Usuario, Fum = CURRENT_TIMESTAMP Where Id_Empresa = @Id_Empresa And Id_Concepto = @Id_Concepto"
+                    End If
+                    If Cmd.ExecuteNonQuery() <> 1 Then Throw New Exception("No existe el concepto " & Id_Concepto)
+                Case 3
+                    Cmd.Parameters.AddWithValue("@Id_Concepto", Id_Concepto)
+                    Cmd.CommandText = "Delete From eeff.Flujo_Rpt_ConceptosDet Where Id_Empresa = @Id_Empresa And Id_Concepto = @Id_Concepto"
+                    Cmd.ExecuteNonQuery()
+                    Cmd.CommandText = "Delete From eeff.Flujo_Rpt_Conceptos Where Id_Empresa = @Id_Empresa And Id_Concepto = @Id_Concepto"
+                    If Cmd.ExecuteNonQuery() <> 1 Then Throw New Exception("No existe el concepto " & Id_Concepto)
+            End Select
+            Tx.Commit()
+            Resultado(0) = "0"
+            Resultado(1) = Id_Concepto
+        Catch ex As Exception
+            Tx.Rollback()
+            Resultado(0) = "1"
+            Resultado(1) = ex.Message
+        End Try
+        Return Resultado
+    End Function
+
+    ''' <summary>
+    ''' Cuentas contables de la empresa para un concepto de flujo y una forma (ver FormaFlujo):
+    ''' Tables(0) las no asignadas y Tables(1) las asignadas, con Id_Cuenta, Cuenta y Nombre.
+    ''' </summary>
+    Public Function EEFF_SPR_Flujo_ListarConceptosDet(Id_Concepto As String, Forma As Integer) As DataSet
+        Dim Ds As New DataSet
+        Dim Asignadas As String = "Select D.Id_Cuenta From eeff.Flujo_Rpt_ConceptosDet D Where D.Id_Empresa = @Id_Empresa And D.Id_Concepto = @Id_Concepto And D.Forma = @Forma"
+        Dim Cadenas() As String = {
+            "Select Id_Cuenta, Id_CuentaCtb As Cuenta, Nombre From CuentasCtb Where Id_Empresa = @Id_Empresa And Id_Cuenta Not In (" & Asignadas & ") Order By Id_CuentaCtb",
+            "Select Id_Cuenta, Id_CuentaCtb As Cuenta, Nombre From CuentasCtb Where Id_Empresa = @Id_Empresa And Id_Cuenta In (" & Asignadas & ") Order By Id_CuentaCtb"}
+        For Each Cadena As String In Cadenas
+            Using Cmd As New SqlCommand(Cadena, Glb_cnnServer)
+                Cmd.Parameters.AddWithValue("@Id_Empresa", Trim(Glb_Id_Empresa))
+                Cmd.Parameters.AddWithValue("@Id_Concepto", Trim(Id_Concepto))
+                Cmd.Parameters.AddWithValue("@Forma", FormaFlujo(Forma))
+                Dim Dt As New DataTable
+                Using Da As New SqlDataAdapter(Cmd)
+                    Da.Fill(Dt)
+                End Using
+                Ds.Tables.Add(Dt)
+            End Using
+        Next
+        Return Ds
+    End Function
+
+    ''' <summary>
+    ''' Deja como cuentas del concepto de flujo en la forma dada exactamente las Id_Cuenta de la
+    ''' tabla, en una transacción. False (y avisa) si no se pudo.
+    ''' </summary>
+    Public Function EEFF_SPR_Flujo_ActualizaConceptosDet(Dt As DataTable, Id_Concepto As String, Forma As Integer) As Boolean
+        Dim Tx As SqlTransaction = Glb_cnnServer.BeginTransaction()
+        Try
+            Dim Cmd As New SqlCommand("Delete From eeff.Flujo_Rpt_ConceptosDet Where Id_Empresa = @Id_Empresa And Id_Concepto = @Id_Concepto And Forma = @Forma", Glb_cnnServer, Tx)
+            Cmd.Parameters.AddWithValue("@Id_Empresa", Trim(Glb_Id_Empresa))
+            Cmd.Parameters.AddWithValue("@Id_Concepto", Trim(Id_Concepto))
+            Cmd.Parameters.AddWithValue("@Forma", FormaFlujo(Forma))
+            Cmd.ExecuteNonQuery()
+            Cmd.CommandText = "Insert Into eeff.Flujo_Rpt_ConceptosDet (Id_Empresa, Id_Concepto, Forma, Id_Cuenta) Values (@Id_Empresa, @Id_Concepto, @Forma, @Id_Cuenta)"
+            Cmd.Parameters.Add("@Id_Cuenta", SqlDbType.Int)
+            For Each R As DataRow In Dt.Rows
+                Cmd.Parameters("@Id_Cuenta").Value = R("Id_Cuenta")
+                Cmd.ExecuteNonQuery()
+            Next
+            Tx.Commit()
+            Return True
+        Catch ex As Exception
+            Tx.Rollback()
+            MsgBox(ex.Message, vbCritical, "Error ( EEFF_SPR_Flujo_ActualizaConceptosDet )")
+            Return False
+        End Try
+    End Function
 End Module

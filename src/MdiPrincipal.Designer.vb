@@ -25,6 +25,7 @@ Partial Class MdiPrincipal
         Me.MnuContabilidad = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuReportes = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuFlujoConceptos = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -60,6 +61,7 @@ Partial Class MdiPrincipal
         '
         'MnuReportes
         '
+        Me.MnuReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFlujoConceptos})
         Me.MnuReportes.Name = "MnuReportes"
         Me.MnuReportes.Text = "&Reportes"
         '
@@ -67,6 +69,11 @@ Partial Class MdiPrincipal
         '
         Me.MnuSAT.Name = "MnuSAT"
         Me.MnuSAT.Text = "S&AT"
+        '
+        'MnuFlujoConceptos
+        '
+        Me.MnuFlujoConceptos.Name = "MnuFlujoConceptos"
+        Me.MnuFlujoConceptos.Text = "Conceptos de &Flujo de Efectivo"
         '
         'PanelEmpresa
         '
@@ -133,6 +140,7 @@ Partial Class MdiPrincipal
     Friend WithEvents MnuContabilidad As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuReportes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuFlujoConceptos As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PanelEmpresa As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox

@@ -42,4 +42,8 @@ Public Class MdiPrincipal
     Private Sub MnuSalir_Click(sender As Object, e As EventArgs) Handles MnuSalir.Click
         Me.Close()
     End Sub
+
+    Private Sub MnuFlujoConceptos_Click(sender As Object, e As EventArgs) Handles MnuFlujoConceptos.Click
+        AbrirForma(eeff_RptFlujoConceptos)
+    End Sub
 End Class

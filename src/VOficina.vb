@@ -95,4 +95,12 @@ Public Module VOficina
             End Using
         End Using
     End Function
+
+    ''' <summary>
+    ''' Valor numérico de un dato (Val de su texto); 0 si es Nothing o nulo.
+    ''' </summary>
+    Public Function Valor(Dato As Object) As Double
+        If Dato Is Nothing OrElse IsDBNull(Dato) Then Return 0
+        Return Val(Dato.ToString())
+    End Function
 End Module

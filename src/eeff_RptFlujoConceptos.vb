@@ -66,7 +66,7 @@ Public Class eeff_RptFlujoConceptos
         cmdConsultar.Enabled = True
         cmdRefrescar.Enabled = True
         cmdEliminar.Enabled = True
-        TxtFiltro.Enabled = False
+        TxtFiltro.Enabled = True
     End Sub
 
     Private Sub ActivaOpciones()
@@ -379,7 +379,7 @@ L0:
         If dtCtasSinAsignar.Rows.Count > 0 Then
             For Each Dr In dtCtasSinAsignar.Rows
                 ' Pads the id to four digits and adds a trailing space, for example 37 becomes
-                ' "0037 ". GuardarRelacionCuentasporForma parses these first four characters back
+                ' "0037 ". GuardarRelacionCuentasporForma parses the digits before the first blank back
                 ' into Id_Cuenta, so this format is a contract between the two methods.
                 Cuenta = String.Format("{0:0000 }", Valor(Dr.Item("Id_Cuenta")))
                 Cuenta = Cuenta & " [" & Trim(Dr.Item("Cuenta")) & "]"
@@ -424,8 +424,8 @@ L0:
             Else
                 Clasificacion = rbtnEgresos.Text
             End If
-            ' For a new record, sParams(3) carries 1 when the order is blank and 0 otherwise. The
-            ' typed order is not sent on insert, only on modify.
+            ' For a new record, sParams(3) carries 1 when the order is blank and 0 otherwise; the
+            ' typed order goes in sParams(5).
             If Len(Trim(txtOrden.Text)) <= 0 Then
                 DefaultIDType = 1
             End If
@@ -440,6 +440,7 @@ L0:
                 sParams(2) = Clasificacion
                 sParams(3) = DefaultIDType
                 sParams(4) = 1
+                sParams(5) = txtOrden.Text
                 Resultado = Conexiones.EEFF_SPR_Flujo_ABCConceptos(sParams)
                 ' A result of 0 in Resultado(0) means success. On failure the method exits before
                 ' the reset below, so the form stays in edit mode with the user's input kept.
@@ -503,7 +504,6 @@ L0:
         End Select
         ' This shared tail also runs after Case 4 and Case 5, returning the form to idle (mode 0)
         ' and the query tab.
-        iAccionConceptoFlujo = 0
         Reset()
         ActivaAcciones()
         DesActivaOpciones()
@@ -511,6 +511,7 @@ L0:
         ActivaAcciones()
         DesActivaOpciones()
         DesActivaControles()
+        iAccionConceptoFlujo = 0
         ResetTABS()
 
     End Sub
@@ -518,12 +519,12 @@ L0:
 
     Private Sub CmdCancela_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCancela.Click
 
-        iAccionConceptoFlujo = 0
         ActivaAcciones()
         ActivaAcciones()
         DesActivaOpciones()
         DesActivaControles()
         Reset()
+        iAccionConceptoFlujo = 0
         ResetTABS()
         Me.Text = My.Application.Info.ProductName
     End Sub
@@ -622,7 +623,7 @@ L0:
             MsgBox("Por favor selecccione una celda valida.", vbInformation, "Columna invalida")
             Exit Sub
         End If
-        If e.ColumnIndex < 0 Then Exit Sub
+        If e.ColumnIndex < 0 Or e.RowIndex < 0 Then Exit Sub
         titulo = Grid.Columns(e.ColumnIndex).Name.Trim
 
         ' Only the four count columns open account assignment. Each sets iOpcForma 1 to 4 in
@@ -780,11 +781,10 @@ L0:
     Public Sub GuardarRelacionCuentasporForma()
         dtTemp.Rows.Clear()
         For I = 0 To Lst_CtasAsignadas.Items.Count - 1
-            ' The account id is read back from the first four characters of the list text, so this
-            ' relies on the format written in LlenarListas. For example, id 37 is shown as "0037
-            ' [..] [..]" and Val("0037") gives 37. Any change to that display format must keep the
-            ' id zero-padded in the first four characters.
-            sel_Id_Cuenta = Val(Mid(Lst_CtasAsignadas.Items.Item(I), 1, 4))
+            ' The account id is read back from the list text up to its first blank, so this relies
+            ' on the format written in LlenarListas. For example, id 37 is shown as "0037
+            ' [..] [..]" and Val("0037") gives 37; id 12345 as "12345  [..] [..]".
+            sel_Id_Cuenta = Val(Split(Lst_CtasAsignadas.Items.Item(I), " ")(0))
             dtTemp.Rows.Add(sel_Id_Cuenta)
         Next
         If Conexiones.EEFF_SPR_Flujo_ActualizaConceptosDet(dtTemp, TxtIdconcepto.Text, iOpcForma) = False Then Exit Sub
