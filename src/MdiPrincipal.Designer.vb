@@ -26,6 +26,7 @@ Partial Class MdiPrincipal
         Me.MnuReportes = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuDevolucionesIva = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuFlujoConceptos = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -62,6 +63,7 @@ Partial Class MdiPrincipal
         '
         'MnuReportes
         '
+        Me.MnuReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFlujoConceptos})
         Me.MnuReportes.Name = "MnuReportes"
         Me.MnuReportes.Text = "&Reportes"
         '
@@ -74,6 +76,10 @@ Partial Class MdiPrincipal
         '
         Me.MnuDevolucionesIva.Name = "MnuDevolucionesIva"
         Me.MnuDevolucionesIva.Text = "&Devoluciones de IVA"
+        'MnuFlujoConceptos
+        '
+        Me.MnuFlujoConceptos.Name = "MnuFlujoConceptos"
+        Me.MnuFlujoConceptos.Text = "Conceptos de &Flujo de Efectivo"
         '
         'PanelEmpresa
         '
@@ -141,6 +147,7 @@ Partial Class MdiPrincipal
     Friend WithEvents MnuReportes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuSAT As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuDevolucionesIva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuFlujoConceptos As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PanelEmpresa As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox

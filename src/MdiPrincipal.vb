@@ -46,4 +46,8 @@ Public Class MdiPrincipal
     Private Sub MnuDevolucionesIva_Click(sender As Object, e As EventArgs) Handles MnuDevolucionesIva.Click
         AbrirForma(frmAbcDevoluciones)
     End Sub
+
+    Private Sub MnuFlujoConceptos_Click(sender As Object, e As EventArgs) Handles MnuFlujoConceptos.Click
+        AbrirForma(eeff_RptFlujoConceptos)
+    End Sub
 End Class
