@@ -130,4 +130,54 @@ Public Module Conexiones
             Caja.Dispose()
         End Try
     End Sub
+    ''' <summary>
+    ''' Llena el combo con las divisiones del almacén (alm.Divisiones); el valor es la clave y con
+    ''' Todas va primero "TODAS", cuyo valor es "0".
+    ''' </summary>
+    Public Sub CargaDivisiones(Cbo As ComboBox, Todas As Boolean)
+        LlenaCboClaves(Cbo, New SqlCommand("Select Division As Clave, Nombre From alm.Divisiones Order By Division", Glb_cnnServer), Todas)
+    End Sub
+
+    ''' <summary>
+    ''' Llena el combo con los departamentos del almacén de la división dada ("" o "0": todos); el
+    ''' valor es la clave y con Todas va primero "TODAS", cuyo valor es "0".
+    ''' </summary>
+    Public Sub CargaDepartamentos(Cbo As ComboBox, Division As String, Todas As Boolean)
+        Dim Cmd As New SqlCommand("Select Depto As Clave, Nombre From alm.Departamentos Where (@Division In ('', '0') Or Division = @Division) Order By Depto", Glb_cnnServer)
+        Cmd.Parameters.AddWithValue("@Division", Trim(Division & ""))
+        LlenaCboClaves(Cbo, Cmd, Todas)
+    End Sub
+
+    ''' <summary>
+    ''' Llena el combo con las familias del almacén de la división y el departamento dados ("" o
+    ''' "0": todos); el valor es la clave y con Todas va primero "TODAS", cuyo valor es "0".
+    ''' </summary>
+    Public Sub CargaFamilias(Cbo As ComboBox, Division As Object, Depto As Object, Todas As Boolean)
+        Dim Cmd As New SqlCommand("Select Familia As Clave, Nombre From alm.Familias Where (@Division In ('', '0') Or Division = @Division) And (@Depto In ('', '0') Or Depto = @Depto) Order By Familia", Glb_cnnServer)
+        Cmd.Parameters.AddWithValue("@Division", Trim(Division & ""))
+        Cmd.Parameters.AddWithValue("@Depto", Trim(Depto & ""))
+        LlenaCboClaves(Cbo, Cmd, Todas)
+    End Sub
+
+    ''' <summary>
+    ''' Liga el combo a las claves que da la consulta (Clave, Nombre): se ve "clave - nombre" y el
+    ''' valor es la clave.
+    ''' </summary>
+    Private Sub LlenaCboClaves(Cbo As ComboBox, Cmd As SqlCommand, Todas As Boolean)
+        Dim Dt As New DataTable
+        Dt.Columns.Add("Nombre")
+        Dt.Columns.Add("Valor")
+        If Todas Then Dt.Rows.Add("TODAS", "0")
+        Using Cmd
+            Using Dr As SqlDataReader = Cmd.ExecuteReader()
+                While Dr.Read()
+                    Dt.Rows.Add(Trim(Dr("Clave")) & " - " & Trim(Dr("Nombre")), Trim(Dr("Clave")))
+                End While
+            End Using
+        End Using
+        Cbo.DataSource = Nothing
+        Cbo.DisplayMember = "Nombre"
+        Cbo.ValueMember = "Valor"
+        Cbo.DataSource = Dt
+    End Sub
 End Module

@@ -25,6 +25,7 @@ Partial Class MdiPrincipal
         Me.MnuContabilidad = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuReportes = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuAfeContableAlmacen = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -55,8 +56,14 @@ Partial Class MdiPrincipal
         '
         'MnuContabilidad
         '
+        Me.MnuContabilidad.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuAfeContableAlmacen})
         Me.MnuContabilidad.Name = "MnuContabilidad"
         Me.MnuContabilidad.Text = "&Contabilidad"
+        '
+        'MnuAfeContableAlmacen
+        '
+        Me.MnuAfeContableAlmacen.Name = "MnuAfeContableAlmacen"
+        Me.MnuAfeContableAlmacen.Text = "Afectacion Contable &Almacen"
         '
         'MnuReportes
         '
@@ -138,4 +145,5 @@ Partial Class MdiPrincipal
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox
     Friend WithEvents LblNombreEmpresa As System.Windows.Forms.Label
     Friend WithEvents LblUsuario As System.Windows.Forms.Label
+    Friend WithEvents MnuAfeContableAlmacen As System.Windows.Forms.ToolStripMenuItem
 End Class

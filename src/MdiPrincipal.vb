@@ -42,4 +42,8 @@ Public Class MdiPrincipal
     Private Sub MnuSalir_Click(sender As Object, e As EventArgs) Handles MnuSalir.Click
         Me.Close()
     End Sub
+
+    Private Sub MnuAfeContableAlmacen_Click(sender As Object, e As EventArgs) Handles MnuAfeContableAlmacen.Click
+        AbrirForma(frmAbcAfeContableAlmacen)
+    End Sub
 End Class

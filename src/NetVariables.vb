@@ -20,4 +20,10 @@ Public Module NetVariables
     Public NombreReporteCrystal As String = ""
     'Cuenta elegida en FrmSelCuentaContable ("" si se canceló).
     Public NumCuentaContable As String = ""
+    'Acción en curso de frmAbcAfeContableAlmacen: 1 alta, 2 modificar, 3 consultar, 4 eliminar.
+    Public AccionAfeContables As Integer
+    'Datos de la última cuenta leída por VOficina.DatosCuentaCtb: nombre, afectable ("SI"/"NO") y baja ("SI"/"NO").
+    Public NomCuenta As String = ""
+    Public Afe As String = ""
+    Public Baja As String = ""
 End Module

@@ -95,4 +95,43 @@ Public Module VOficina
             End Using
         End Using
     End Function
+    ''' <summary>
+    ''' Cuántas afectaciones contables de almacén hay con esa empresa, división, departamento,
+    ''' familia y artículo.
+    ''' </summary>
+    Public Function ExisteAfeContable_Almacen(Empresa As String, Division As String, Depto As String, Familia As String, Articulo As String) As Integer
+        Using Cnn As New SqlConnection(My.Settings.CadenaConexion)
+            Cnn.Open()
+            Using Cmd As New SqlCommand("Select count(*) From AfContable_Almacen Where Id_Empresa = @Empresa And Division = @Division And Depto = @Depto And Familia = @Familia And Articulo = @Articulo", Cnn)
+                Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+                Cmd.Parameters.AddWithValue("@Division", Trim(Division))
+                Cmd.Parameters.AddWithValue("@Depto", Trim(Depto))
+                Cmd.Parameters.AddWithValue("@Familia", Trim(Familia))
+                Cmd.Parameters.AddWithValue("@Articulo", Trim(Articulo))
+                Return CInt(Cmd.ExecuteScalar())
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Busca la cuenta en el catálogo (CuentasCtb) de la empresa; si existe deja su nombre, si es
+    ''' afectable y si está de baja en NetVariables.NomCuenta, Afe y Baja, y devuelve True.
+    ''' </summary>
+    Public Function DatosCuentaCtb(Empresa As String, Cuenta As String) As Boolean
+        NomCuenta = "" : Afe = "" : Baja = ""
+        Using Cnn As New SqlConnection(My.Settings.CadenaConexion)
+            Cnn.Open()
+            Using Cmd As New SqlCommand("Select Nombre, Afectable, Baja From CuentasCtb Where Id_Empresa = @Empresa And Id_CuentaCtb = @Cuenta", Cnn)
+                Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+                Cmd.Parameters.AddWithValue("@Cuenta", Trim(Cuenta))
+                Using Dr As SqlDataReader = Cmd.ExecuteReader()
+                    If Not Dr.Read() Then Return False
+                    NomCuenta = Trim(Dr("Nombre"))
+                    Afe = Trim(Dr("Afectable"))
+                    Baja = Trim(Dr("Baja"))
+                End Using
+            End Using
+        End Using
+        Return True
+    End Function
 End Module

@@ -127,6 +127,7 @@ Partial Public Class frmAbcAfeContableAlmacen
         txtDivision.Text = ""
         txtFam.Text = ""
         txtFamilia.Text = ""
+        chkPorArtiE.Checked = False
     End Sub
 
     ''' <summary>
@@ -213,7 +214,7 @@ Partial Public Class frmAbcAfeContableAlmacen
                    "COALESCE (A.Id_Usuario, '') AS Id_Usuario,Coalesce(A.PorArticulo ,0) as PorArticulo "
             sSql = sSql + " FROM   alm.Articulos F "
             sSql = sSql + " Left Join "
-            sSql = sSql + " afcontable_Almacen A on F.familia=A.Familia   and F.depto=A.Depto and F.division = A.Division and F.Articulo =A.Articulo  "
+            sSql = sSql + " afcontable_Almacen A on A.Id_Empresa = '" & Replace(Glb_Id_Empresa, "'", "''") & "' and F.familia=A.Familia   and F.depto=A.Depto and F.division = A.Division and F.Articulo =A.Articulo  "
             If iOpc = 1 Then
                 sSql = sSql + " Where F.articulo <> ''"
                 If CboFamiliaConsulta.SelectedValue <> "0" Then sSql = sSql + " And F.Familia ='" & Replace(Trim(CboFamiliaConsulta.SelectedValue), "'", "''") + "'"
@@ -222,16 +223,14 @@ Partial Public Class frmAbcAfeContableAlmacen
                 If Len(Trim(txtCodigoSDK.Text)) > 0 Then sSql = sSql + " And F.Articulo like '%" & Replace(Trim(txtCodigoSDK.Text), "'", "''") + "%'"
                 ' The article list only includes families that already have at least one
                 ' assignment flagged PorArticulo = 1.
-                sSql = sSql + " And F.Familia in  (select distinct(Familia) From afcontable_Almacen where PorArticulo =1 )"
+                sSql = sSql + " And F.Familia in  (select distinct(Familia) From afcontable_Almacen where PorArticulo =1 and Id_Empresa = '" & Replace(Glb_Id_Empresa, "'", "''") & "')"
 
             Else
                 sSql = sSql + " Where F.articulo <> ''"
                 sSql = sSql + " And F.Familia ='" & Replace(Trim(sFam), "'", "''") + "'"
                 sSql = sSql + " And F.Depto ='" & Replace(Trim(sDep), "'", "''") + "'"
                 sSql = sSql + " And F.Division ='" & Replace(Trim(sDiv), "'", "''") + "'"
-                ' This filters on the assignment table, so the single-record article lookup only
-                ' returns an article that already has an assignment row.
-                sSql = sSql + " And A.Articulo ='" & Replace(Trim(sArt), "'", "''") + "'"
+                sSql = sSql + " And F.Articulo ='" & Replace(Trim(sArt), "'", "''") + "'"
             End If
 
         End If
@@ -347,8 +346,9 @@ ErrHandler:
         tmpReader = cmd.ExecuteReader()
 
         ' Only the first row is read. When nothing matches, the fields keep their previous values
-        ' and the function still returns True.
+        ' and the function returns False.
         If tmpReader.HasRows Then
+            TraerDatosAfContable = True
             tmpReader.Read()
             txtDiv.Text = Trim(tmpReader("Division"))
             txtDep.Text = Trim(tmpReader("Depto"))
@@ -369,7 +369,7 @@ ErrHandler:
             txt_AlmRemision.Text = Trim(tmpReader("AlmRemision"))
             txt_VOR.Text = Trim(tmpReader("VOR"))
             chkPorArtiE.Checked = IIf(tmpReader("PorArticulo") = 1, True, False)
-            If Len(Trim(txt_Articulo.Text)) < 0 Then
+            If Len(Trim(txt_Articulo.Text)) = 0 Then
                 chkPorArtiE.Enabled = True
             Else
                 chkPorArtiE.Enabled = False
@@ -379,7 +379,7 @@ ErrHandler:
         cmd = Nothing
         tmpReader = Nothing
         ' Returning here keeps the success path from falling into the error handler.
-        Return True
+        Exit Function
 
 ErrHandler:
 
@@ -461,12 +461,12 @@ ErrHandler:
         Dim tmpReader As SqlDataReader
 
         ' The filter narrows as more of the hierarchy is filled in. With only a division, every
-        ' entry under that division is counted.
+        ' article entry under that division is counted.
         sSql = " select count(*) From AfContable_Almacen"
-        sSql = sSql & " Where id_empresa = @Id_Empresa"
+        sSql = sSql & " Where id_empresa = @Id_Empresa And Articulo <> ''"
         sSql = sSql & " And Division= @Division"
         If Len(Trim(txtDep.Text)) > 0 Then sSql = sSql & " And Depto = @Depto"
-        If Len(Trim(txtDep.Text)) > 0 Then sSql = sSql & " And Familia = @Familia"
+        If Len(Trim(txtFam.Text)) > 0 Then sSql = sSql & " And Familia = @Familia"
         If Len(Trim(txt_Articulo.Text)) > 0 Then sSql = sSql & " And Articulo = @Articulo"
 
         cmd = New SqlCommand(sSql, Glb_cnnServer)
@@ -481,7 +481,7 @@ ErrHandler:
 
         If tmpReader.HasRows Then
             tmpReader.Read()
-            ValidaAfContableNivelInferior = True
+            ValidaAfContableNivelInferior = tmpReader(0) > 0
         End If
 
         tmpReader.Close()

@@ -21,9 +21,9 @@ Partial Public Class frmAbcAfeContableAlmacen
         stSql = stSql & "ctactb_CostoRemision =@ctactb_CostoRemision,  "
         stSql = stSql & "ctactb_AlmRemision =@ctactb_AlmRemision,  "
         stSql = stSql & "ctactb_VOR =@ctactb_VOR,  "
-        ' PorArticulo is written as a literal taken from chkPorArticulo, not as a parameter. It is
+        ' PorArticulo is written as a literal taken from chkPorArtiE, not as a parameter. It is
         ' the only column set outside the parameter list.
-        If chkPorArticulo.Checked Then
+        If chkPorArtiE.Checked Then
             stSql = stSql & "PorArticulo =1,"
         Else
             stSql = stSql & "PorArticulo=0,"
@@ -105,7 +105,7 @@ hell:
         EliminaAfeContable = False
         Call MsgBox(Err.Description, vbOKOnly, "Error ( EliminaAfeContable )")
     End Function
-    Private Sub frmAbcAfeContableAlmacen_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmAbcAfeContableAlmacen_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Call VOficina.btnMostrar(CmdRefrescar)
         Call FormateaGrid()
         ' Divisions and departments load before families, because families are filtered by the
@@ -313,7 +313,7 @@ hell:
         SSTab.SelectedTab = TabConsulta
     End Sub
 
-    Private Sub frmAbcAfeContable_SizeChanged(sender As Object, e As System.EventArgs)
+    Private Sub frmAbcAfeContable_SizeChanged(sender As Object, e As System.EventArgs) Handles Me.SizeChanged
         ' Errors raised while resizing are ignored.
         On Error Resume Next
         ' SSTab is sized first because the grid height derives from it. For example, a 600 form
