@@ -50,4 +50,8 @@ Public Class MdiPrincipal
     Private Sub MnuFlujoConceptos_Click(sender As Object, e As EventArgs) Handles MnuFlujoConceptos.Click
         AbrirForma(eeff_RptFlujoConceptos)
     End Sub
+
+    Private Sub MnuAfeContableAlmacen_Click(sender As Object, e As EventArgs) Handles MnuAfeContableAlmacen.Click
+        AbrirForma(frmAbcAfeContableAlmacen)
+    End Sub
 End Class
