@@ -11,6 +11,7 @@ Public Module Ayuda
     Public ReadOnly Mensajes As New List(Of String)
     Private ReadOnly Pendientes As New List(Of Func(Of Form, Boolean))
     Private WithEvents Reloj As New Timer With {.Interval = 50}
+    Private Esperas As Integer
 
     ''' <summary>
     ''' MdiPrincipal (la instancia que usan las formas) abierto y con la empresa elegida; la lista
@@ -19,6 +20,7 @@ Public Module Ayuda
     Public Function Inicio(Optional Empresa As String = "EMP01") As MdiPrincipal
         Dim Mdi As MdiPrincipal = elraVia.My.MyProject.Forms.MdiPrincipal
         If Not Mdi.Visible Then Mdi.Show()
+        Reloj.Start()
         Conexiones.pubRellenarCboEmpresas(Mdi.CboEmpresas, False)
         Mdi.CboEmpresas.Text = Empresa
         Application.DoEvents()
@@ -63,10 +65,17 @@ Public Module Ayuda
     End Sub
 
     Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
-        If Pendientes.Count = 0 Then Reloj.Stop() : Exit Sub
         For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Pendientes.Count > 0 AndAlso Pendientes(0)(F) Then Pendientes.RemoveAt(0) : Exit For
+            If Pendientes.Count > 0 AndAlso Pendientes(0)(F) Then Pendientes.RemoveAt(0) : Esperas = 0 : Exit Sub
         Next
+        'Un MsgBox que ninguna prueba esperaba se cierra a los 5 segundos: la prueba falla en vez de quedarse esperando.
+        Dim Caja = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(F) F.GetType().Name = "MessageBoxForm")
+        Esperas = If(Caja Is Nothing, 0, Esperas + 1)
+        If Esperas > 100 Then
+            Mensajes.Add("SIN RESPUESTA: " & CStr(Caja.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Caja)))
+            Caja.DialogResult = DialogResult.Cancel
+            Esperas = 0
+        End If
     End Sub
 
     ''' <summary>
