@@ -130,4 +130,169 @@ Public Module Conexiones
             Caja.Dispose()
         End Try
     End Sub
+    ''' <summary>
+    ''' Cuántas empresas hay con esa clave (0 si no existe).
+    ''' </summary>
+    Public Function ExisteEmpresa(Empresa As String) As Integer
+        Using Cmd As New SqlCommand("Select Count(*) From Empresas Where Id_Empresa = @Empresa", Glb_cnnServer)
+            Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+            Return CInt(Cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Cuántas series de pólizas hay con esa clave en la empresa (0 si no existe).
+    ''' </summary>
+    Public Function ExisteSeriePolizas(Empresa As String, Serie As String) As Integer
+        Using Cmd As New SqlCommand("Select Count(*) From Series Where id_empresa = @Empresa And Serie = @Serie", Glb_cnnServer)
+            Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+            Cmd.Parameters.AddWithValue("@Serie", Trim(Serie))
+            Return CInt(Cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' El folio que tomará la siguiente póliza de la serie (el último usado más uno), sin
+    ''' apartarlo; 0 si la serie no existe.
+    ''' </summary>
+    Public Function TraerNumPoliza(Empresa As String, Serie As String) As Integer
+        Using Cmd As New SqlCommand("Select Folio From Series Where id_empresa = @Empresa And Serie = @Serie", Glb_cnnServer)
+            Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+            Cmd.Parameters.AddWithValue("@Serie", Trim(Serie))
+            Dim Folio As Object = Cmd.ExecuteScalar()
+            If Folio Is Nothing OrElse IsDBNull(Folio) Then Return 0
+            Return CInt(Folio) + 1
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Clave de la póliza: empresa, sucursal, fecha (yyyyMMdd), serie y folio a seis dígitos,
+    ''' separados por "-"; p.ej. "EMP01--20240131-D-000042".
+    ''' </summary>
+    Public Function FormaPoliza(Empresa As String, Sucursal As String, Fecha As String, Serie As String, Folio As String) As String
+        Return Trim(Empresa) & "-" & Trim(Sucursal) & "-" & Trim(Fecha) & "-" & Trim(Serie) & "-" & String.Format("{0:000000}", CInt(Val(Folio)))
+    End Function
+
+    ''' <summary>
+    ''' La póliza como se lee: serie, folio y fecha; p.ej. "D-000042 del 31/01/2024".
+    ''' </summary>
+    Public Function sPoliza(Poliza As String) As String
+        Dim Partes() As String = Split(Trim(Poliza), "-")
+        If UBound(Partes) < 4 Then Return Trim(Poliza)
+        Dim N As Integer = UBound(Partes)
+        Return Partes(N - 1) & "-" & Partes(N) & " del " & Mid(Partes(N - 2), 7, 2) & "/" & Mid(Partes(N - 2), 5, 2) & "/" & Left(Partes(N - 2), 4)
+    End Function
+
+    ''' <summary>
+    ''' Da de alta el encabezado de una póliza en captura (estatus AGREGAR) en una transacción:
+    ''' toma el folio de la serie y lo aparta (con la serie automática "*", el folio es AutoNumSuc
+    ''' sin sus cuatro primeros caracteres). vDatos: 0 empresa, 1 sucursal, 2 fecha yyyy/MM/dd,
+    ''' 3 serie, 4 concepto, 5 beneficiario, 6 importe del cheque, 7 cifra de control,
+    ''' 8 referencia, 9 AutoNumSuc, 10 MovOrigen, 11 TablaOrigen. Devuelve (0) la clave nueva y
+    ''' (1) "0", o (1) "1" si se deshizo.
+    ''' </summary>
+    Public Function CONTA_Insertar_Poliza_Captura(vDatos() As String) As String()
+        Dim Resultado() As String = {"", "1", "", "", ""}
+        Dim Transa As SqlTransaction = Glb_cnnServer.BeginTransaction()
+        Try
+            Dim Fecha As Date = CDate(vDatos(2))
+            Dim Folio As Long
+            If Trim(vDatos(3)) = "*" Then
+                Folio = Val(Mid(vDatos(9), 5))
+            Else
+                Folio = frmCtbPoliza.TraerFolio(vDatos(0), vDatos(3), Transa)
+                If Folio = 0 Then Throw New Exception("La serie '" & vDatos(3) & "' no tiene folio.")
+            End If
+            Dim Poliza As String = FormaPoliza(vDatos(0), vDatos(1), Format(Fecha, "yyyyMMdd"), vDatos(3), Folio)
+            Using Cmd As New SqlCommand("Insert Into PolizasCaptura (Id_Empresa, Id_Sucursal, Fecha, Serie, Numero, Poliza, Periodo, Concepto, " &
+                                        "Usuario, FechaCap, Estatus, NomCheque, ImpCheque, Cifra, FUM, Referencia, AutoNumSuc, MovOrigen, TablaOrigen) " &
+                                        "Values (@Empresa, @Sucursal, @Fecha, @Serie, @Numero, @Poliza, @Periodo, @Concepto, @Usuario, @FechaCap, " &
+                                        "'AGREGAR', @NomCheque, @ImpCheque, @Cifra, @FechaCap, @Referencia, @AutoNumSuc, @MovOrigen, @TablaOrigen)", Glb_cnnServer, Transa)
+                Cmd.Parameters.AddWithValue("@Empresa", Trim(vDatos(0)))
+                Cmd.Parameters.AddWithValue("@Sucursal", Trim(vDatos(1)))
+                Cmd.Parameters.AddWithValue("@Fecha", vDatos(2))
+                Cmd.Parameters.AddWithValue("@Serie", Trim(vDatos(3)))
+                Cmd.Parameters.AddWithValue("@Numero", Folio)
+                Cmd.Parameters.AddWithValue("@Poliza", Poliza)
+                Cmd.Parameters.AddWithValue("@Periodo", Format(Fecha, "yyyyMM"))
+                Cmd.Parameters.AddWithValue("@Concepto", vDatos(4))
+                Cmd.Parameters.AddWithValue("@Usuario", Trim(Glb_Usuario))
+                Cmd.Parameters.AddWithValue("@FechaCap", Format(Now, "yyyy/MM/dd HH:mm:ss"))
+                Cmd.Parameters.AddWithValue("@NomCheque", vDatos(5))
+                Cmd.Parameters.AddWithValue("@ImpCheque", CStr(CDbl(vDatos(6))))
+                Cmd.Parameters.AddWithValue("@Cifra", CStr(CDbl(vDatos(7))))
+                Cmd.Parameters.AddWithValue("@Referencia", vDatos(8))
+                Cmd.Parameters.AddWithValue("@AutoNumSuc", Trim(vDatos(9)))
+                Cmd.Parameters.AddWithValue("@MovOrigen", Trim(vDatos(10)))
+                Cmd.Parameters.AddWithValue("@TablaOrigen", Trim(vDatos(11)))
+                Cmd.ExecuteNonQuery()
+            End Using
+            Transa.Commit()
+            Resultado(0) = Poliza : Resultado(1) = "0"
+        Catch ex As Exception
+            Transa.Rollback()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al Grabar la Póliza")
+        End Try
+        Return Resultado
+    End Function
+
+    ''' <summary>
+    ''' Modifica el encabezado de la póliza en captura vDatos(0) con los datos de frmCtbPoliza,
+    ''' en una transacción. Si la fecha, la serie o el folio cambian la clave (frmCtbPoliza.TxtPoliza),
+    ''' la póliza y sus renglones pasan a la clave nueva (frmCtbPoliza.Modifica_Poliza); si no, se
+    ''' actualiza en su lugar. vDatos: 0 clave anterior, 1 fecha yyyy/MM/dd, 2 serie, 3 concepto,
+    ''' 4 beneficiario, 5 importe del cheque, 6 "0", 7 cifra de control, 8 referencia, 9 AutoNumSuc.
+    ''' Devuelve (0) la clave y (1) "0", o (1) "1" si se deshizo.
+    ''' </summary>
+    Public Function CONTA_Modificar_Poliza_Captura(vDatos() As String) As String()
+        Dim Resultado() As String = {"", "1", "", "", ""}
+        Dim Poliza As String = Trim(frmCtbPoliza.TxtPoliza.Text)
+        Dim Transa As SqlTransaction = Glb_cnnServer.BeginTransaction()
+        Try
+            If Poliza <> Trim(vDatos(0)) Then
+                If Not frmCtbPoliza.Modifica_Poliza(Trim(vDatos(0)), Poliza, Transa) Then Throw New Exception("No se cambió la clave de la póliza.")
+            Else
+                Using Cmd As New SqlCommand("Update PolizasCaptura Set Concepto = @Concepto, NomCheque = @NomCheque, ImpCheque = @ImpCheque, " &
+                                            "Cifra = @Cifra, Referencia = @Referencia, Usuario = @Usuario, FUM = @Fum Where Poliza = @Poliza", Glb_cnnServer, Transa)
+                    Cmd.Parameters.AddWithValue("@Concepto", vDatos(3))
+                    Cmd.Parameters.AddWithValue("@NomCheque", vDatos(4))
+                    Cmd.Parameters.AddWithValue("@ImpCheque", CStr(CDbl(vDatos(5))))
+                    Cmd.Parameters.AddWithValue("@Cifra", CStr(CDbl(vDatos(7))))
+                    Cmd.Parameters.AddWithValue("@Referencia", vDatos(8))
+                    Cmd.Parameters.AddWithValue("@Usuario", Trim(Glb_Usuario))
+                    Cmd.Parameters.AddWithValue("@Fum", Format(Now, "yyyy/MM/dd HH:mm:ss"))
+                    Cmd.Parameters.AddWithValue("@Poliza", Poliza)
+                    If Cmd.ExecuteNonQuery() <= 0 Then Throw New Exception("La póliza '" & Poliza & "' no existe en captura.")
+                End Using
+            End If
+            Transa.Commit()
+            Resultado(0) = Poliza : Resultado(1) = "0"
+        Catch ex As Exception
+            Transa.Rollback()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al Modificar la Póliza")
+        End Try
+        Return Resultado
+    End Function
+
+    ''' <summary>
+    ''' Borra una póliza en captura (renglones y encabezado) en una transacción; False si falla.
+    ''' </summary>
+    Public Function SP_EliminarPolizaCaptura(Empresa As String, Poliza As String) As Boolean
+        Dim Transa As SqlTransaction = Glb_cnnServer.BeginTransaction()
+        Try
+            For Each Tabla As String In {"PolizasCapturaDet", "PolizasCaptura"}
+                Using Cmd As New SqlCommand("Delete From " & Tabla & " Where Id_Empresa = @Empresa And Poliza = @Poliza", Glb_cnnServer, Transa)
+                    Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+                    Cmd.Parameters.AddWithValue("@Poliza", Trim(Poliza))
+                    Cmd.ExecuteNonQuery()
+                End Using
+            Next
+            Transa.Commit()
+            Return True
+        Catch ex As Exception
+            Transa.Rollback()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al Eliminar la Póliza")
+            Return False
+        End Try
+    End Function
 End Module

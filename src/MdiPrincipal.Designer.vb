@@ -25,6 +25,10 @@ Partial Class MdiPrincipal
         Me.MnuContabilidad = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuReportes = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuPolizaNueva = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuPolizaModificar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuPolizaEliminar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuRepPolPend = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -67,6 +71,28 @@ Partial Class MdiPrincipal
         '
         Me.MnuSAT.Name = "MnuSAT"
         Me.MnuSAT.Text = "S&AT"
+        '
+        'MnuPolizaNueva
+        '
+        Me.MnuContabilidad.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuPolizaNueva, Me.MnuPolizaModificar, Me.MnuPolizaEliminar})
+        Me.MnuPolizaNueva.Name = "MnuPolizaNueva"
+        Me.MnuPolizaNueva.Text = "&Nueva Póliza"
+        '
+        'MnuPolizaModificar
+        '
+        Me.MnuPolizaModificar.Name = "MnuPolizaModificar"
+        Me.MnuPolizaModificar.Text = "&Modificar Póliza en Captura"
+        '
+        'MnuPolizaEliminar
+        '
+        Me.MnuPolizaEliminar.Name = "MnuPolizaEliminar"
+        Me.MnuPolizaEliminar.Text = "&Eliminar Póliza en Captura"
+        '
+        'MnuRepPolPend
+        '
+        Me.MnuReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuRepPolPend})
+        Me.MnuRepPolPend.Name = "MnuRepPolPend"
+        Me.MnuRepPolPend.Text = "&Pólizas Pendientes"
         '
         'PanelEmpresa
         '
@@ -133,6 +159,10 @@ Partial Class MdiPrincipal
     Friend WithEvents MnuContabilidad As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuReportes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuPolizaNueva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuPolizaModificar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuPolizaEliminar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuRepPolPend As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PanelEmpresa As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox

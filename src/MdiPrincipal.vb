@@ -42,4 +42,25 @@ Public Class MdiPrincipal
     Private Sub MnuSalir_Click(sender As Object, e As EventArgs) Handles MnuSalir.Click
         Me.Close()
     End Sub
+    Private Sub MnuPolizaNueva_Click(sender As Object, e As EventArgs) Handles MnuPolizaNueva.Click
+        frmCtbPoliza.TxtAccion.Text = "ALTA"
+        AbrirForma(frmCtbPoliza)
+    End Sub
+
+    Private Sub MnuPolizaModificar_Click(sender As Object, e As EventArgs) Handles MnuPolizaModificar.Click
+        AbrirPolizaCaptura("MODIFICA")
+    End Sub
+
+    Private Sub MnuPolizaEliminar_Click(sender As Object, e As EventArgs) Handles MnuPolizaEliminar.Click
+        AbrirPolizaCaptura("BAJA")
+    End Sub
+
+    ' Pide la clave de la póliza en captura y abre frmCtbPoliza con ella y la acción.
+    Private Sub AbrirPolizaCaptura(Accion As String)
+        Dim Poliza As String = Trim(InputBox("Clave de la póliza en captura:", "Póliza en Captura"))
+        If Poliza = "" Then Exit Sub
+        frmCtbPoliza.TxtAccion.Text = Accion
+        frmCtbPoliza.TxtPoliza.Text = Poliza
+        AbrirForma(frmCtbPoliza)
+    End Sub
 End Class

@@ -1,4 +1,4 @@
-Partial Class frmCtbPoliza
+﻿Partial Class frmCtbPoliza
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents FramePolizas As System.Windows.Forms.GroupBox
@@ -71,4 +71,21 @@ Partial Class frmCtbPoliza
     Friend WithEvents txtCtaBanco As TextBox
     Friend WithEvents Label28 As Label
     Friend WithEvents Label29 As Label
+    Friend WithEvents rdoImportar As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoManual As System.Windows.Forms.RadioButton
+    Private WithEvents CmdBorrar As System.Windows.Forms.Button
+    Private WithEvents CmdImportar As System.Windows.Forms.Button
+    Friend WithEvents Label30 As Label
+    Friend WithEvents txtTablaOrigen As TextBox
+    Friend WithEvents txtMovOrigen As TextBox
+    Friend WithEvents COLRENGLON As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents ColCuenta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSucursal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColDebe As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHaber As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColConcepto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColReferencia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSublibro As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColNomSublibro As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class

@@ -135,7 +135,7 @@ Partial Public Class frmCtbPoliza
     ''' new value returned. For example, a stored 41 becomes 42 and 42 is returned. If the series
     ''' row is missing, the result is 0 and nothing is updated.
     ''' </summary>
-    Private Function TraerFolio(Empresa As String,
+    Friend Function TraerFolio(Empresa As String,
                                 Serie As String,
                                 Transa As SqlClient.SqlTransaction) As Long
         Const cNomThis As String = "Traer_Folio"
@@ -160,6 +160,7 @@ Partial Public Class frmCtbPoliza
         If rs.HasRows = False Then
 
             TraerFolio = 0
+            rs.Close()
         Else
             'leemos el folio
             rs.Read()
@@ -172,9 +173,9 @@ Partial Public Class frmCtbPoliza
             sSql = " Update Series Set Folio = " & lFolio + 1
             sSql = sSql & " Where id_empresa  = @Empresa"
             sSql = sSql & " And Serie         = @Serie         "
-            Dim CmdUpdt As New SqlClient.SqlCommand(sSql, Glb_cnnServer)
-            CmdUpdt.Parameters.AddWithValue("@Empresa", Trim(CmbEmpresa.Text))
-            CmdUpdt.Parameters.AddWithValue("@Serie", Trim(CmbSerie.Text))
+            Dim CmdUpdt As New SqlClient.SqlCommand(sSql, Glb_cnnServer, Transa)
+            CmdUpdt.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+            CmdUpdt.Parameters.AddWithValue("@Serie", Trim(Serie))
             RecAfe = CmdUpdt.ExecuteNonQuery
 
             ' If the update touches no row, control goes to the error handler, so the caller gets
@@ -196,6 +197,7 @@ Partial Public Class frmCtbPoliza
 
 error_folio:
         TraerFolio = 0
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
         Cmd = Nothing
 
@@ -257,7 +259,7 @@ error_folio:
 
                 Serie = Trim(CmbSerie.Text)
 
-                vDatos(0) = Glb_Id_Empresa.Trim
+                vDatos(0) = Trim(CmbEmpresa.Text)
                 vDatos(1) = ""
                 vDatos(2) = Format(DpFecha.Value, "yyyy/MM/dd")
                 vDatos(3) = Trim(Serie)
@@ -383,7 +385,7 @@ error_aceptar:
     ''' old rows are then deleted and inventory movements are repointed to the new key. The copies
     ''' read from the old rows, so both inserts must run before either delete.
     ''' </summary>
-    Private Function Modifica_Poliza(PolizaAnt As String,
+    Friend Function Modifica_Poliza(PolizaAnt As String,
                                      Poliza As String,
                                      Transa As SqlClient.SqlTransaction) As Boolean
 
@@ -511,7 +513,7 @@ error_aceptar:
 
             Cmd = New SqlClient.SqlCommand(vSql, Glb_cnnServer, Transa)
             Cmd.Parameters.AddWithValue("@Fecha", Format(DpFecha.Value, "yyyy/MM/dd"))
-            Cmd.Parameters.AddWithValue("@Serie", CmbSerie.Text)
+            Cmd.Parameters.AddWithValue("@Serie", Trim(CmbSerie.Text))
             Cmd.Parameters.AddWithValue("@Numero", Trim(TxtFolioPoliza.Text))
             Cmd.Parameters.AddWithValue("@Poliza", Poliza)
             Cmd.Parameters.AddWithValue("@Periodo", Format(DpFecha.Value, "yyyyMM"))
@@ -611,6 +613,195 @@ error_aceptar:
         ' ShowDialog is modal, so the detail grid is refreshed only after the detail form closes.
         frmCtbPolizaDet.ShowDialog()
         MuestraPolizaDet(CmbEmpresa.Text, TxtPoliza.Text)
+    End Sub
+
+    'Clave de la póliza, clave anterior (MODIFICA/BAJA), serie, cifra de control y estatus.
+    Dim Poliza As String = ""
+    Dim PolizaAnt As String = ""
+    Dim Serie As String = ""
+    Dim Cifra As String = ""
+    Dim Estatus As String = ""
+    'Renglones y totales del detalle (MuestraPanel).
+    Dim NumDebe As Integer, NumHaber As Integer, NumAsientos As Integer
+    Dim TotDebe As Decimal, TotHaber As Decimal
+    Dim Activar As Boolean = True
+    Dim RecAfe As Integer
+
+    ''' <summary>
+    ''' Prepara la forma según TxtAccion, que deja quien la abre: ALTA con la empresa de trabajo y
+    ''' la fecha de hoy; MODIFICA o BAJA con el encabezado y los renglones de la póliza en captura
+    ''' de TxtPoliza.
+    ''' </summary>
+    Private Sub frmCtbPoliza_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Conexiones.pubRellenarCboEmpresas(CmbEmpresa, False)
+        CmbEmpresa.Text = Trim(Glb_Id_Empresa)
+        Conexiones.pubRellenarCboSeries(CmbSerie, Trim(CmbEmpresa.Text), False, "")
+
+        If Trim(TxtAccion.Text) = "ALTA" Then
+            Text = "Nueva Póliza de Captura"
+            DpFecha.Value = Date.Today
+            TxtUsuario.Text = Glb_Usuario
+            Estatus = "AGREGAR"
+            CmbEmpresa.Enabled = True
+        Else
+            PolizaAnt = Trim(TxtPoliza.Text)
+            Dim Cmd As New SqlClient.SqlCommand("Select * From PolizasCaptura Where Poliza = @Poliza", Glb_cnnServer)
+            Cmd.Parameters.AddWithValue("@Poliza", PolizaAnt)
+            Dim Dt As New DataTable
+            Dt.Load(Cmd.ExecuteReader())
+            If Dt.Rows.Count > 0 Then
+                Dim Dr As DataRow = Dt.Rows(0)
+                CmbEmpresa.Text = Trim(Dr("Id_Empresa"))
+                DpFecha.Value = Dr("Fecha")
+                CmbSerie.Text = Trim(Dr("Serie"))
+                TxtFolioPoliza.Text = String.Format("{0:000000}", Dr("Numero"))
+                TxtConcepto.Text = Trim(Dr("Concepto"))
+                TxtNomCheque.Text = Trim(Dr("NomCheque"))
+                TxtImpCheque.Text = Dr("ImpCheque")
+                TxtCifControl.Text = Dr("Cifra")
+                txtReferencia.Text = Trim(Dr("Referencia"))
+                TxtAutonumSuc.Text = Trim(Dr("AutoNumSuc"))
+                TxtUsuario.Text = Trim(Dr("Usuario"))
+                DpFechaCaptura.Value = Dr("FechaCap")
+                TxtFum.Text = Format(Dr("FUM"), "dd/MM/yyyy HH:mm:ss")
+                Estatus = Trim(Dr("Estatus"))
+                Cifra = TxtCifControl.Text
+            End If
+            If Estatus = "" Then
+                MsgBox("La póliza '" & PolizaAnt & "' no existe en Pólizas en Captura.", MsgBoxStyle.Critical, "Póliza no Existe")
+                CmdAceptar.Enabled = False
+            End If
+            Text = If(Trim(TxtAccion.Text) = "BAJA", "Eliminar", "Modificar") & " Póliza de Captura '" & sPoliza(PolizaAnt) & "' (" & PolizaAnt & ")"
+            MuestraPolizaDet(CmbEmpresa.Text, PolizaAnt)
+        End If
+        TxtEstatus.Text = Estatus
+
+        Dim Editar As Boolean = Trim(TxtAccion.Text) <> "BAJA"
+        CmbSerie.Enabled = Editar : TxtFolioPoliza.Enabled = Editar : DpFecha.Enabled = Editar
+        TxtConcepto.Enabled = Editar : TxtNomCheque.Enabled = Editar : TxtImpCheque.Enabled = Editar
+        TxtCifControl.Enabled = Editar : txtReferencia.Enabled = Editar
+        ' Al modificar, el foco empieza en el concepto: salir de la serie trae un folio nuevo.
+        If Editar And Trim(TxtAccion.Text) <> "ALTA" Then ActiveControl = TxtConcepto
+    End Sub
+
+    ''' <summary>
+    ''' Limpia los datos del encabezado y del detalle.
+    ''' </summary>
+    Private Sub Reset()
+        TxtFolioPoliza.Text = "" : TxtConcepto.Text = "" : TxtNomCheque.Text = ""
+        TxtImpCheque.Text = "" : TxtCifControl.Text = "" : txtReferencia.Text = ""
+        TxtAutonumSuc.Text = "" : TxtPoliza.Text = "" : TxtEstatus.Text = ""
+        Poliza = "" : PolizaAnt = "" : Cifra = "" : Estatus = ""
+        Grid.Rows.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Deja la serie escrita como se guarda en Series (sin espacios, en mayúsculas).
+    ''' </summary>
+    Private Sub TraerSeriePoliza()
+        If CmbSerie.Text <> UCase(Trim(CmbSerie.Text)) Then CmbSerie.Text = UCase(Trim(CmbSerie.Text))
+    End Sub
+
+    ''' <summary>
+    ''' Llena el grid con los renglones de la póliza en captura y muestra los totales.
+    ''' </summary>
+    Private Sub MuestraPolizaDet(Empresa As String, Poliza As String)
+        NumDebe = 0 : NumHaber = 0 : TotDebe = 0 : TotHaber = 0 : NumAsientos = 0
+        Grid.Rows.Clear()
+        Dim Cmd As New SqlClient.SqlCommand("Select * From PolizasCapturaDet Where Id_Empresa = @Empresa And Poliza = @Poliza Order By Renglon", Glb_cnnServer)
+        Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+        Cmd.Parameters.AddWithValue("@Poliza", Trim(Poliza))
+        Dim Dr As SqlClient.SqlDataReader = Cmd.ExecuteReader()
+        While Dr.Read()
+            Grid.Rows.Add(Dr("Renglon"), Trim(Dr("id_cuentactb")), Trim(Dr("Id_Sucursal")), Trim(Dr("NomCuenta")),
+                          FormatNumber(Dr("Debe"), 2), FormatNumber(Dr("Haber"), 2), Trim(Dr("Concepto")), Trim(Dr("Referencia")),
+                          Trim(Dr("id_cuentactb2")), Trim(Dr("nomcuenta2")))
+            If Dr("Debe") <> 0 Then NumDebe = NumDebe + 1 : TotDebe = TotDebe + Dr("Debe")
+            If Dr("Haber") <> 0 Then NumHaber = NumHaber + 1 : TotHaber = TotHaber + Dr("Haber")
+            NumAsientos = NumAsientos + 1
+        End While
+        Dr.Close()
+        MuestraPanel()
+    End Sub
+
+    ''' <summary>
+    ''' Con captura manual los renglones se agregan, modifican, consultan y eliminan uno a uno.
+    ''' </summary>
+    Private Sub MetodoLlenado()
+        CmdNuevo.Enabled = rdoManual.Checked : CmdModificar.Enabled = rdoManual.Checked
+        CmdConsultar.Enabled = rdoManual.Checked : CmdEliminar.Enabled = rdoManual.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Abre frmCtbPolizaDet en el renglón elegido del grid con la acción dada.
+    ''' </summary>
+    Private Sub AbrirRenglon(Accion As String)
+        If Grid.CurrentRow Is Nothing Then
+            MsgBox("Seleccione un renglón de la póliza.", MsgBoxStyle.Information, "Sin Renglón")
+            Exit Sub
+        End If
+        frmCtbPolizaDet.Text = Accion & " Asiento de Poliza : " & Trim(TxtPoliza.Text)
+        frmCtbPolizaDet.TxtAccion.Text = Accion
+        frmCtbPolizaDet.TxtRenglon.Text = Grid.CurrentRow.Cells("COLRENGLON").Value
+        frmCtbPolizaDet.TxtPoliza.Text = Trim(TxtPoliza.Text)
+        frmCtbPolizaDet.TxtEmpresa.Text = Trim(CmbEmpresa.Text)
+        frmCtbPolizaDet.TxtSerie.Text = Trim(CmbSerie.Text)
+        frmCtbPolizaDet.TxtFolioPoliza.Text = Trim(TxtFolioPoliza.Text)
+        frmCtbPolizaDet.DpFecha.Value = CDate(DpFecha.Value)
+        frmCtbPolizaDet.ShowDialog()
+        MuestraPolizaDet(CmbEmpresa.Text, TxtPoliza.Text)
+    End Sub
+
+    Private Sub CmdModificar_Click(sender As Object, e As EventArgs) Handles CmdModificar.Click
+        AbrirRenglon("MODIFICA")
+    End Sub
+
+    Private Sub CmdConsultar_Click(sender As Object, e As EventArgs) Handles CmdConsultar.Click
+        AbrirRenglon("CONSULTA")
+    End Sub
+
+    Private Sub CmdEliminar_Click(sender As Object, e As EventArgs) Handles CmdEliminar.Click
+        AbrirRenglon("BAJA")
+    End Sub
+
+    ''' <summary>
+    ''' El botón "Ren" del renglón lo muestra en frmCtbPolizaDet.
+    ''' </summary>
+    Private Sub Grid_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellContentClick
+        If e.RowIndex < 0 OrElse Grid.Columns(e.ColumnIndex).Name <> "COLRENGLON" Then Exit Sub
+        Grid.CurrentCell = Grid.Rows(e.RowIndex).Cells(e.ColumnIndex)
+        AbrirRenglon("CONSULTA")
+    End Sub
+
+    ''' <summary>
+    ''' Al elegir la serie en la lista se trae su folio, como al salir del combo.
+    ''' </summary>
+    Private Sub CmbSerie_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbSerie.SelectedIndexChanged
+        If CmbSerie.Focused Then CmbSerie_LostFocus(sender, e)
+    End Sub
+
+    Private Sub CmdCancela_MouseEnter(sender As Object, e As EventArgs) Handles CmdCancela.MouseEnter
+        BtnCancelar = True
+    End Sub
+
+    Private Sub CmdCancela_MouseHover(sender As Object, e As EventArgs) Handles CmdCancela.MouseHover
+        BtnCancelar = True
+    End Sub
+
+    Private Sub CmdCancela_MouseLeave(sender As Object, e As EventArgs) Handles CmdCancela.MouseLeave
+        BtnCancelar = False
+    End Sub
+
+    Private Sub CmdSalir_MouseEnter(sender As Object, e As EventArgs) Handles CmdSalir.MouseEnter
+        BtnCancelar = True
+    End Sub
+
+    Private Sub CmdSalir_MouseHover(sender As Object, e As EventArgs) Handles CmdSalir.MouseHover
+        BtnCancelar = True
+    End Sub
+
+    Private Sub CmdSalir_MouseLeave(sender As Object, e As EventArgs) Handles CmdSalir.MouseLeave
+        BtnCancelar = False
     End Sub
 
 End Class
