@@ -63,4 +63,7 @@ Public Class MdiPrincipal
         frmCtbPoliza.TxtPoliza.Text = Poliza
         AbrirForma(frmCtbPoliza)
     End Sub
+    Private Sub MnuRepPolPend_Click(sender As Object, e As EventArgs) Handles MnuRepPolPend.Click
+        AbrirForma(frmRepPolPend)
+    End Sub
 End Class

@@ -95,4 +95,15 @@ Public Module VOficina
             End Using
         End Using
     End Function
+    ''' <summary>
+    ''' Consulta de una póliza en captura para imprimirla: un renglón por asiento con los datos del
+    ''' encabezado; "Concepto" es el del encabezado y "concepto" el del renglón. Quien la llama la
+    ''' ejecuta sin parámetros, así que la clave va escrita en el texto (con sus comillas dobladas).
+    ''' </summary>
+    Public Function EstableceSqlPolizaCaptura(Poliza As String) As String
+        Return "Select PC.id_empresa, PCD.id_Sucursal, PC.Fecha, PC.Poliza, PC.Serie, PC.Numero, PC.Usuario, PC.Concepto, " &
+               "PCD.Referencia, PCD.Renglon, PCD.id_cuentaCtb, PCD.NomCuenta As NomCuentactb, PCD.Concepto As concepto, PCD.Debe, PCD.Haber " &
+               "From PolizasCaptura PC Inner Join PolizasCapturaDet PCD On PCD.Poliza = PC.Poliza " &
+               "Where PC.Poliza = '" & Replace(Trim(Poliza), "'", "''") & "' Order By PCD.Renglon"
+    End Function
 End Module

@@ -426,7 +426,7 @@ Partial Class frmRepPolPend
         'Colhaber
         '
         Me.Colhaber.HeaderText = "Haber"
-        Me.Colhaber.Name = "Colhaber"
+        Me.Colhaber.Name = "ColHaber"
         Me.Colhaber.Width = 90
         '
         'ColDescuadre

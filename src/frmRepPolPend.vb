@@ -72,7 +72,7 @@ Public Class frmRepPolPend
 
         ' The start date defaults to 30 days before today. The end date keeps the picker's default
         ' of today, so a first refresh covers the last 30 days.
-        dpFechaIni.Value = Format(DateAdd(DateInterval.Day, -30, Date.Today), "dd/MM/yyyy")
+        dpFechaIni.Value = DateAdd(DateInterval.Day, -30, Date.Today)
 
         Conexiones.pubRellenarCboSeries(Me.CboSerie, Trim(MdiPrincipal.CboEmpresas.Text), True, Trim(Me.CboSerie.Text))
 
@@ -248,6 +248,7 @@ Public Class frmRepPolPend
 L0:
         '
         Barra.Value = Barra.Maximum
+        If dr_grid IsNot Nothing Then dr_grid.Close()
         dr_grid = Nothing
         Cmd_grid = Nothing
 
@@ -407,6 +408,7 @@ L0:
         Exit Function
 L0:
 
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         Cmd_Rs = Nothing
         '

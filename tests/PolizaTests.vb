@@ -160,4 +160,83 @@ Public Class PolizaTests
         Assert.Equal(0, CInt(Sql("Select Count(*) From PolizasCaptura Where Id_Empresa Like 'TPOL%'")))
         Assert.Equal(41, CInt(Sql("Select Folio From Series Where id_empresa = 'TPOL1'")))
     End Sub
+    ' Tres pólizas en captura de TPOL1: D-1 (sucursal 01, ADMIN, cuadrada, dos renglones),
+    ' E-5 (sucursal 02, usuario TPOLU, estatus DESCUADRE) y *-9 (serie automática).
+    Private Shared Function Pendientes() As frmRepPolPend
+        Datos()
+        Sql("Delete From Usuarios Where Id_Usuario = 'TPOLU'")
+        Sql("Insert Into Usuarios (Id_Usuario, Nombre) Values ('TPOLU', 'OTRO')")
+        Sql("Insert Into Sucursales (Id_Empresa, Id_Sucursal, Nombre, Tipo) Values ('TPOL1', '02', 'NORTE', 'CONTABILIDAD')")
+        Sql("Insert Into Series (id_empresa, Serie, Folio) Values ('TPOL1', 'E', 5)")
+        Dim Ayer = Format(Date.Today.AddDays(-1), "yyyy/MM/dd")
+        For Each P In {"01|ADMIN|D|1|AGREGAR|100|100", "02|TPOLU|E|5|DESCUADRE|50|0", "01|ADMIN|*|9|AGREGAR|10|10"}
+            Dim C = P.Split("|"c)
+            Sql("Insert Into PolizasCaptura (Id_Empresa, Id_Sucursal, Fecha, Serie, Numero, Poliza, Usuario, Estatus, Debe, Haber, Concepto) " &
+                "Values ('TPOL1', @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9)",
+                C(0), Ayer, C(2), CInt(C(3)), "TPOL1-" & C(2) & C(3), C(1), C(4), CDec(C(5)), CDec(C(6)), "POLIZA " & C(2))
+        Next
+        For R = 1 To 2
+            Sql("Insert Into PolizasCapturaDet (Id_Empresa, Fecha, Serie, Numero, Poliza, Renglon, id_cuentactb, NomCuenta, Concepto, Debe, Haber) " &
+                "Values ('TPOL1', @p0, 'D', 1, 'TPOL1-D1', @p1, @p2, @p3, @p4, @p5, @p6)",
+                Ayer, R, If(R = 1, "1101.01", "2101.01"), If(R = 1, "CAJA GENERAL", "PROVEEDORES"), "RENGLON " & R, If(R = 1, 100D, 0D), If(R = 1, 0D, 100D))
+        Next
+        Dim F = AbrirDesdeMenu(Of frmRepPolPend)(Inicio("TPOL1").MnuRepPolPend)
+        Inicio("TPOL1")
+        Return F
+    End Function
+
+    ' Refresca y devuelve las pólizas listadas (sin el renglón de totales).
+    Private Shared Function Listadas(F As frmRepPolPend) As String
+        Boton(F, "cmdRefrescar").PerformClick()
+        Assert.EndsWith("(" & (F.Grid.Rows.Count - 1) & ")", F.Text)
+        Return String.Join(",", F.Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ColPoliza").Value)).Where(Function(x) x <> ""))
+    End Function
+
+    <Fact>
+    Public Sub ListaLasPolizasPendientesConSusFiltros()
+        Dim F = Pendientes()
+        Assert.Equal(Date.Today.AddDays(-30), F.dpFechaIni.Value.Date)
+        Assert.Equal("TPOL1-D1", Listadas(F))
+        F.CboUsuarioConsulta.Text = "TODOS"
+        Assert.Equal("TPOL1-D1,TPOL1-E5", Listadas(F))
+        Assert.Equal(System.Drawing.Color.LightPink, F.Grid.Rows(1).Cells(6).Style.BackColor)
+        Dim Totales = F.Grid.Rows(2)
+        Assert.Equal({"150.00", "100.00", "50.00"}, {"ColDebe", "ColHaber", "ColDescuadre"}.Select(Function(c) CStr(Totales.Cells(c).Value)))
+        F.ChkAutomaticas.Checked = True
+        Assert.Equal("TPOL1-D1,TPOL1-E5,TPOL1-*9", Listadas(F))
+        F.CboSucursalConsulta.Text = "02"
+        Assert.Equal("TPOL1-E5", Listadas(F))
+        F.CboSucursalConsulta.SelectedValue = "0"
+        F.CboSerie.Text = "D"
+        Assert.Equal("TPOL1-D1", Listadas(F))
+        F.CboSerie.Text = "TODAS"
+        F.TxtNumeroInicial.Text = "2" : F.TxtNumeroFinal.Text = "8"
+        Assert.Equal("TPOL1-E5", Listadas(F))
+        F.dpFechaIni.Value = Date.Today
+        Assert.Equal("", Listadas(F))
+        Boton(F, "CmdSalir").PerformClick()
+        Assert.True(F.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub ImprimeUnaPolizaYExportaLaLista()
+        Dim F = Pendientes()
+        Listadas(F)
+        F.Grid.CurrentCell = F.Grid.Rows(0).Cells("ColImprimir")
+        GetType(DataGridView).GetMethod("OnCellContentDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.Grid, {New DataGridViewCellEventArgs(0, 0)})
+        Dim R = Application.OpenForms.OfType(Of FrmReporte).Last()
+        Assert.Equal("rptPolizaContable.rpt", R.Visor.ReportName)
+        Assert.Contains("EstatusPoliza: La Poliza se encuentra en estatus de CAPTURA", R.Visor.FormulaList.Items.Cast(Of String))
+        Dim T = R.Visor.ShownTable
+        Assert.Equal(2, T.Rows.Count)
+        Assert.Equal({"POLIZA D", "RENGLON 2", "PROVEEDORES", "100.00"}, {"ConceptoPoliza", "ConceptoDet", "Nombre", "Haber"}.Select(Function(c) CStr(T.Rows(1)(c))))
+        R.Close()
+
+        Responder(DialogResult.Yes, DialogResult.OK)
+        Boton(F, "BtnExporta_a_Excel").PerformClick()
+        Dim Archivo = Mensajes(1).Substring(Mensajes(1).IndexOf(": ") + 2)
+        Assert.True(IO.File.Exists(Archivo))
+        IO.File.Delete(Archivo)
+        Boton(F, "CmdSalir").PerformClick()
+    End Sub
 End Class
