@@ -28,6 +28,10 @@ Partial Class MdiPrincipal
         Me.MnuDevolucionesIva = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuFlujoConceptos = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuAfeContableAlmacen = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuPolizaNueva = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuPolizaModificar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuPolizaEliminar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuRepPolPend = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -58,7 +62,7 @@ Partial Class MdiPrincipal
         '
         'MnuContabilidad
         '
-        Me.MnuContabilidad.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuDevolucionesIva, Me.MnuAfeContableAlmacen})
+        Me.MnuContabilidad.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuDevolucionesIva, Me.MnuAfeContableAlmacen, Me.MnuPolizaNueva, Me.MnuPolizaModificar, Me.MnuPolizaEliminar})
         Me.MnuContabilidad.Name = "MnuContabilidad"
         Me.MnuContabilidad.Text = "&Contabilidad"
         '
@@ -69,7 +73,7 @@ Partial Class MdiPrincipal
         '
         'MnuReportes
         '
-        Me.MnuReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFlujoConceptos})
+        Me.MnuReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFlujoConceptos, Me.MnuRepPolPend})
         Me.MnuReportes.Name = "MnuReportes"
         Me.MnuReportes.Text = "&Reportes"
         '
@@ -86,6 +90,26 @@ Partial Class MdiPrincipal
         '
         Me.MnuFlujoConceptos.Name = "MnuFlujoConceptos"
         Me.MnuFlujoConceptos.Text = "Conceptos de &Flujo de Efectivo"
+        '
+        'MnuPolizaNueva
+        '
+        Me.MnuPolizaNueva.Name = "MnuPolizaNueva"
+        Me.MnuPolizaNueva.Text = "&Nueva Póliza"
+        '
+        'MnuPolizaModificar
+        '
+        Me.MnuPolizaModificar.Name = "MnuPolizaModificar"
+        Me.MnuPolizaModificar.Text = "&Modificar Póliza en Captura"
+        '
+        'MnuPolizaEliminar
+        '
+        Me.MnuPolizaEliminar.Name = "MnuPolizaEliminar"
+        Me.MnuPolizaEliminar.Text = "&Eliminar Póliza en Captura"
+        '
+        'MnuRepPolPend
+        '
+        Me.MnuRepPolPend.Name = "MnuRepPolPend"
+        Me.MnuRepPolPend.Text = "&Pólizas Pendientes"
         '
         'PanelEmpresa
         '
@@ -154,6 +178,10 @@ Partial Class MdiPrincipal
     Friend WithEvents MnuSAT As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuDevolucionesIva As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuFlujoConceptos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuPolizaNueva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuPolizaModificar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuPolizaEliminar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuRepPolPend As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PanelEmpresa As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox
