@@ -25,6 +25,8 @@ Partial Class MdiPrincipal
         Me.MnuContabilidad = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuReportes = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuCtbReorgAfect = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuCtbReorganizarNiveles = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -55,8 +57,19 @@ Partial Class MdiPrincipal
         '
         'MnuContabilidad
         '
+        Me.MnuContabilidad.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuCtbReorgAfect, Me.MnuCtbReorganizarNiveles})
         Me.MnuContabilidad.Name = "MnuContabilidad"
         Me.MnuContabilidad.Text = "&Contabilidad"
+        '
+        'MnuCtbReorgAfect
+        '
+        Me.MnuCtbReorgAfect.Name = "MnuCtbReorgAfect"
+        Me.MnuCtbReorgAfect.Text = "Reorganizar &Afectabilidad de Cuentas"
+        '
+        'MnuCtbReorganizarNiveles
+        '
+        Me.MnuCtbReorganizarNiveles.Name = "MnuCtbReorganizarNiveles"
+        Me.MnuCtbReorganizarNiveles.Text = "Reorganizar &Niveles de Cuentas"
         '
         'MnuReportes
         '
@@ -138,4 +151,6 @@ Partial Class MdiPrincipal
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox
     Friend WithEvents LblNombreEmpresa As System.Windows.Forms.Label
     Friend WithEvents LblUsuario As System.Windows.Forms.Label
+    Friend WithEvents MnuCtbReorgAfect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuCtbReorganizarNiveles As System.Windows.Forms.ToolStripMenuItem
 End Class

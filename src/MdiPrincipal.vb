@@ -42,4 +42,12 @@ Public Class MdiPrincipal
     Private Sub MnuSalir_Click(sender As Object, e As EventArgs) Handles MnuSalir.Click
         Me.Close()
     End Sub
+
+    Private Sub MnuCtbReorgAfect_Click(sender As Object, e As EventArgs) Handles MnuCtbReorgAfect.Click
+        AbrirForma(frmCtbReorgAfect)
+    End Sub
+
+    Private Sub MnuCtbReorganizarNiveles_Click(sender As Object, e As EventArgs) Handles MnuCtbReorganizarNiveles.Click
+        AbrirForma(frmCtbReorganizarNiveles)
+    End Sub
 End Class

@@ -95,4 +95,27 @@ Public Module VOficina
             End Using
         End Using
     End Function
+
+    ''' <summary>
+    ''' True si la cuenta es afectable: la empresa no tiene subcuentas de ella (cuentas cuyo código
+    ''' empieza con el de la cuenta y un punto). Usa su propia conexión, porque se llama con lectores abiertos.
+    ''' </summary>
+    Public Function pub_CtbAfectable(Empresa As String, Cuenta As Object) As Boolean
+        Using Cnn As New SqlConnection(My.Settings.CadenaConexion)
+            Cnn.Open()
+            Using Cmd As New SqlCommand("Select Count(*) From CuentasCtb Where Id_Empresa = @Empresa And Id_CuentaCtb Like @Cuenta", Cnn)
+                Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+                Cmd.Parameters.AddWithValue("@Cuenta", Trim(Cuenta & "") & ".%")
+                Return CInt(Cmd.ExecuteScalar()) = 0
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Nivel de la cuenta según su código: el número de segmentos separados por el separador
+    ''' ("1101" = 1, "1101.01" = 2, "1101.01.001" = 3).
+    ''' </summary>
+    Public Function CuentaNiveles(Cuenta As Object, Separador As String) As Integer
+        Return Split(Trim(Cuenta & ""), Separador).Length
+    End Function
 End Module

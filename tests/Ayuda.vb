@@ -31,7 +31,7 @@ Public Module Ayuda
     Public Function AbrirDesdeMenu(Of T As Form)(Opcion As ToolStripMenuItem) As T
         Opcion.PerformClick()
         Application.DoEvents()
-        Return Inicio().MdiChildren.OfType(Of T)().Last()
+        Return elraVia.My.MyProject.Forms.MdiPrincipal.MdiChildren.OfType(Of T)().Last()
     End Function
 
     ''' <summary>
