@@ -130,4 +130,30 @@ Public Module Conexiones
             Caja.Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Guarda el código agrupador del SAT de la cuenta de la empresa dentro de la transacción;
+    ''' si falla o no encuentra la cuenta, pone ActualizaCodigoSATTodos en False (sin error).
+    ''' </summary>
+    Public Sub ActualizaCodigoSATCuentaCTtb(XIdEmpresa As String, XCuenta As String, XNumeroSAT As String, XNivel As String, Transa As SqlTransaction)
+        Try
+            Using Cmd As New SqlCommand("Update CuentasCtb Set CodigoSAT = @CodigoSAT Where Id_Empresa = @Empresa And Id_CuentaCtb = @Cuenta", Glb_cnnServer, Transa)
+                Cmd.Parameters.AddWithValue("@CodigoSAT", Trim(XNumeroSAT))
+                Cmd.Parameters.AddWithValue("@Empresa", Trim(XIdEmpresa))
+                Cmd.Parameters.AddWithValue("@Cuenta", Trim(XCuenta))
+                If Cmd.ExecuteNonQuery() <= 0 Then ActualizaCodigoSATTodos = False
+            End Using
+        Catch ex As Exception
+            ActualizaCodigoSATTodos = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Borra el catálogo de códigos agrupadores del SAT, dentro de la transacción de la importación.
+    ''' </summary>
+    Public Sub EliminaCatalogoSatAnterior(Transa As SqlTransaction)
+        Using Cmd As New SqlCommand("Delete From CuentasCtbSAT", Glb_cnnServer, Transa)
+            Cmd.ExecuteNonQuery()
+        End Using
+    End Sub
 End Module

@@ -27,6 +27,8 @@ Partial Class MdiPrincipal
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuCtbReorgAfect = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuCtbReorganizarNiveles = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuCuentasCtbCodigoSAT = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuImpCuentasCtbSAT = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -78,8 +80,19 @@ Partial Class MdiPrincipal
         '
         'MnuSAT
         '
+        Me.MnuSAT.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuCuentasCtbCodigoSAT, Me.MnuImpCuentasCtbSAT})
         Me.MnuSAT.Name = "MnuSAT"
         Me.MnuSAT.Text = "S&AT"
+        '
+        'MnuCuentasCtbCodigoSAT
+        '
+        Me.MnuCuentasCtbCodigoSAT.Name = "MnuCuentasCtbCodigoSAT"
+        Me.MnuCuentasCtbCodigoSAT.Text = "&Codigos Agrupadores de las Cuentas Contables"
+        '
+        'MnuImpCuentasCtbSAT
+        '
+        Me.MnuImpCuentasCtbSAT.Name = "MnuImpCuentasCtbSAT"
+        Me.MnuImpCuentasCtbSAT.Text = "&Importar Catalogo de Codigos Agrupadores"
         '
         'PanelEmpresa
         '
@@ -153,4 +166,6 @@ Partial Class MdiPrincipal
     Friend WithEvents LblUsuario As System.Windows.Forms.Label
     Friend WithEvents MnuCtbReorgAfect As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuCtbReorganizarNiveles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuCuentasCtbCodigoSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuImpCuentasCtbSAT As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -50,4 +50,12 @@ Public Class MdiPrincipal
     Private Sub MnuCtbReorganizarNiveles_Click(sender As Object, e As EventArgs) Handles MnuCtbReorganizarNiveles.Click
         AbrirForma(frmCtbReorganizarNiveles)
     End Sub
+
+    Private Sub MnuCuentasCtbCodigoSAT_Click(sender As Object, e As EventArgs) Handles MnuCuentasCtbCodigoSAT.Click
+        AbrirForma(frmCuentasCtbCodigoSAT)
+    End Sub
+
+    Private Sub MnuImpCuentasCtbSAT_Click(sender As Object, e As EventArgs) Handles MnuImpCuentasCtbSAT.Click
+        AbrirForma(frmImpCuentasCtbSAT)
+    End Sub
 End Class

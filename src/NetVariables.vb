@@ -20,4 +20,12 @@ Public Module NetVariables
     Public NombreReporteCrystal As String = ""
     'Cuenta elegida en FrmSelCuentaContable ("" si se canceló).
     Public NumCuentaContable As String = ""
+    'Renglón del grid en proceso (códigos del SAT, importación del catálogo del SAT).
+    Public Fila As Integer
+    'Código agrupador elegido en FrmSelCuentaContableSAT ("" si se canceló).
+    Public NumCuentaContableSAT As String = ""
+    'True mientras todas las cuentas se actualizaron bien al guardar los códigos del SAT.
+    Public ActualizaCodigoSATTodos As Boolean
+    'True mientras todas las cuentas del catálogo del SAT se insertaron bien.
+    Public InsertaCatalogoSATTodos As Boolean
 End Module

@@ -118,4 +118,30 @@ Public Module VOficina
     Public Function CuentaNiveles(Cuenta As Object, Separador As String) As Integer
         Return Split(Trim(Cuenta & ""), Separador).Length
     End Function
+
+    ''' <summary>
+    ''' Cuántas cuentas tiene el catálogo de códigos agrupadores del SAT (CuentasCtbSAT).
+    ''' </summary>
+    Public Function NumeroCuentasCatalogoSAT() As Integer
+        Using Cmd As New SqlCommand("Select Count(*) From CuentasCtbSAT", Glb_cnnServer)
+            Return CInt(Cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Cuántas veces está el código agrupador en el catálogo del SAT (0 si no existe).
+    ''' </summary>
+    Public Function ExisteCuentaCtbSAT(Codigo As String) As Integer
+        Using Cmd As New SqlCommand("Select Count(*) From CuentasCtbSAT Where Cuenta = @Cuenta", Glb_cnnServer)
+            Cmd.Parameters.AddWithValue("@Cuenta", Trim(Codigo))
+            Return CInt(Cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Valor numérico del texto, como Val; 0 si está en blanco.
+    ''' </summary>
+    Public Function Valor(Texto As Object) As Double
+        Return Val(Trim(Texto & ""))
+    End Function
 End Module

@@ -194,12 +194,6 @@ Public Class frmCuentasCtbCodigoSAT
        "", _
        "", _
        "", _
-       "", _
-       "", _
-       "", _
-       "", _
-       "", _
-       "", _
        "" _
        )
 
@@ -313,7 +307,7 @@ L0:
         CmdActivarEdicion.Enabled = True
         Grid.EditMode = DataGridViewEditMode.EditProgrammatically
         Grid.Columns("ColDescripcion").DefaultCellStyle.BackColor = Color.White
-        Grid.Columns("ColCodigoSat").DefaultCellStyle.BackColor = Color.White
+        Grid.Columns("ColCodigoSAT").DefaultCellStyle.BackColor = Color.White
         CmdGuardar.Enabled = False
         CmdCancelar.Enabled = False
 

@@ -61,6 +61,7 @@ Public Class frmImpCuentasCtbSAT
         '-----------------------------------------------------------------------------------------
         NombreHoja = Trim(CmbNombreHoja.Text)
         Control = 0
+        CmbNombreHoja.Items.Clear()
         '-----------------------------------------------------------------------------------------
         For Each Worksheet In L.Sheets
             '-------------------------------
@@ -161,6 +162,7 @@ Public Class frmImpCuentasCtbSAT
         End If
         '--------------------------------------------------------------------
         Contador = 2
+        Correcto = False
         ' Reading starts at row 2 and stops at the first row whose column A is blank. This first
         ' read only seeds the loop; the loop reads the same row again.
         VarCondicion = UCase(L.Worksheets(NombreHoja).Cells(Contador, 1).Value)
@@ -235,7 +237,7 @@ Public Class frmImpCuentasCtbSAT
         '----------------------------------------------------
         If VOficina.NumeroCuentasCatalogoSAT() >= 1 Then
             If MsgBox("El Catalogo del SAT ya tiene Cuentas , deseas Remplazarlo ?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Remplazar Catalogo de Cuentas del SAT") = MsgBoxResult.Yes Then
-                EliminaCatalogoSatAnterior()
+                ' El catalogo anterior se borra dentro de la transaccion de la importacion.
             Else
                 Exit Sub
             End If
@@ -250,6 +252,8 @@ Public Class frmImpCuentasCtbSAT
             ' All rows go through one transaction. The first row that fails ends the loop and
             ' rolls back every insert; commit happens only when all rows went in.
             Transa = Glb_cnnServer.BeginTransaction
+            EliminaCatalogoSatAnterior(Transa)
+            NetVariables.Fila = 0
             '----------------------------------------------------------------------
             While NetVariables.Fila < Grid.Rows.Count
                 '--------------------------------------------------------
