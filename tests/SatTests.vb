@@ -4,6 +4,12 @@
 ''' las empresas: la importación lleva el catálogo que había y la prueba lo deja como estaba.
 ''' </summary>
 Public Class SatTests
+    Implements IDisposable
+
+    'Las cuentas del SAT de estas pruebas no se quedan en el catálogo que comparten todas.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Sql("Delete From CuentasCtbSAT Where Nombre Like 'TSAT %'")
+    End Sub
 
     'Catálogo de TSAT1: 5101 (mayor, guardada afectable), 5101.01, 5101.01.001 (nivel 2 guardado,
     'no afectable, sin código del SAT), 6101 (mayor sin subcuentas, no afectable, código 999 que no
