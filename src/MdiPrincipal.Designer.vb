@@ -32,6 +32,10 @@ Partial Class MdiPrincipal
         Me.MnuPolizaModificar = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuPolizaEliminar = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuRepPolPend = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuCtbReorgAfect = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuCtbReorganizarNiveles = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuCuentasCtbCodigoSAT = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuImpCuentasCtbSAT = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -62,7 +66,7 @@ Partial Class MdiPrincipal
         '
         'MnuContabilidad
         '
-        Me.MnuContabilidad.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuDevolucionesIva, Me.MnuAfeContableAlmacen, Me.MnuPolizaNueva, Me.MnuPolizaModificar, Me.MnuPolizaEliminar})
+        Me.MnuContabilidad.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuDevolucionesIva, Me.MnuAfeContableAlmacen, Me.MnuPolizaNueva, Me.MnuPolizaModificar, Me.MnuPolizaEliminar, Me.MnuCtbReorgAfect, Me.MnuCtbReorganizarNiveles})
         Me.MnuContabilidad.Name = "MnuContabilidad"
         Me.MnuContabilidad.Text = "&Contabilidad"
         '
@@ -70,6 +74,16 @@ Partial Class MdiPrincipal
         '
         Me.MnuAfeContableAlmacen.Name = "MnuAfeContableAlmacen"
         Me.MnuAfeContableAlmacen.Text = "Afectacion Contable &Almacen"
+        '
+        'MnuCtbReorgAfect
+        '
+        Me.MnuCtbReorgAfect.Name = "MnuCtbReorgAfect"
+        Me.MnuCtbReorgAfect.Text = "Reorganizar &Afectabilidad de Cuentas"
+        '
+        'MnuCtbReorganizarNiveles
+        '
+        Me.MnuCtbReorganizarNiveles.Name = "MnuCtbReorganizarNiveles"
+        Me.MnuCtbReorganizarNiveles.Text = "Reorganizar &Niveles de Cuentas"
         '
         'MnuReportes
         '
@@ -79,6 +93,7 @@ Partial Class MdiPrincipal
         '
         'MnuSAT
         '
+        Me.MnuSAT.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuCuentasCtbCodigoSAT, Me.MnuImpCuentasCtbSAT})
         Me.MnuSAT.Name = "MnuSAT"
         Me.MnuSAT.Text = "S&AT"
         '
@@ -110,6 +125,16 @@ Partial Class MdiPrincipal
         '
         Me.MnuRepPolPend.Name = "MnuRepPolPend"
         Me.MnuRepPolPend.Text = "&Pólizas Pendientes"
+        '
+        'MnuCuentasCtbCodigoSAT
+        '
+        Me.MnuCuentasCtbCodigoSAT.Name = "MnuCuentasCtbCodigoSAT"
+        Me.MnuCuentasCtbCodigoSAT.Text = "&Codigos Agrupadores de las Cuentas Contables"
+        '
+        'MnuImpCuentasCtbSAT
+        '
+        Me.MnuImpCuentasCtbSAT.Name = "MnuImpCuentasCtbSAT"
+        Me.MnuImpCuentasCtbSAT.Text = "&Importar Catalogo de Codigos Agrupadores"
         '
         'PanelEmpresa
         '
@@ -188,4 +213,8 @@ Partial Class MdiPrincipal
     Friend WithEvents LblNombreEmpresa As System.Windows.Forms.Label
     Friend WithEvents LblUsuario As System.Windows.Forms.Label
     Friend WithEvents MnuAfeContableAlmacen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuCtbReorgAfect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuCtbReorganizarNiveles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuCuentasCtbCodigoSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuImpCuentasCtbSAT As System.Windows.Forms.ToolStripMenuItem
 End Class

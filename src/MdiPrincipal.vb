@@ -34,6 +34,8 @@ Public Class MdiPrincipal
     End Sub
 
     Private Sub AbrirForma(Forma As Form)
+        'Salir cierra su forma con el puntero encima, sin MouseLeave: la forma que se abre empieza sin Cancelar.
+        BtnCancelar = False
         Forma.MdiParent = Me
         Forma.Show()
         Forma.BringToFront()
@@ -77,5 +79,21 @@ Public Class MdiPrincipal
     End Sub
     Private Sub MnuRepPolPend_Click(sender As Object, e As EventArgs) Handles MnuRepPolPend.Click
         AbrirForma(frmRepPolPend)
+    End Sub
+
+    Private Sub MnuCtbReorgAfect_Click(sender As Object, e As EventArgs) Handles MnuCtbReorgAfect.Click
+        AbrirForma(frmCtbReorgAfect)
+    End Sub
+
+    Private Sub MnuCtbReorganizarNiveles_Click(sender As Object, e As EventArgs) Handles MnuCtbReorganizarNiveles.Click
+        AbrirForma(frmCtbReorganizarNiveles)
+    End Sub
+
+    Private Sub MnuCuentasCtbCodigoSAT_Click(sender As Object, e As EventArgs) Handles MnuCuentasCtbCodigoSAT.Click
+        AbrirForma(frmCuentasCtbCodigoSAT)
+    End Sub
+
+    Private Sub MnuImpCuentasCtbSAT_Click(sender As Object, e As EventArgs) Handles MnuImpCuentasCtbSAT.Click
+        AbrirForma(frmImpCuentasCtbSAT)
     End Sub
 End Class

@@ -149,13 +149,6 @@ Public Module VOficina
     End Function
 
     ''' <summary>
-    ''' Valor numérico de un dato (Val de su texto); 0 si es Nothing o nulo.
-    ''' </summary>
-    Public Function Valor(Dato As Object) As Double
-        If Dato Is Nothing OrElse IsDBNull(Dato) Then Return 0
-        Return Val(Dato.ToString())
-    End Function
-    ''' <summary>
     ''' Cuántas afectaciones contables de almacén hay con esa empresa, división, departamento,
     ''' familia y artículo.
     ''' </summary>
@@ -194,6 +187,7 @@ Public Module VOficina
         End Using
         Return True
     End Function
+
     ''' <summary>
     ''' Consulta de una póliza en captura para imprimirla: un renglón por asiento con los datos del
     ''' encabezado; "Concepto" es el del encabezado y "concepto" el del renglón. Quien la llama la
@@ -204,5 +198,54 @@ Public Module VOficina
                "PCD.Referencia, PCD.Renglon, PCD.id_cuentaCtb, PCD.NomCuenta As NomCuentactb, PCD.Concepto As concepto, PCD.Debe, PCD.Haber " &
                "From PolizasCaptura PC Inner Join PolizasCapturaDet PCD On PCD.Poliza = PC.Poliza " &
                "Where PC.Poliza = '" & Replace(Trim(Poliza), "'", "''") & "' Order By PCD.Renglon"
+    End Function
+
+    ''' <summary>
+    ''' True si la cuenta es afectable: la empresa no tiene subcuentas de ella (cuentas cuyo código
+    ''' empieza con el de la cuenta y un punto). Usa su propia conexión, porque se llama con lectores abiertos.
+    ''' </summary>
+    Public Function pub_CtbAfectable(Empresa As String, Cuenta As Object) As Boolean
+        Using Cnn As New SqlConnection(My.Settings.CadenaConexion)
+            Cnn.Open()
+            Using Cmd As New SqlCommand("Select Count(*) From CuentasCtb Where Id_Empresa = @Empresa And Id_CuentaCtb Like @Cuenta", Cnn)
+                Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+                Cmd.Parameters.AddWithValue("@Cuenta", Trim(Cuenta & "") & ".%")
+                Return CInt(Cmd.ExecuteScalar()) = 0
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Nivel de la cuenta según su código: el número de segmentos separados por el separador
+    ''' ("1101" = 1, "1101.01" = 2, "1101.01.001" = 3).
+    ''' </summary>
+    Public Function CuentaNiveles(Cuenta As Object, Separador As String) As Integer
+        Return Split(Trim(Cuenta & ""), Separador).Length
+    End Function
+
+    ''' <summary>
+    ''' Cuántas cuentas tiene el catálogo de códigos agrupadores del SAT (CuentasCtbSAT).
+    ''' </summary>
+    Public Function NumeroCuentasCatalogoSAT() As Integer
+        Using Cmd As New SqlCommand("Select Count(*) From CuentasCtbSAT", Glb_cnnServer)
+            Return CInt(Cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Cuántas veces está el código agrupador en el catálogo del SAT (0 si no existe).
+    ''' </summary>
+    Public Function ExisteCuentaCtbSAT(Codigo As String) As Integer
+        Using Cmd As New SqlCommand("Select Count(*) From CuentasCtbSAT Where Cuenta = @Cuenta", Glb_cnnServer)
+            Cmd.Parameters.AddWithValue("@Cuenta", Trim(Codigo))
+            Return CInt(Cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Valor numérico del dato, como Val; 0 si está en blanco, es Nothing o nulo.
+    ''' </summary>
+    Public Function Valor(Texto As Object) As Double
+        Return Val(Trim(Texto & ""))
     End Function
 End Module
