@@ -169,11 +169,13 @@ Public Class PolizaTests
         Sql("Insert Into Sucursales (Id_Empresa, Id_Sucursal, Nombre, Tipo) Values ('TPOL1', '02', 'NORTE', 'CONTABILIDAD')")
         Sql("Insert Into Series (id_empresa, Serie, Folio) Values ('TPOL1', 'E', 5)")
         Dim Ayer = Format(Date.Today.AddDays(-1), "yyyy/MM/dd")
+        Dim Orden = 0
         For Each P In {"01|ADMIN|D|1|AGREGAR|100|100", "02|TPOLU|E|5|DESCUADRE|50|0", "01|ADMIN|*|9|AGREGAR|10|10"}
             Dim C = P.Split("|"c)
-            Sql("Insert Into PolizasCaptura (Id_Empresa, Id_Sucursal, Fecha, Serie, Numero, Poliza, Usuario, Estatus, Debe, Haber, Concepto) " &
-                "Values ('TPOL1', @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9)",
-                C(0), Ayer, C(2), CInt(C(3)), "TPOL1-" & C(2) & C(3), C(1), C(4), CDec(C(5)), CDec(C(6)), "POLIZA " & C(2))
+            Orden += 1
+            Sql("Insert Into PolizasCaptura (Id_Empresa, Id_Sucursal, Fecha, Serie, Numero, Poliza, Usuario, Estatus, Debe, Haber, Concepto, FechaCap) " &
+                "Values ('TPOL1', @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10)",
+                C(0), Ayer, C(2), CInt(C(3)), "TPOL1-" & C(2) & C(3), C(1), C(4), CDec(C(5)), CDec(C(6)), "POLIZA " & C(2), Date.Today.AddMinutes(Orden))
         Next
         For R = 1 To 2
             Sql("Insert Into PolizasCapturaDet (Id_Empresa, Fecha, Serie, Numero, Poliza, Renglon, id_cuentactb, NomCuenta, Concepto, Debe, Haber) " &
