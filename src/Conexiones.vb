@@ -130,4 +130,58 @@ Public Module Conexiones
             Caja.Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Reconstruye CtbSaldos de la empresa y el ejercicio desde PolizasDet: una fila por sucursal y
+    ''' cuenta de todo nivel (la cuenta padre suma sus subcuentas, las que empiezan con su clave),
+    ''' importes deudor menos acreedor. Saldo_ant = movimientos anteriores al ejercicio; Debe_/Haber_
+    ''' de cada mes sin la póliza de cierre (Cierre = 1), que va en Debe_Cie/Haber_Cie; Saldo_ de cada
+    ''' mes = saldo del mes anterior + Debe - Haber. Se rehace el ejercicio completo (los saldos son
+    ''' acumulados; las formas piden los meses 1 a 12). Si falla, avisa y devuelve False.
+    ''' </summary>
+    Public Function SP_Reproceso_ra_SALDOSCTB(Empresa As String, Ejercicio As Integer, MesInicial As Integer, MesFinal As Integer) As Boolean
+        Dim Campos As String = "id_empresa, id_sucursal, id_cuentactb, ejercicio, saldo_ant"
+        Dim Sumas As String = "C.id_empresa, P.id_sucursal, C.id_cuentactb, Cast(@Ejercicio As int), Sum(Case When P.Fecha < @Inicio Then P.Debe - P.Haber Else 0 End)"
+        Dim Saldos As String = ""
+        Dim Acumulado As String = "saldo_ant"
+        For M As Integer = 1 To 12
+            Dim Mes As String = LCase(pubMesCorto(M))
+            Campos &= ", debe_" & Mes & ", haber_" & Mes
+            Sumas &= ", Sum(Case When P.Fecha >= @Inicio And month(P.Fecha) = " & M & " And P.Cierre = 0 Then P.Debe Else 0 End)" &
+                     ", Sum(Case When P.Fecha >= @Inicio And month(P.Fecha) = " & M & " And P.Cierre = 0 Then P.Haber Else 0 End)"
+            Acumulado &= " + debe_" & Mes & " - haber_" & Mes
+            Saldos &= IIf(M = 1, "", ", ") & "saldo_" & Mes & " = " & Acumulado
+        Next
+        Campos &= ", debe_cie, haber_cie"
+        Sumas &= ", Sum(Case When P.Fecha >= @Inicio And P.Cierre <> 0 Then P.Debe Else 0 End)" &
+                 ", Sum(Case When P.Fecha >= @Inicio And P.Cierre <> 0 Then P.Haber Else 0 End)"
+        Dim Sqls() As String = {
+            "Delete From CtbSaldos Where id_empresa = @Empresa And ejercicio = @Ejercicio",
+            "Insert Into CtbSaldos (" & Campos & ") Select " & Sumas &
+            " From CuentasCtb C Inner Join PolizasDet P On P.id_empresa = C.id_empresa And P.id_cuentactb Like Concat(C.id_cuentactb, '%')" &
+            " Where C.id_empresa = @Empresa And P.Fecha < @Fin Group By C.id_empresa, P.id_sucursal, C.id_cuentactb",
+            "Update CtbSaldos Set " & Saldos & " Where id_empresa = @Empresa And ejercicio = @Ejercicio"}
+        Try
+            Using Cnn As New SqlConnection(My.Settings.CadenaConexion)
+                Cnn.Open()
+                Using Tran As SqlTransaction = Cnn.BeginTransaction()
+                    For Each Texto As String In Sqls
+                        Using Cmd As New SqlCommand(Texto, Cnn, Tran)
+                            Cmd.CommandTimeout = 0
+                            Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+                            Cmd.Parameters.AddWithValue("@Ejercicio", Ejercicio)
+                            Cmd.Parameters.AddWithValue("@Inicio", New Date(Ejercicio, 1, 1))
+                            Cmd.Parameters.AddWithValue("@Fin", New Date(Ejercicio + 1, 1, 1))
+                            Cmd.ExecuteNonQuery()
+                        End Using
+                    Next
+                    Tran.Commit()
+                End Using
+            End Using
+            Return True
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al regenerar los saldos contables")
+            Return False
+        End Try
+    End Function
 End Module

@@ -25,6 +25,7 @@ Partial Class MdiPrincipal
         Me.MnuContabilidad = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuReportes = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuBalanzaCom = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -67,6 +68,12 @@ Partial Class MdiPrincipal
         '
         Me.MnuSAT.Name = "MnuSAT"
         Me.MnuSAT.Text = "S&AT"
+        '
+        'MnuBalanzaCom
+        '
+        Me.MnuReportes.DropDownItems.Add(Me.MnuBalanzaCom)
+        Me.MnuBalanzaCom.Name = "MnuBalanzaCom"
+        Me.MnuBalanzaCom.Text = "&Balanza de Comprobación Mensual"
         '
         'PanelEmpresa
         '
@@ -133,6 +140,7 @@ Partial Class MdiPrincipal
     Friend WithEvents MnuContabilidad As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuReportes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuBalanzaCom As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PanelEmpresa As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox

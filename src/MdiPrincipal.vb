@@ -42,4 +42,8 @@ Public Class MdiPrincipal
     Private Sub MnuSalir_Click(sender As Object, e As EventArgs) Handles MnuSalir.Click
         Me.Close()
     End Sub
+
+    Private Sub MnuBalanzaCom_Click(sender As Object, e As EventArgs) Handles MnuBalanzaCom.Click
+        AbrirForma(frmBalanzaCom)
+    End Sub
 End Class

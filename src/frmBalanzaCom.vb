@@ -252,8 +252,9 @@ Public Class frmBalanzaCom
         Comando.Parameters.AddWithValue("@Sucursal", Trim(CboSucursal.Text))
         Comando.Parameters.AddWithValue("@CuentaInicial", Trim(TxtCuentaInicial.Text))
         ' The final account is padded with nines and cut to 20 characters so the <= bound takes in
-        ' every subaccount under it. For example, "1105" becomes "1105" followed by sixteen 9s.
-        Comando.Parameters.AddWithValue("@CuentaFinal", Trim(Mid(Trim(TxtCuentaFinal.Text) & "99999999999999999999", 1, 20)))
+        ' every subaccount under it. For example, "1105" becomes "1105" followed by sixteen 9s. A
+        ' LIKE pattern (with "%") goes as typed.
+        Comando.Parameters.AddWithValue("@CuentaFinal", IIf(InStr(TxtCuentaFinal.Text, "%") > 0, Trim(TxtCuentaFinal.Text), Trim(Mid(Trim(TxtCuentaFinal.Text) & "99999999999999999999", 1, 20))))
     End Sub
 
     ''' <summary>
@@ -324,7 +325,7 @@ Public Class frmBalanzaCom
             Do While myReader.Read
 
                 'Suma Totales Cuentas de Primer Nivel
-                If Len(Trim(myReader.Item("id_cuentactb"))) = 4 Then
+                If Len(Trim(myReader.Item("id_cuentactb"))) = 4 And Len(Trim(myReader.Item("id_sucursal"))) = 0 Then
                     TotSaldo_Ant = TotSaldo_Ant + myReader.Item("saldo_ant1")
                     TotMovto_Neto = TotMovto_Neto + myReader.Item("movto_neto")
                 End If
@@ -726,9 +727,9 @@ Public Class frmBalanzaCom
             Exit Sub
         End If
 
-        ' Shape checked: three or four letters (Ñ and & allowed), six digits in date form, then up
-        ' to three letters or digits.
-        If Not Regex.IsMatch(txtRfc.Text, "[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9]?[A-Z0-9]?[0-9A-Z]?") Then
+        ' Shape checked on the whole text: three or four letters (Ñ and & allowed), six digits in
+        ' date form, then up to three letters or digits.
+        If Not Regex.IsMatch(txtRfc.Text, "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9]?[A-Z0-9]?[0-9A-Z]?$") Then
             MessageBox.Show("El Rfc ingresado para la empresa : " & "  no es Valido" & Chr(13) & "Verifica que la empresa tenga bien asignado el Rfc y sea correcto", "Error al validar RFC de la empresa", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -819,8 +820,8 @@ Public Class frmBalanzaCom
 
     ''' <summary>
     ''' Feeds the XML with the rows of EstableceSql, so every grid filter applies here too: level,
-    ''' range, branch, zero balances and closing entries. With branch detail checked, an account is
-    ''' added once consolidated and once per branch. Each account gets its final balance on its
+    ''' range, branch, zero balances and closing entries. Branch-detail rows are skipped, so each
+    ''' account is added once. Each account gets its final balance on its
     ''' nature side, rounded to 2 decimals. Any exception returns False without a message.
     ''' </summary>
     Private Function CargarCuentasV13(ByRef Balanza As CDx) As Boolean
@@ -845,6 +846,8 @@ Public Class frmBalanzaCom
             If myReader.HasRows Then
 
                 Do While myReader.Read
+
+                    If Len(Trim(myReader.Item("id_sucursal"))) > 0 Then Continue Do
 
                     'Suma Totales Cuentas de Primer Nivel
                     If Len(Trim(myReader.Item("id_cuentactb"))) = 4 Then
@@ -990,7 +993,7 @@ Public Class frmBalanzaCom
             Do While myReader.Read
 
                 'Suma Totales Cuentas de Primer Nivel
-                If Len(Trim(myReader.Item("id_cuentactb"))) = 4 Then
+                If Len(Trim(myReader.Item("id_cuentactb"))) = 4 And Len(Trim(myReader.Item("id_sucursal"))) = 0 Then
                     TotSaldo_Ant = TotSaldo_Ant + myReader.Item("saldo_ant1")
                     TotMovto_Neto = TotMovto_Neto + myReader.Item("movto_neto")
                 End If
@@ -1023,7 +1026,7 @@ Public Class frmBalanzaCom
 
 
                 'Suma Totales Cuentas de Primer Nivel
-                If Len(Trim(myReader.Item("id_cuentactb"))) = 4 Then
+                If Len(Trim(myReader.Item("id_cuentactb"))) = 4 And Len(Trim(myReader.Item("id_sucursal"))) = 0 Then
                     TotDebe_Mes = TotDebe_Mes + myReader.Item("debe_mes")
                     TotHaber_Mes = TotHaber_Mes + myReader.Item("haber_mes")
                     Tot_SaldoDeudor = Tot_SaldoDeudor + SaldoDeudor
