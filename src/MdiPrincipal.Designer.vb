@@ -26,6 +26,7 @@ Partial Class MdiPrincipal
         Me.MnuReportes = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuBalanzaCom = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuBalanzaComFechas = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -74,6 +75,12 @@ Partial Class MdiPrincipal
         Me.MnuReportes.DropDownItems.Add(Me.MnuBalanzaCom)
         Me.MnuBalanzaCom.Name = "MnuBalanzaCom"
         Me.MnuBalanzaCom.Text = "&Balanza de Comprobación Mensual"
+        '
+        'MnuBalanzaComFechas
+        '
+        Me.MnuReportes.DropDownItems.Add(Me.MnuBalanzaComFechas)
+        Me.MnuBalanzaComFechas.Name = "MnuBalanzaComFechas"
+        Me.MnuBalanzaComFechas.Text = "Balanza de Comprobación por &Rango de Fechas"
         '
         'PanelEmpresa
         '
@@ -141,6 +148,7 @@ Partial Class MdiPrincipal
     Friend WithEvents MnuReportes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuSAT As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuBalanzaCom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuBalanzaComFechas As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PanelEmpresa As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox

@@ -46,4 +46,8 @@ Public Class MdiPrincipal
     Private Sub MnuBalanzaCom_Click(sender As Object, e As EventArgs) Handles MnuBalanzaCom.Click
         AbrirForma(frmBalanzaCom)
     End Sub
+
+    Private Sub MnuBalanzaComFechas_Click(sender As Object, e As EventArgs) Handles MnuBalanzaComFechas.Click
+        AbrirForma(frmBalanzaComFechas)
+    End Sub
 End Class

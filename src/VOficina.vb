@@ -95,4 +95,39 @@ Public Module VOficina
             End Using
         End Using
     End Function
+
+    ''' <summary>
+    ''' Fecha como texto para una literal de SQL: modo 1 el inicio del día (00:00:00), modo 2 su
+    ''' final (23:59:59). Formato ISO (yyyy-MM-ddTHH:mm:ss), que SQL Server lee igual con cualquier idioma.
+    ''' </summary>
+    Public Function Pub_FechayHora_Str(Fecha As Date, Modo As Integer) As String
+        Return Format(Fecha, "yyyy-MM-dd") & IIf(Modo = 2, "T23:59:59", "T00:00:00")
+    End Function
+
+    ''' <summary>
+    ''' Suma del Debe o del Haber (Tipo "DEBE"/"HABER") de PolizasDet entre las fechas (ambas incluidas)
+    ''' de las subcuentas afectables de la cuenta (las que empiezan con su clave) hasta la cuenta final
+    ''' del rango; sucursal "" = todas. Usa su propia conexión, porque se llama con lectores abiertos.
+    ''' </summary>
+    Public Function DebeOHaberAcumulado(Empresa As String, Sucursal As String, Cuenta As String, CuentaFinal As String,
+                                        FechaInicial As String, FechaFinal As String, Nivel As Object, Tipo As String) As Decimal
+        Dim Sql As String = "Select CoalEsce(Sum(P." & IIf(UCase(Tipo) = "HABER", "Haber", "Debe") & "), 0) From PolizasDet P Inner Join CuentasCtb C " &
+                            "On C.id_empresa = P.id_empresa And C.id_cuentactb = P.id_cuentactb " &
+                            "Where P.id_empresa = @Empresa And C.Afectable = 'SI' And P.id_cuentactb Like @Cuenta " &
+                            "And P.Fecha >= @FechaInicial And P.Fecha < @FechaFinal"
+        If Trim(Sucursal) <> "" Then Sql &= " And P.id_sucursal = @Sucursal"
+        If Trim(CuentaFinal) <> "" Then Sql &= IIf(InStr(CuentaFinal, "%") > 0, " And P.id_cuentactb Like @CuentaFinal", " And P.id_cuentactb <= @CuentaFinal")
+        Using Cnn As New SqlConnection(My.Settings.CadenaConexion)
+            Cnn.Open()
+            Using Cmd As New SqlCommand(Sql, Cnn)
+                Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+                Cmd.Parameters.AddWithValue("@Cuenta", Trim(Cuenta) & "%")
+                Cmd.Parameters.AddWithValue("@FechaInicial", CDate(FechaInicial).Date)
+                Cmd.Parameters.AddWithValue("@FechaFinal", CDate(FechaFinal).Date.AddDays(1))
+                Cmd.Parameters.AddWithValue("@Sucursal", Trim(Sucursal))
+                Cmd.Parameters.AddWithValue("@CuentaFinal", Trim(CuentaFinal))
+                Return CDec(Cmd.ExecuteScalar())
+            End Using
+        End Using
+    End Function
 End Module

@@ -40,6 +40,8 @@ Public Class frmBalanzaComFechas
     Dim MesAux As String
     Dim AñoAux As String
     Dim CtaFinalF As String
+    'Sucursal con que se piden los importes de una cuenta no afectable.
+    Dim SucursalFila As String
 
     ''' <summary>
     ''' ThreadStart for the loading box; a new Thread is built from it for each phase.
@@ -100,9 +102,10 @@ Public Class frmBalanzaComFechas
 
         ' The typed upper account is padded with twenty 9s and cut to 20 characters so the "<="
         ' bound also takes in every subaccount under it. For example "1105" becomes
-        ' "11059999999999999999", which sorts after "110501".
+        ' "11059999999999999999", which sorts after "110501". A LIKE pattern (with "%") goes as typed.
         CtaFinalF = Trim(TxtCuentaFinal.Text) & "99999999999999999999"
         CtaFinalF = Mid(CtaFinalF, 1, 20)
+        If InStr(TxtCuentaFinal.Text, "%") > 0 Then CtaFinalF = Trim(TxtCuentaFinal.Text)
 
         FechaAuxIni = AñoAux & "/" & DateAndTime.Month(dpFechaIni.Value) & "/" & "01"
         FechaAuxFin = Pub_FechayHora_Str(DateAdd(DateInterval.Day, -1, dpFechaIni.Value), 2)
@@ -136,9 +139,9 @@ Public Class frmBalanzaComFechas
         Sql = Sql & " CASE  WHEN C.Afectable = 'SI' And SubString(C.Naturaleza,1,1) = 'D' THEN  "
         ' The opening balance is the stored balance of the month before the start date (the Saldo_
         ' column named by MesCortoAnt) plus the entries of the start month dated before the start
-        ' day. Debit-nature accounts add Debe minus Haber, the rest Haber minus Debe. For example
-        ' a prior balance of 1,000 with 200 debit and 50 credit on the earlier days gives 1,150
-        ' for a debit account.
+        ' day, Debe minus Haber like the stored balance (the sign is turned in code by nature). For
+        ' example a prior balance of 1,000 with 200 debit and 50 credit on the earlier days gives
+        ' 1,150. Non-postable accounts take the entries of their subaccounts.
         Sql = Sql & " Saldo_" & MesCortoAnt & " +  (Select CoalEsce(Sum(Pdd.Debe),0) - CoalEsce(Sum(Pdd.Haber),0) "
         Sql = Sql & " From PolizasDet pdd "
         Sql = Sql & " Where pdd.Fecha < '" & Pub_FechayHora_Str(dpFechaIni.Value, 1) & "' "
@@ -147,12 +150,12 @@ Public Class frmBalanzaComFechas
         Sql = Sql & " And month(pdd.Fecha) = " & Format(dpFechaIni.Value, "MM") & " "
         Sql = Sql & " And year(pdd.Fecha) = " & Format(dpFechaIni.Value, "yyyy") & " And pdd.id_sucursal=S.id_sucursal "
         Sql = Sql & " And pdd.id_CuentaCtb = C.id_cuentactb And C.id_empresa = pdd.id_empresa)  "
-        Sql = Sql & " Else  Saldo_" & MesCortoAnt & " +  (Select CoalEsce(Sum(Pdd.Haber),0) - CoalEsce(Sum(Pdd.Debe),0) "
+        Sql = Sql & " Else  Saldo_" & MesCortoAnt & " +  (Select CoalEsce(Sum(Pdd.Debe),0) - CoalEsce(Sum(Pdd.Haber),0) "
         Sql = Sql & " From PolizasDet pdd"
         Sql = Sql & " Where pdd.Fecha < '" & Pub_FechayHora_Str(dpFechaIni.Value, 1) & "' "
         Sql = Sql & " And month(pdd.Fecha) = " & Format(dpFechaIni.Value, "MM") & ""
         Sql = Sql & "  And year(pdd.Fecha) = " & Format(dpFechaIni.Value, "yyyy") & " And pdd.id_sucursal = S.id_sucursal "
-        Sql = Sql & " And pdd.id_CuentaCtb = C.id_cuentactb And C.id_empresa = pdd.id_empresa)  End As Saldo_Ant1  "
+        Sql = Sql & " And pdd.id_CuentaCtb Like Concat(C.id_cuentactb, '%') And C.id_empresa = pdd.id_empresa)  End As Saldo_Ant1  "
 
         Sql = Sql & " From CuentasCtb C, CtbSaldos S "
         Sql = Sql & " Where S.id_cuentactb = C.id_cuentactb And S.id_empresa = '" & Trim(Glb_Id_Empresa) & "' "
@@ -216,12 +219,12 @@ Public Class frmBalanzaComFechas
             Sql = Sql & " And month(pdd.Fecha) = " & Format(dpFechaIni.Value, "MM") & " "
             Sql = Sql & " And year(pdd.Fecha) = " & Format(dpFechaIni.Value, "yyyy") & " And pdd.id_sucursal = S.id_sucursal "
             Sql = Sql & " And pdd.id_CuentaCtb = C.id_cuentactb And C.id_empresa = pdd.id_empresa)  "
-            Sql = Sql & " Else  Saldo_" & MesCortoAnt & " +  (Select CoalEsce(Sum(Pdd.Haber),0) - CoalEsce(Sum(Pdd.Debe),0) "
+            Sql = Sql & " Else  Saldo_" & MesCortoAnt & " +  (Select CoalEsce(Sum(Pdd.Debe),0) - CoalEsce(Sum(Pdd.Haber),0) "
             Sql = Sql & " From PolizasDet pdd"
             Sql = Sql & " Where pdd.Fecha < '" & Pub_FechayHora_Str(dpFechaIni.Value, 1) & "'"
             Sql = Sql & "  And month(pdd.Fecha) = " & Format(dpFechaIni.Value, "MM") & " "
             Sql = Sql & " And year(pdd.Fecha) = " & Format(dpFechaIni.Value, "yyyy") & " And pdd.id_sucursal=S.id_sucursal "
-            Sql = Sql & " And Pdd.id_CuentaCtb = C.id_cuentactb And C.id_empresa = pdd.id_empresa)  End As Saldo_Ant1  "
+            Sql = Sql & " And Pdd.id_CuentaCtb Like Concat(C.id_cuentactb, '%') And C.id_empresa = pdd.id_empresa)  End As Saldo_Ant1  "
 
 
             Sql = Sql & " From CuentasCtb C, CtbSaldos S "
@@ -231,12 +234,9 @@ Public Class frmBalanzaComFechas
             Sql = Sql & " And C.Nivel <= '" & Trim(CboNivelConsulta.Text) & "'      "
 
             If OptSumarizada.Checked Then
-                ' In summarized mode the per-branch rows are limited to major accounts only when
-                ' level "1" is chosen, while the consolidated part above limits them at every
-                ' level.
-                If Trim(CboNivelConsulta.Text) = "1" Then
-                    Sql = Sql & " And  C.id_cuentactb = C.id_mayor      "
-                End If
+                ' In summarized mode the per-branch rows are limited to major accounts, like the
+                ' consolidated part above.
+                Sql = Sql & " And  C.id_cuentactb = C.id_mayor      "
             End If
 
             If Trim(UCase(CboSucursal.Text)) <> "" And Trim(UCase(CboSucursal.Text)) <> "TODOS" And Trim(UCase(CboSucursal.Text)) <> "TODAS" Then
@@ -359,6 +359,7 @@ Public Class frmBalanzaComFechas
 
         If dpFechaFin.Value < dpFechaIni.Value Then
             MsgBox("La fecha inicial es mayor a la fecha final, verifica periodo a consultar", MsgBoxStyle.Critical, "Periodo de Consulta Incorrecto")
+            Reader.Close()
             Me.Cursor = Cursors.Default
             hiloLoading.Abort()
             Exit Sub
@@ -378,9 +379,11 @@ Public Class frmBalanzaComFechas
                 Else
                     ' Non-postable accounts take their period amounts from DebeOHaberAcumulado,
                     ' given the padded upper bound and the account level, since the query returns
-                    ' 0 for them.
-                    DebePeriodo = VOficina.DebeOHaberAcumulado(Reader.Item("id_empresa"), Reader.Item("id_sucursal"), Reader.Item("id_CuentaCtb"), Trim(CtaFinalF), Format(dpFechaIni.Value, "yyyy/MM/dd"), Format(dpFechaFin.Value, "yyyy/MM/dd"), Reader.Item("Nivel"), "DEBE")
-                    HaberPeriodo = VOficina.DebeOHaberAcumulado(Reader.Item("id_empresa"), Reader.Item("id_sucursal"), Reader.Item("id_CuentaCtb"), Trim(CtaFinalF), Format(dpFechaIni.Value, "yyyy/MM/dd"), Format(dpFechaFin.Value, "yyyy/MM/dd"), Reader.Item("Nivel"), "HABER")
+                    ' 0 for them. A consolidated row takes the chosen branch, if any.
+                    SucursalFila = Reader.Item("id_sucursal") & ""
+                    If SucursalFila = "" And Not (Trim(CboSucursal.Text) = "" Or Trim(CboSucursal.Text) = "TODAS" Or Trim(CboSucursal.Text) = "TODOS") Then SucursalFila = Trim(CboSucursal.Text)
+                    DebePeriodo = VOficina.DebeOHaberAcumulado(Reader.Item("id_empresa"), SucursalFila, Reader.Item("id_CuentaCtb"), Trim(CtaFinalF), Format(dpFechaIni.Value, "yyyy/MM/dd"), Format(dpFechaFin.Value, "yyyy/MM/dd"), Reader.Item("Nivel"), "DEBE")
+                    HaberPeriodo = VOficina.DebeOHaberAcumulado(Reader.Item("id_empresa"), SucursalFila, Reader.Item("id_CuentaCtb"), Trim(CtaFinalF), Format(dpFechaIni.Value, "yyyy/MM/dd"), Format(dpFechaFin.Value, "yyyy/MM/dd"), Reader.Item("Nivel"), "HABER")
                 End If
 
 
@@ -394,7 +397,7 @@ Public Class frmBalanzaComFechas
                     SaldoAcreedor = 0
                     Movtoneto = Movtoneto
                 Else
-                    SaldoAnt = (Reader.Item("saldo_ant1") + Movtoneto) * -1
+                    SaldoAnt = Reader.Item("saldo_ant1") * -1
                     SaldoDeudor = 0
                     SaldoAcreedor = (Reader.Item("saldo_ant1") + Movtoneto) * -1
                     Movtoneto = Movtoneto * -1
@@ -432,6 +435,8 @@ Public Class frmBalanzaComFechas
 
                 End If
 
+                Dim Agregada As Boolean = Chk_SaldoCero.Checked Or DebePeriodo <> 0 Or HaberPeriodo <> 0 Or SaldoAnt <> 0
+
                 If Chk_SaldoCero.Checked = True Then
 
                     Grid.Rows.Add(Trim(espacios), Reader.Item("id_cuentactb"), Reader.Item("id_sucursal"), Trim(Reader.Item("Nombre")), FormatNumber(SaldoAnt, 2), FormatNumber(DebePeriodo, 2), FormatNumber(HaberPeriodo, 2), FormatNumber(Movtoneto, 2), FormatNumber(SaldoDeudor, 2), FormatNumber(SaldoAcreedor, 2), Trim(Reader.Item("Afectable")))
@@ -445,17 +450,18 @@ Public Class frmBalanzaComFechas
 
 
                 ' CuentadesSum holds the previous row's account; a match means this is a branch
-                ' row following its consolidated row, so it is shaded gray.
-                If Trim(CuentadesSum) = Reader.Item("Id_Cuentactb").ToString.Trim Then
+                ' row following its consolidated row, so it is shaded gray. Only a row just added
+                ' is styled.
+                If Agregada And Trim(CuentadesSum) = Reader.Item("Id_Cuentactb").ToString.Trim Then
                     Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightGray
                 End If
 
                 ' Negative closing balances are flagged in pink.
-                If SaldoDeudor < 0 Then
+                If Agregada And SaldoDeudor < 0 Then
                     Grid.Rows(Grid.Rows.Count - 1).Cells("ColSaldoDeudor").Style.BackColor = Color.LightPink
                 End If
 
-                If SaldoAcreedor < 0 Then
+                If Agregada And SaldoAcreedor < 0 Then
                     Grid.Rows(Grid.Rows.Count - 1).Cells("ColSaldoAcreedor").Style.BackColor = Color.LightPink
                 End If
 
@@ -489,10 +495,11 @@ Public Class frmBalanzaComFechas
         Grid.Rows.Add("", "", "", "TOTAL :", FormatNumber(TotSaldo_Ant, 2), FormatNumber(TotDebe_Mes, 2), FormatNumber(TotHaber_Mes, 2), FormatNumber(TotMovto_Neto, 2), FormatNumber(Tot_SaldoDeudor, 2), FormatNumber(Tot_SaldoAcreedor, 2))
 
 
+        ' The count is of the rows shown, without the total row.
         If OptSumarizada.Checked Then
-            Me.Text = " Balanza de Comprobación Sumarizada Por Rango de Fechas (" & x & ")"
+            Me.Text = " Balanza de Comprobación Sumarizada Por Rango de Fechas (" & Grid.Rows.Count - 1 & ")"
         Else
-            Me.Text = " Balanza de Comprobación Detallada Por Rango de Fechas (" & x & ")"
+            Me.Text = " Balanza de Comprobación Detallada Por Rango de Fechas (" & Grid.Rows.Count - 1 & ")"
         End If
 
         Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightCyan
@@ -906,6 +913,7 @@ Public Class frmBalanzaComFechas
 
         If dpFechaIni.Value > dpFechaFin.Value Then
             MsgBox("La Fecha Inicial es Mayor a la Fecha Final, Verifica Periodo a Consultar", MsgBoxStyle.Critical, "Periodo de Consulta Incorrecto")
+            Reader.Close()
             Me.Cursor = Cursors.Default
             Exit Function
         End If
@@ -928,8 +936,10 @@ Public Class frmBalanzaComFechas
                     DebePeriodo = Reader.Item("Debe")
                     HaberPeriodo = Reader.Item("Haber")
                 Else
-                    DebePeriodo = VOficina.DebeOHaberAcumulado(Reader.Item("id_empresa"), Reader.Item("id_sucursal"), Reader.Item("id_CuentaCtb"), Trim(CtaFinalF), Format(dpFechaIni.Value, "yyyy/MM/dd"), Format(dpFechaFin.Value, "yyyy/MM/dd"), Reader.Item("Nivel"), "DEBE")
-                    HaberPeriodo = VOficina.DebeOHaberAcumulado(Reader.Item("id_empresa"), Reader.Item("id_sucursal"), Reader.Item("id_CuentaCtb"), Trim(CtaFinalF), Format(dpFechaIni.Value, "yyyy/MM/dd"), Format(dpFechaFin.Value, "yyyy/MM/dd"), Reader.Item("Nivel"), "HABER")
+                    SucursalFila = Reader.Item("id_sucursal") & ""
+                    If SucursalFila = "" And Not (Trim(CboSucursal.Text) = "" Or Trim(CboSucursal.Text) = "TODAS" Or Trim(CboSucursal.Text) = "TODOS") Then SucursalFila = Trim(CboSucursal.Text)
+                    DebePeriodo = VOficina.DebeOHaberAcumulado(Reader.Item("id_empresa"), SucursalFila, Reader.Item("id_CuentaCtb"), Trim(CtaFinalF), Format(dpFechaIni.Value, "yyyy/MM/dd"), Format(dpFechaFin.Value, "yyyy/MM/dd"), Reader.Item("Nivel"), "DEBE")
+                    HaberPeriodo = VOficina.DebeOHaberAcumulado(Reader.Item("id_empresa"), SucursalFila, Reader.Item("id_CuentaCtb"), Trim(CtaFinalF), Format(dpFechaIni.Value, "yyyy/MM/dd"), Format(dpFechaFin.Value, "yyyy/MM/dd"), Reader.Item("Nivel"), "HABER")
                 End If
 
                 Movtoneto = DebePeriodo - HaberPeriodo
@@ -940,15 +950,15 @@ Public Class frmBalanzaComFechas
                     SaldoAcreedor = 0
                     Movtoneto = Movtoneto
                 Else
-                    SaldoAnt = (Reader.Item("saldo_ant1") + Movtoneto) * -1
+                    SaldoAnt = Reader.Item("saldo_ant1") * -1
                     SaldoDeudor = 0
                     SaldoAcreedor = (Reader.Item("saldo_ant1") + Movtoneto) * -1
                     Movtoneto = Movtoneto * -1
                 End If
 
-                If Len(Trim(Reader.Item("id_cuentactb"))) = 4 Then
+                If Len(Trim(Reader.Item("id_cuentactb"))) = 4 And Reader.Item("id_sucursal").ToString.Trim.Length <= 0 Then
                     TotSaldo_Ant = TotSaldo_Ant + Reader.Item("saldo_ant1")
-                    TotMovto_Neto = TotMovto_Neto + Movtoneto
+                    TotMovto_Neto = TotMovto_Neto + DebePeriodo - HaberPeriodo
                     TotDebe_Mes = TotDebe_Mes + DebePeriodo
                     TotHaber_Mes = TotHaber_Mes + HaberPeriodo
                     Tot_SaldoDeudor = Tot_SaldoDeudor + SaldoDeudor
@@ -960,8 +970,8 @@ Public Class frmBalanzaComFechas
                     rowTemp("id_cuentaCtb") = Trim(Reader.Item("id_cuentaCtb"))
                     rowTemp("Nombre") = Trim(Reader.Item("Nombre"))
                     rowTemp("SaldoAnterior") = FormatNumber(SaldoAnt, 2)
-                    rowTemp("DebeDelMes") = FormatNumber(Reader.Item("Debe"), 2)
-                    rowTemp("HaberDelMes") = FormatNumber(Reader.Item("Haber"), 2)
+                    rowTemp("DebeDelMes") = FormatNumber(DebePeriodo, 2)
+                    rowTemp("HaberDelMes") = FormatNumber(HaberPeriodo, 2)
                     rowTemp("MovimientoNeto") = FormatNumber(Movtoneto, 2)
                     rowTemp("SaldoDeudor") = FormatNumber(SaldoDeudor, 2)
                     rowTemp("SaldoAcreedor") = FormatNumber(SaldoAcreedor, 2)
@@ -972,8 +982,8 @@ Public Class frmBalanzaComFechas
                         rowTemp("id_cuentaCtb") = Trim(Reader.Item("id_cuentaCtb"))
                         rowTemp("Nombre") = Trim(Reader.Item("Nombre"))
                         rowTemp("SaldoAnterior") = FormatNumber(SaldoAnt, 2)
-                        rowTemp("DebeDelMes") = FormatNumber(Reader.Item("Debe"), 2)
-                        rowTemp("HaberDelMes") = FormatNumber(Reader.Item("Haber"), 2)
+                        rowTemp("DebeDelMes") = FormatNumber(DebePeriodo, 2)
+                        rowTemp("HaberDelMes") = FormatNumber(HaberPeriodo, 2)
                         rowTemp("MovimientoNeto") = FormatNumber(Movtoneto, 2)
                         rowTemp("SaldoDeudor") = FormatNumber(SaldoDeudor, 2)
                         rowTemp("SaldoAcreedor") = FormatNumber(SaldoAcreedor, 2)

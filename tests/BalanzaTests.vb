@@ -194,6 +194,7 @@ Public Class BalanzaTests
         Assert.Equal("'1,700.00'", F.Reporte.DataDefinition.FormulaFields("SaldoAcreedor").Text)
         Assert.Equal("'Balanza de Comprobacion Mensual de MARZO del : 2025'", F.Reporte.DataDefinition.FormulaFields("Periodo").Text)
         Rep.Close()
+        Limpiar()
         Responder(DialogResult.Yes, DialogResult.OK)
         Clic(F, "BtnExporta_a_Excel")
         Assert.True(File.Exists(Mensajes(1).Substring(Mensajes(1).IndexOf(":") + 2)))
@@ -247,6 +248,127 @@ Public Class BalanzaTests
         Clic(F, "BtnBalanzaAlSat")
         Assert.Contains("codigo agrupador", Mensajes(0))
         Assert.Empty(Directory.GetFiles(Carpeta))
+        F.Close()
+    End Sub
+
+    '--- frmBalanzaComFechas ---
+
+    Private Shared Function AbrirFechas() As frmBalanzaComFechas
+        Dim F = AbrirDesdeMenu(Of frmBalanzaComFechas)(Inicio("TBAL1").MnuBalanzaComFechas)
+        Inicio("TBAL1")
+        F.CboSucursal.Text = "TODAS"
+        Return F
+    End Function
+
+    'Del 10 de marzo (con hora) al 30 de abril de 2025.
+    Private Shared Sub Consultar(F As frmBalanzaComFechas, Nivel As String, Optional Respuestas As Integer = 3)
+        F.dpFechaIni.Value = New Date(2025, 3, 10, 15, 30, 0)
+        F.dpFechaFin.Value = New Date(2025, 4, 30, 9, 0, 0)
+        F.CboNivelConsulta.Text = Nivel
+        Limpiar()
+        Responder(Enumerable.Repeat(DialogResult.OK, Respuestas).ToArray())
+        Clic(F, "cmdRefrescar")
+    End Sub
+
+    <Fact>
+    Public Sub Fechas_MuestraLaBalanzaEntreFechasSumarizadaYDetallada()
+        DatosPrueba()
+        Dim F = AbrirFechas()
+        Consultar(F, "1")
+        Assert.Equal({"1101||1,500.00|200.00|300.00|-100.00|1,400.00|0.00", "2101||1,000.00|300.00|0.00|-300.00|0.00|700.00",
+                      "4101||500.00|0.00|200.00|200.00|0.00|700.00", "||0.00|500.00|500.00|0.00|1,400.00|1,400.00"}, Filas(F.Grid, Importes))
+        Assert.Contains("Sumarizada Por Rango de Fechas (3)", F.Text)
+        F.OptDetallada.Checked = True
+        Consultar(F, "2")
+        Assert.Equal({"1101.01||1,500.00|0.00|300.00|-300.00|1,200.00|0.00", "1101.02||0.00|200.00|0.00|200.00|200.00|0.00",
+                      "2101.01||1,000.00|300.00|0.00|-300.00|0.00|700.00", "4101.01||500.00|0.00|200.00|200.00|0.00|700.00"},
+                     Filas(F.Grid, Importes).Where(Function(r) r.Split("|"c)(0).Contains(".")))
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Fechas_SucursalRangoSaldosEnCeroDetalleYFechasAlReves()
+        DatosPrueba()
+        Dim F = AbrirFechas()
+        F.CboSucursal.Text = "02"
+        Consultar(F, "1")
+        Assert.Equal({"1101|200.00|0.00", "4101|0.00|200.00", "|200.00|200.00"}, Filas(F.Grid, "ColCuentaCtb", "ColSaldoDeudor", "ColSaldoAcreedor"))
+        F.CboSucursal.Text = "TODAS"
+        F.OptDetallada.Checked = True
+        F.TxtCuentaFinal.Text = "41%"
+        Consultar(F, "2")
+        Assert.Equal({"4101", "4101.01", ""}, Filas(F.Grid, "ColCuentaCtb"))
+        F.TxtCuentaFinal.Text = ""
+        'Enero de 2024 no tiene movimientos ni saldo: solo con la casilla de saldos en cero hay renglones.
+        F.Chk_SaldoCero.Checked = True
+        F.dpFechaIni.Value = New Date(2024, 1, 1)
+        F.dpFechaFin.Value = New Date(2024, 1, 31)
+        Limpiar()
+        Responder(DialogResult.OK, DialogResult.OK, DialogResult.OK)
+        Clic(F, "cmdRefrescar")
+        Assert.Equal({"1101", "1101.01", "2101", "2101.01", ""}, Filas(F.Grid, "ColCuentaCtb"))
+        F.Chk_SaldoCero.Checked = False
+        F.ChkIncluirSucursal.Checked = True
+        Limpiar()
+        Responder(DialogResult.OK, DialogResult.OK, DialogResult.OK)
+        Clic(F, "cmdRefrescar")
+        Assert.Equal({""}, Filas(F.Grid, "ColCuentaCtb"))
+        Assert.Contains("(0)", F.Text)
+        'Sumarizada con detalle por sucursal: solo mayores, y los totales son los del consolidado.
+        F.OptSumarizada.Checked = True
+        F.ChkIncluirSucursal.Checked = True
+        Consultar(F, "2")
+        Assert.Equal({"1101|", "1101|01", "1101|02", "2101|", "2101|01", "4101|", "4101|01", "4101|02"}, Filas(F.Grid, "ColCuentaCtb", "ColSucursal").Take(8).OrderBy(Function(x) x, StringComparer.Ordinal))
+        Assert.Equal("|0.00|500.00|500.00|0.00|1,400.00|1,400.00", Filas(F.Grid, Importes).Last.Substring(1))
+        F.dpFechaIni.Value = New Date(2025, 5, 1)
+        F.dpFechaFin.Value = New Date(2025, 4, 1)
+        Limpiar()
+        Responder(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK)
+        Clic(F, "cmdRefrescar")
+        Assert.Contains("mayor a la fecha final", Mensajes(3))
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Fechas_EligeCuentasAlEscribirlasYConElSelector()
+        DatosPrueba()
+        Dim F = AbrirFechas()
+        F.TxtCuentaFinal.Text = "4101"
+        PierdeFoco(F.TxtCuentaFinal)
+        Assert.Equal("VENTAS", F.TxtNombreCuentaFinal.Text)
+        AlAbrir(Of FrmSelCuentaContable)(Sub(D)
+                                             D.txtFiltro.Text = "1101.02"
+                                             D.CmdAceptar.PerformClick()
+                                         End Sub)
+        Clic(F, "BtnBuscaCuenta1")
+        Assert.Equal("1101.02", F.TxtCuentaInicial.Text)
+        Assert.Equal("CAJA CHICA", Trim(F.TxtNombreCuentaInicial.Text))
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Fechas_AnalizaMovimientosEntreFechasReporteYExportacion()
+        DatosPrueba()
+        Dim F = AbrirFechas()
+        F.OptDetallada.Checked = True
+        Consultar(F, "2")
+        F.Grid.CurrentCell = F.Grid.Rows(1).Cells("ColCuentaCtb")
+        Clic(F, "CmdDetCuentas")
+        Application.DoEvents()
+        Dim A = elraVia.My.MyProject.Forms.frmAnalisisAuxiliarFechas
+        Assert.Equal("1101.01", A.TxtCuentaInicial.Text)
+        Assert.Equal({"TBAL1-4"}, A.Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Poliza").Value)))
+        A.Close()
+        Clic(F, "BtnReporte")
+        Dim Rep = Application.OpenForms.OfType(Of FrmReporte).Last
+        Assert.EndsWith("rptBalanzaComprobacionFechas.rpt", F.Reporte.ReportPath)
+        Assert.Equal("1101|1,500.00|200.00|300.00|1,400.00", String.Join("|", {"id_cuentaCtb", "SaldoAnterior", "DebeDelMes", "HaberDelMes", "SaldoDeudor"}.Select(Function(c) Rep.Visor.ShownTable.Rows(0)(c))))
+        Assert.Equal({"'0.00'", "'500.00'", "'0.00'", "'1,400.00'"}, {"SaldoAnterior", "DebeDelMes", "MovimientoNeto", "SaldoAcreedor"}.Select(Function(c) F.Reporte.DataDefinition.FormulaFields(c).Text))
+        Rep.Close()
+        Limpiar()
+        Responder(DialogResult.Yes, DialogResult.OK)
+        Clic(F, "BtnExporta_a_Excel")
+        Assert.True(File.Exists(Mensajes(1).Substring(Mensajes(1).IndexOf(":") + 2)))
         F.Close()
     End Sub
 End Class
