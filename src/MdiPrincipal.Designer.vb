@@ -36,6 +36,8 @@ Partial Class MdiPrincipal
         Me.MnuCtbReorganizarNiveles = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuCuentasCtbCodigoSAT = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuImpCuentasCtbSAT = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuBalanzaCom = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuBalanzaComFechas = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -87,7 +89,7 @@ Partial Class MdiPrincipal
         '
         'MnuReportes
         '
-        Me.MnuReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFlujoConceptos, Me.MnuRepPolPend})
+        Me.MnuReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFlujoConceptos, Me.MnuRepPolPend, Me.MnuBalanzaCom, Me.MnuBalanzaComFechas})
         Me.MnuReportes.Name = "MnuReportes"
         Me.MnuReportes.Text = "&Reportes"
         '
@@ -135,6 +137,16 @@ Partial Class MdiPrincipal
         '
         Me.MnuImpCuentasCtbSAT.Name = "MnuImpCuentasCtbSAT"
         Me.MnuImpCuentasCtbSAT.Text = "&Importar Catalogo de Codigos Agrupadores"
+        '
+        'MnuBalanzaCom
+        '
+        Me.MnuBalanzaCom.Name = "MnuBalanzaCom"
+        Me.MnuBalanzaCom.Text = "&Balanza de Comprobación Mensual"
+        '
+        'MnuBalanzaComFechas
+        '
+        Me.MnuBalanzaComFechas.Name = "MnuBalanzaComFechas"
+        Me.MnuBalanzaComFechas.Text = "Balanza de Comprobación por &Rango de Fechas"
         '
         'PanelEmpresa
         '
@@ -207,6 +219,8 @@ Partial Class MdiPrincipal
     Friend WithEvents MnuPolizaModificar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuPolizaEliminar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuRepPolPend As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuBalanzaCom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuBalanzaComFechas As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PanelEmpresa As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox

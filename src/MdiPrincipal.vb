@@ -96,4 +96,12 @@ Public Class MdiPrincipal
     Private Sub MnuImpCuentasCtbSAT_Click(sender As Object, e As EventArgs) Handles MnuImpCuentasCtbSAT.Click
         AbrirForma(frmImpCuentasCtbSAT)
     End Sub
+
+    Private Sub MnuBalanzaCom_Click(sender As Object, e As EventArgs) Handles MnuBalanzaCom.Click
+        AbrirForma(frmBalanzaCom)
+    End Sub
+
+    Private Sub MnuBalanzaComFechas_Click(sender As Object, e As EventArgs) Handles MnuBalanzaComFechas.Click
+        AbrirForma(frmBalanzaComFechas)
+    End Sub
 End Class
