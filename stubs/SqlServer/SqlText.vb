@@ -167,24 +167,8 @@ Module SqlText
         For i As Integer = toks.Count - 1 To 0 Step -1
             Dim t = toks(i)
             Dim nextIsParen As Boolean = i + 1 < toks.Count AndAlso toks(i + 1).Text = "("
-            If t.Kind = "P"c AndAlso t.Text.Equals("@@identity", StringComparison.OrdinalIgnoreCase) Then
-                toks(i) = New Tok("X"c, "lastval()") With {.Pre = t.Pre}
-            ElseIf t.Is_("scope_identity") AndAlso nextIsParen Then
-                t.Text = "lastval"
-            ElseIf t.Is_("dbo") AndAlso i + 2 < toks.Count AndAlso toks(i + 1).Text = "." Then
-                ' dbo is SQL Server's default schema; PostgreSQL's is public.
-                toks(i + 2).Pre = t.Pre
-                toks.RemoveRange(i, 2)
-            ElseIf t.Is_("with") AndAlso nextIsParen AndAlso i + 3 < toks.Count AndAlso toks(i + 2).Is_("nolock") AndAlso toks(i + 3).Text = ")" Then
-                toks.RemoveRange(i, 4)
-            ElseIf (t.Is_("dateadd") OrElse t.Is_("datediff") OrElse t.Is_("datepart")) AndAlso nextIsParen AndAlso
-                   i + 2 < toks.Count AndAlso toks(i + 2).Kind = "W"c Then
-                toks(i + 2).Kind = "S"c
-                toks(i + 2).Text = "'" & toks(i + 2).Text.ToLowerInvariant() & "'"
-            ElseIf (t.Is_("convert") OrElse t.Is_("cast")) AndAlso nextIsParen Then
+            If (t.Is_("convert") OrElse t.Is_("cast")) AndAlso nextIsParen Then
                 RewriteConvert(toks, i)
-            ElseIf t.Is_("top") AndAlso i > 0 AndAlso (toks(i - 1).Is_("select") OrElse toks(i - 1).Is_("distinct")) Then
-                RewriteTop(toks, i)
             ElseIf t.Is_("like") Then
                 ' SQL Server's usual collation is case-insensitive: its LIKE is PostgreSQL's ILIKE.
                 toks(i) = New Tok("X"c, "ILIKE") With {.Pre = t.Pre}
@@ -280,25 +264,6 @@ Module SqlText
             Case Else : Return Join(toks, first, last)
         End Select
     End Function
-
-    ''' <summary>Select Top n ... to Select ... LIMIT n at the end of that select.</summary>
-    Sub RewriteTop(toks As List(Of Tok), i As Integer)
-        If i + 1 >= toks.Count Then Return
-        Dim countEnd As Integer = If(toks(i + 1).Text = "(", CloseOf(toks, i + 1), i + 1)
-        If countEnd >= toks.Count Then Return
-        Dim count As String = Join(toks, i + 1, countEnd)
-        toks.RemoveRange(i, countEnd - i + 1)
-        Dim depth As Integer = 0
-        Dim at As Integer = toks.Count
-        For j As Integer = i To toks.Count - 1
-            If toks(j).Kind = "Y"c AndAlso toks(j).Text = "(" Then depth += 1
-            If toks(j).Kind = "Y"c AndAlso toks(j).Text = ")" Then
-                If depth = 0 Then at = j : Exit For
-                depth -= 1
-            End If
-        Next
-        toks.Insert(at, New Tok("X"c, "LIMIT " & count))
-    End Sub
 
     ''' <summary>Names of the top-level select items, and the spelling of every name.</summary>
     Sub FindNames(toks As List(Of Tok), st As Statement)
