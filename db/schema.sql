@@ -369,15 +369,15 @@ CREATE TABLE Cli_TipoDoctos (
 -- Electronic invoices (CFDI) received
 -- ---------------------------------------------------------------------------------------------
 
--- Attribute names of CFDI 3.2 (tipoDeComprobante, metodoDePago, ...). Tipo holds
--- 'INGRESO' / 'EGRESO' / 'TRASLADO' for the form's type filter.
+-- Attribute names of CFDI 3.2 (tipoDeComprobante, metodoDePago, ...). The form's type filter
+-- compares tipoDeComprobante ('ingreso' / 'egreso' / 'traslado') with 'INGRESO' / 'EGRESO' /
+-- 'TRASLADO', which SQL Server's default case-insensitive collation matches (schema.pg.sql).
 CREATE TABLE XmlRecibidos (
     UUID            varchar(36)   NOT NULL,
     Fecha           datetime      NOT NULL DEFAULT CURRENT_TIMESTAMP,
     FechaFact       datetime      NOT NULL,
     FechaTimbrado   datetime      NOT NULL,
     Version         varchar(5)    NOT NULL DEFAULT '',
-    Tipo            varchar(10)   NOT NULL DEFAULT '',
     tipoDeComprobante varchar(10) NOT NULL DEFAULT '',
     serie           varchar(25)   NOT NULL DEFAULT '',
     Folio           varchar(40)   NOT NULL DEFAULT '',
