@@ -130,4 +130,52 @@ Public Module Conexiones
             Caja.Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Auxiliar de cuentas (frmAuxCuentasCTB): por cada cuenta afectable del rango con saldo o
+    ''' movimientos, un renglón de saldo inicial (orden 0), sus movimientos de PolizasDet entre las
+    ''' fechas con el saldo acumulado (orden 1) y uno de totales (orden 2). Saldos según la naturaleza
+    ''' de la cuenta; sucursal "" o "TODAS" = todas. Usa su propia conexión, que se cierra con el lector.
+    ''' </summary>
+    Public Function CONTA_SP_AUX_CONTABLE(Empresa As String, Sucursal As String, FechaIni As String, FechaFin As String,
+                                          CtaInicial As String, CtaFinal As String) As SqlDataReader
+        Dim Inicio As Date = CDate(FechaIni)
+        Dim Mes As Integer = Month(Inicio)
+        Dim MesAnt As String = If(Mes = 1, "ant", LCase(pubMesCorto(Mes - 1)))
+        Dim FiltroS As String = "", FiltroP As String = "", FiltroM As String = ""
+        If Trim(Sucursal) <> "" And Trim(Sucursal) <> "TODAS" And Trim(Sucursal) <> "TODOS" Then
+            FiltroS = " And S.id_sucursal = @Sucursal"
+            FiltroP = " And P.id_sucursal = @Sucursal"
+            FiltroM = " And M.id_sucursal = @Sucursal"
+        End If
+        Dim Sql As String =
+            "With Cuentas As (Select C.id_cuentactb, C.nombre, Case When Upper(C.naturaleza) Like 'D%' Then 1 Else -1 End As Signo, " &
+            " (Select Coalesce(Sum(S.saldo_" & MesAnt & "), 0) From CtbSaldos S Where S.id_empresa = C.id_empresa And S.id_cuentactb = C.id_cuentactb And S.ejercicio = @Ejercicio" & FiltroS & ")" &
+            " + (Select Coalesce(Sum(P.Debe - P.Haber), 0) From PolizasDet P Where P.id_empresa = C.id_empresa And P.id_cuentactb = C.id_cuentactb And P.Fecha >= @FechaMes And P.Fecha < @FechaIni" & FiltroP & ") As Inicial" &
+            " From CuentasCtb C Where C.id_empresa = @Empresa And Upper(C.afectable) Like 'S%' And C.id_cuentactb >= @CtaIni And C.id_cuentactb <= @CtaFin)," &
+            " Movtos As (Select M.*, Cu.nombre, Cu.Signo, Cu.Inicial From PolizasDet M, Cuentas Cu Where M.id_empresa = @Empresa And M.id_cuentactb = Cu.id_cuentactb" &
+            " And M.Fecha >= @FechaIni And M.Fecha < @FechaSig" & FiltroM & ")," &
+            " Lista As (Select * From Cuentas Cu Where Cu.Inicial <> 0 Or Exists (Select 1 From Movtos M Where M.id_cuentactb = Cu.id_cuentactb))" &
+            " Select 0 As orden, L.id_cuentactb, L.id_cuentactb As cuentactb, L.nombre As Nombre, '' As Sucursal, '' As Fecha, Null As FechaOrden, '' As Serie, Null As Numero," &
+            " '' As Referencia, 'SALDO INICIAL' As Concepto, L.Inicial * L.Signo As SaldoInicial, 0 As Debe, 0 As Haber, L.Inicial * L.Signo As SaldoActual, 0 As Renglon, '' As Poliza From Lista L" &
+            " Union All Select 1, M.id_cuentactb, M.id_cuentactb, M.nombre, M.id_sucursal, Convert(varchar(10), M.Fecha, 103), M.Fecha, M.Serie, M.Numero, M.Referencia, M.Concepto," &
+            " M.Inicial * M.Signo, M.Debe, M.Haber, (M.Inicial + Sum(M.Debe - M.Haber) Over (Partition By M.id_cuentactb Order By M.Fecha, M.Serie, M.Numero, M.Renglon Rows Unbounded Preceding)) * M.Signo," &
+            " M.Renglon, M.Poliza From Movtos M" &
+            " Union All Select 2, L.id_cuentactb, L.id_cuentactb, L.nombre, '', '', Null, '', Null, '', 'TOTAL', L.Inicial * L.Signo," &
+            " (Select Coalesce(Sum(M.Debe), 0) From Movtos M Where M.id_cuentactb = L.id_cuentactb), (Select Coalesce(Sum(M.Haber), 0) From Movtos M Where M.id_cuentactb = L.id_cuentactb)," &
+            " (L.Inicial + (Select Coalesce(Sum(M.Debe - M.Haber), 0) From Movtos M Where M.id_cuentactb = L.id_cuentactb)) * L.Signo, 0, '' From Lista L" &
+            " Order By cuentactb, orden, FechaOrden, Serie, Numero, Renglon"
+        Dim Cnn As New SqlConnection(My.Settings.CadenaConexion)
+        Cnn.Open()
+        Dim Cmd As New SqlCommand(Sql, Cnn)
+        Cmd.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+        Cmd.Parameters.AddWithValue("@Sucursal", Trim(Sucursal))
+        Cmd.Parameters.AddWithValue("@Ejercicio", Year(Inicio))
+        Cmd.Parameters.AddWithValue("@FechaMes", DateSerial(Year(Inicio), Mes, 1))
+        Cmd.Parameters.AddWithValue("@FechaIni", Inicio)
+        Cmd.Parameters.AddWithValue("@FechaSig", CDate(FechaFin).AddDays(1))
+        Cmd.Parameters.AddWithValue("@CtaIni", Trim(CtaInicial))
+        Cmd.Parameters.AddWithValue("@CtaFin", Mid(Trim(CtaFinal) & "9999999999999999999", 1, 20))
+        Return Cmd.ExecuteReader(CommandBehavior.CloseConnection)
+    End Function
 End Module

@@ -25,6 +25,8 @@ Partial Class MdiPrincipal
         Me.MnuContabilidad = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuReportes = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuAuxCuentasCTB = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuAuxMayorCtb = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -60,8 +62,19 @@ Partial Class MdiPrincipal
         '
         'MnuReportes
         '
+        Me.MnuReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuAuxCuentasCTB, Me.MnuAuxMayorCtb})
         Me.MnuReportes.Name = "MnuReportes"
         Me.MnuReportes.Text = "&Reportes"
+        '
+        'MnuAuxCuentasCTB
+        '
+        Me.MnuAuxCuentasCTB.Name = "MnuAuxCuentasCTB"
+        Me.MnuAuxCuentasCTB.Text = "Auxiliar de &Cuentas Contables"
+        '
+        'MnuAuxMayorCtb
+        '
+        Me.MnuAuxMayorCtb.Name = "MnuAuxMayorCtb"
+        Me.MnuAuxMayorCtb.Text = "Auxiliar de &Mayor"
         '
         'MnuSAT
         '
@@ -138,4 +151,6 @@ Partial Class MdiPrincipal
     Friend WithEvents CboEmpresas As System.Windows.Forms.ComboBox
     Friend WithEvents LblNombreEmpresa As System.Windows.Forms.Label
     Friend WithEvents LblUsuario As System.Windows.Forms.Label
+    Friend WithEvents MnuAuxCuentasCTB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuAuxMayorCtb As System.Windows.Forms.ToolStripMenuItem
 End Class

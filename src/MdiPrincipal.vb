@@ -42,4 +42,12 @@ Public Class MdiPrincipal
     Private Sub MnuSalir_Click(sender As Object, e As EventArgs) Handles MnuSalir.Click
         Me.Close()
     End Sub
+
+    Private Sub MnuAuxCuentasCTB_Click(sender As Object, e As EventArgs) Handles MnuAuxCuentasCTB.Click
+        AbrirForma(frmAuxCuentasCTB)
+    End Sub
+
+    Private Sub MnuAuxMayorCtb_Click(sender As Object, e As EventArgs) Handles MnuAuxMayorCtb.Click
+        AbrirForma(frmAuxMayorCtb)
+    End Sub
 End Class

@@ -20,4 +20,6 @@ Public Module NetVariables
     Public NombreReporteCrystal As String = ""
     'Cuenta elegida en FrmSelCuentaContable ("" si se canceló).
     Public NumCuentaContable As String = ""
+    'True cuando frmCtbCopiarPoliza regresó a captura la póliza; quien la abrió refresca y lo apaga.
+    Public DesactualizoPoliza As Boolean
 End Module

@@ -136,6 +136,7 @@ Public Class frmAuxCuentasCTB
             DtAuxiliar.Rows.Add(RowTemRpt)
             Barra.Value = 80
         End While
+        Respuestalocal.Close()
         ' Rebinding raises Grid_RowsAdded for each row, which applies colors and button labels.
         Grid.DataSource = DtAuxiliar
 
@@ -156,12 +157,6 @@ Public Class frmAuxCuentasCTB
         VOficina.btnMostrar(cmdRefrescar)
 
         pubRellenarCboSucursales(cboSucursal, True, NetVariables.Glb_TipoSucursales_Contabilidad)
-
-        If Trim(TxtCuentaInicial.Text) <> "" Then
-            ' This runs before the date pickers are set below, so any query here uses the pickers'
-            ' values at that moment, not the month range.
-            RellenaGrid()
-        End If
 
         dpFechaIni.Value = DateSerial(Now.Date.Year, Now.Date.Month, 1)
         ' Day 0 of the next month is the last day of this month. For example, DateSerial(2024, 3,
@@ -192,6 +187,11 @@ Public Class frmAuxCuentasCTB
         RowTemRpt("Nombre") = ""
         DtAuxiliar.Rows.Add(RowTemRpt)
         Grid.DataSource = DtAuxiliar
+
+        ' With an account already given, the month range is queried once the table is set up.
+        If Trim(TxtCuentaInicial.Text) <> "" Then
+            RellenaGrid()
+        End If
 
     End Sub
 
@@ -264,9 +264,9 @@ Public Class frmAuxCuentasCTB
         Dim SerieLocal As String
         Dim ConceptoLocal As String
 
-        PolizaLocal = Trim(CStr(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPolizaDet").Value))
+        PolizaLocal = Trim(CStr(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPoliza").Value))
         FechaLocal = Trim(CStr(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColFechaDet").Value))
-        EmpresaLocal = Trim(CStr(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEmpresa").Value))
+        EmpresaLocal = Trim(Glb_Id_Empresa)
         SucursalLocal = Trim(CStr(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColSucursal").Value))
         NumeroLocal = Trim(CStr(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColNumeroDet").Value))
         SerieLocal = Trim(CStr(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColSerieDet").Value))
@@ -279,7 +279,7 @@ Public Class frmAuxCuentasCTB
                         frmCtbCopiarPoliza.CboEmpresa0.Text = EmpresaLocal
                         frmCtbCopiarPoliza.CboSerie0.Text = SerieLocal
                         frmCtbCopiarPoliza.TxtConcepto0.Text = ConceptoLocal
-                        frmCtbCopiarPoliza.TxtNumero0.Text = String.Format("{0:000000}", NumeroLocal)
+                        frmCtbCopiarPoliza.TxtNumero0.Text = String.Format("{0:000000}", CInt(NumeroLocal))
                         frmCtbCopiarPoliza.DpFecha0.Value = CDate(FechaLocal)
                         frmCtbCopiarPoliza.TxtAccion.Text = "CERRAR"
                         frmCtbCopiarPoliza.ShowDialog()

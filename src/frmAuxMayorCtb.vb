@@ -296,6 +296,7 @@ Public Class frmAuxMayorCtb
         oCmd = Nothing
         Exit Sub
 L0:
+        If Not oDrT Is Nothing Then oDrT.Close()
         oDrT = Nothing
         oCmd = Nothing
 
@@ -380,6 +381,7 @@ L0:
 L0:
         Me.Cursor = Cursors.Default
         oCmd = Nothing
+        If Not oDrT Is Nothing Then oDrT.Close()
         oDrT = Nothing
         GeneraReporteAuxiliarMayor = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( GeneraReporteAuxiliarmayor )")
