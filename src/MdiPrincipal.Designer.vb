@@ -27,6 +27,7 @@ Partial Class MdiPrincipal
         Me.MnuSAT = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuAuxCuentasCTB = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuAuxMayorCtb = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuFacturasEmitidas = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -78,8 +79,14 @@ Partial Class MdiPrincipal
         '
         'MnuSAT
         '
+        Me.MnuSAT.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFacturasEmitidas})
         Me.MnuSAT.Name = "MnuSAT"
         Me.MnuSAT.Text = "S&AT"
+        '
+        'MnuFacturasEmitidas
+        '
+        Me.MnuFacturasEmitidas.Name = "MnuFacturasEmitidas"
+        Me.MnuFacturasEmitidas.Text = "&Facturas Electronicas"
         '
         'PanelEmpresa
         '
@@ -153,4 +160,5 @@ Partial Class MdiPrincipal
     Friend WithEvents LblUsuario As System.Windows.Forms.Label
     Friend WithEvents MnuAuxCuentasCTB As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuAuxMayorCtb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuFacturasEmitidas As System.Windows.Forms.ToolStripMenuItem
 End Class

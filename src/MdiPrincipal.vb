@@ -50,4 +50,8 @@ Public Class MdiPrincipal
     Private Sub MnuAuxMayorCtb_Click(sender As Object, e As EventArgs) Handles MnuAuxMayorCtb.Click
         AbrirForma(frmAuxMayorCtb)
     End Sub
+
+    Private Sub MnuFacturasEmitidas_Click(sender As Object, e As EventArgs) Handles MnuFacturasEmitidas.Click
+        AbrirForma(frmFacturasEmitidas)
+    End Sub
 End Class

@@ -95,4 +95,19 @@ Public Module VOficina
             End Using
         End Using
     End Function
+
+    ''' <summary>
+    ''' Llena el combo con los RFC de las empresas; con Todos agrega primero "TODOS".
+    ''' </summary>
+    Public Sub CargaRFCEmpresas(Cbo As ComboBox, Todos As Boolean)
+        Cbo.Items.Clear()
+        If Todos Then Cbo.Items.Add("TODOS")
+        Using Cmd As New SqlCommand("Select Distinct Rfc From Empresas Where Rfc <> '' Order By Rfc", Glb_cnnServer)
+            Using Dr As SqlDataReader = Cmd.ExecuteReader()
+                While Dr.Read()
+                    Cbo.Items.Add(Trim(Dr("Rfc")))
+                End While
+            End Using
+        End Using
+    End Sub
 End Module

@@ -130,6 +130,7 @@ Public Class frmFacturasEmitidas
         ' Exit Sub keeps the success path from falling into the error handler.
         Exit Sub
 L0:
+        If Not dtr Is Nothing Then dtr.Close()
         dtr = Nothing
         cmd = Nothing
         Me.Cursor = Cursors.Default
@@ -180,9 +181,9 @@ L0:
         ' excluded.
         Sql = Sql + " Where RfcEmisor <> ''     "
         ' Dates are inlined as yyyy/MM/dd text rather than parameters, and both ends are
-        ' inclusive.
+        ' inclusive: the end is compared before the next day, so any time on the last day counts.
         Sql = Sql + " And FechaFact >= '" & Format(DpFechaIni.Value, "yyyy/MM/dd") & "'         "
-        Sql = Sql + " And FechaFact <= '" & Format(DpFechaFin.Value, "yyyy/MM/dd") & "'         "
+        Sql = Sql + " And FechaFact < '" & Format(DateAdd(DateInterval.Day, 1, DpFechaFin.Value), "yyyy/MM/dd") & "'         "
         If Trim(cboRfcEmisorConsulta.Text) <> "" And Trim(cboRfcEmisorConsulta.Text) <> "TODAS" And Trim(cboRfcEmisorConsulta.Text) <> "TODOS" Then
             Sql = Sql + " And RfcEmisor  Like ('%' + @RfcEmisor + '%')     "
             Parametros.Add(New SqlParameter("@RfcEmisor", Trim(cboRfcEmisorConsulta.Text)))
@@ -200,7 +201,7 @@ L0:
             Parametros.Add(New SqlParameter("@Folio", Trim(TxtFolioConsulta.Text)))
         End If
         If Trim(CboTipoComprobanteConsulta.Text) <> "TODOS" And Trim(CboTipoComprobanteConsulta.Text) <> "" Then
-            Sql = Sql + " And Tipo = @Tipo                "
+            Sql = Sql + " And tipoDeComprobante = @Tipo                "
             Parametros.Add(New SqlParameter("@Tipo", CboTipoComprobanteConsulta.Text))
         End If
         Sql = Sql + " Order By Fecha Asc , RfcReceptor Asc  "

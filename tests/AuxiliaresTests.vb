@@ -200,4 +200,64 @@ Public Class AuxiliaresTests
         Rp.Close()
         F.Close()
     End Sub
+
+    ''' <summary>
+    ''' Facturas propias (UUID TAUX...): número, fecha con hora, serie, folio, emisor, receptor, tipo, renglones.
+    ''' </summary>
+    Private Function AbrirFacturas() As frmFacturasEmitidas
+        Sql("Delete From XmlRecibidosDet Where UUID Like 'TAUX%'")
+        Sql("Delete From XmlRecibidos Where UUID Like 'TAUX%'")
+        For Each X In {"1|-5 10:30|A|101|TAE010101AA1|TAU010101AA1|ingreso|2", "2|0 18:00|B|202|TBE010101BB2|TAU010101AA1|egreso|1",
+                       "3|-3 09:00|A|303|TAE010101AA1|XAXX010101000|traslado|1"}
+            Dim V = X.Split("|"c)
+            Dim Fecha As Date = Hoy.AddDays(CInt(V(1).Split(" "c)(0))) + TimeSpan.Parse(V(1).Split(" "c)(1))
+            Dim Uuid = "TAUX0000-0000-0000-0000-00000000000" & V(0)
+            Sql("Insert Into XmlRecibidos (UUID, FechaFact, FechaTimbrado, Version, serie, Folio, RfcEmisor, NombreEmisor, RfcReceptor, NombreReceptor, tipoDeComprobante, subtotal, total) " &
+                "Values (@p0, @p1, @p1, '3.2', @p2, @p3, @p4, 'EMISOR', @p5, 'RECEPTOR', @p6, 100, 116)", Uuid, Fecha, V(2), V(3), V(4), V(5), V(6))
+            For R = 1 To CInt(V(7))
+                Sql("Insert Into XmlRecibidosDet (UUID) Values (@p0)", Uuid)
+            Next
+        Next
+        Return Abrir(Of frmFacturasEmitidas)(Function(M) M.MnuFacturasEmitidas)
+    End Function
+
+    Private Shared Function Consulta(F As frmFacturasEmitidas, Tipo As String, Emisor As String, Optional Receptor As String = "TODOS",
+                                     Optional Serie As String = "", Optional Folio As String = "", Optional Desde As Integer = -30) As String
+        F.CboTipoComprobanteConsulta.Text = Tipo
+        F.cboRfcEmisorConsulta.Text = Emisor
+        F.CboRfcReceptorConsulta.Text = Receptor
+        F.CboSerieConsulta.Text = Serie
+        F.TxtFolioConsulta.Text = Folio
+        F.DpFechaIni.Value = Hoy.AddDays(Desde)
+        Clic(F, "cmdRefrescar")
+        Return String.Join(" ", Enumerable.Range(0, F.Grid.Rows.Count).Select(Function(R) CStr(F.Grid.Rows(R).Cells("ColFolio").Value) & "/" & CStr(F.Grid.Rows(R).Cells("ColConceptos").Value)))
+    End Function
+
+    <Fact>
+    Public Sub FacturasConCadaFiltro()
+        Dim F = AbrirFacturas()
+        Assert.Equal("TODOS", CStr(F.CboRfcReceptorConsulta.Items(0)))
+        Assert.Contains("TAU010101AA1", F.CboRfcReceptorConsulta.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+        ' Con dos o más renglones se agrega al final el renglón amarillo vacío.
+        Assert.Equal("101/2 303/1 /", Consulta(F, "TODOS", "TAE010101AA1"))
+        Assert.Equal("303/1", Consulta(F, "TRASLADO", "TAE"))
+        Assert.Equal("303/1", Consulta(F, "TODOS", "TAE010101AA1", "XAXX"))
+        Assert.Equal("101/2", Consulta(F, "TODOS", "TAE010101AA1", Serie:="A", Folio:="101"))
+        Assert.Equal("303/1", Consulta(F, "TODOS", "TAE010101AA1", Desde:=-4))
+        ' La factura de hoy a las 18:00 entra con la fecha final de hoy; el tipo se compara sin importar mayúsculas.
+        Assert.Equal("202/1", Consulta(F, "EGRESO", "TBE010101BB2", "TAU010101AA1"))
+        Assert.Equal("", Consulta(F, "TODOS", "TAE010101AA1", Folio:="999"))
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FacturasExportaYSale()
+        Dim F = AbrirFacturas()
+        Consulta(F, "TODOS", "TAE010101AA1")
+        Responder(DialogResult.Yes, DialogResult.OK)
+        Clic(F, "BtnExporta_a_Excel")
+        Assert.True(IO.File.Exists(Mensajes(1).Substring(Mensajes(1).IndexOf(": ") + 2)))
+        Clic(F, "CmdSalir")
+        Assert.True(F.IsDisposed)
+    End Sub
 End Class
