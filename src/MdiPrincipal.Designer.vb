@@ -38,6 +38,9 @@ Partial Class MdiPrincipal
         Me.MnuImpCuentasCtbSAT = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuBalanzaCom = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuBalanzaComFechas = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuAuxCuentasCTB = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuAuxMayorCtb = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuFacturasEmitidas = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelEmpresa = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.CboEmpresas = New System.Windows.Forms.ComboBox()
@@ -89,13 +92,23 @@ Partial Class MdiPrincipal
         '
         'MnuReportes
         '
-        Me.MnuReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFlujoConceptos, Me.MnuRepPolPend, Me.MnuBalanzaCom, Me.MnuBalanzaComFechas})
+        Me.MnuReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFlujoConceptos, Me.MnuRepPolPend, Me.MnuBalanzaCom, Me.MnuBalanzaComFechas, Me.MnuAuxCuentasCTB, Me.MnuAuxMayorCtb})
         Me.MnuReportes.Name = "MnuReportes"
         Me.MnuReportes.Text = "&Reportes"
         '
+        'MnuAuxCuentasCTB
+        '
+        Me.MnuAuxCuentasCTB.Name = "MnuAuxCuentasCTB"
+        Me.MnuAuxCuentasCTB.Text = "Auxiliar de &Cuentas Contables"
+        '
+        'MnuAuxMayorCtb
+        '
+        Me.MnuAuxMayorCtb.Name = "MnuAuxMayorCtb"
+        Me.MnuAuxMayorCtb.Text = "Auxiliar de &Mayor"
+        '
         'MnuSAT
         '
-        Me.MnuSAT.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuCuentasCtbCodigoSAT, Me.MnuImpCuentasCtbSAT})
+        Me.MnuSAT.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuCuentasCtbCodigoSAT, Me.MnuImpCuentasCtbSAT, Me.MnuFacturasEmitidas})
         Me.MnuSAT.Name = "MnuSAT"
         Me.MnuSAT.Text = "S&AT"
         '
@@ -147,6 +160,11 @@ Partial Class MdiPrincipal
         '
         Me.MnuBalanzaComFechas.Name = "MnuBalanzaComFechas"
         Me.MnuBalanzaComFechas.Text = "Balanza de Comprobación por &Rango de Fechas"
+        '
+        'MnuFacturasEmitidas
+        '
+        Me.MnuFacturasEmitidas.Name = "MnuFacturasEmitidas"
+        Me.MnuFacturasEmitidas.Text = "&Facturas Electronicas"
         '
         'PanelEmpresa
         '
@@ -231,4 +249,7 @@ Partial Class MdiPrincipal
     Friend WithEvents MnuCtbReorganizarNiveles As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuCuentasCtbCodigoSAT As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuImpCuentasCtbSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuAuxCuentasCTB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuAuxMayorCtb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuFacturasEmitidas As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -104,4 +104,16 @@ Public Class MdiPrincipal
     Private Sub MnuBalanzaComFechas_Click(sender As Object, e As EventArgs) Handles MnuBalanzaComFechas.Click
         AbrirForma(frmBalanzaComFechas)
     End Sub
+
+    Private Sub MnuAuxCuentasCTB_Click(sender As Object, e As EventArgs) Handles MnuAuxCuentasCTB.Click
+        AbrirForma(frmAuxCuentasCTB)
+    End Sub
+
+    Private Sub MnuAuxMayorCtb_Click(sender As Object, e As EventArgs) Handles MnuAuxMayorCtb.Click
+        AbrirForma(frmAuxMayorCtb)
+    End Sub
+
+    Private Sub MnuFacturasEmitidas_Click(sender As Object, e As EventArgs) Handles MnuFacturasEmitidas.Click
+        AbrirForma(frmFacturasEmitidas)
+    End Sub
 End Class

@@ -45,4 +45,6 @@ Public Module NetVariables
     Public ActualizaCodigoSATTodos As Boolean
     'True mientras todas las cuentas del catálogo del SAT se insertaron bien.
     Public InsertaCatalogoSATTodos As Boolean
+    'True cuando frmCtbCopiarPoliza regresó a captura la póliza; quien la abrió refresca y lo apaga.
+    Public DesactualizoPoliza As Boolean
 End Module
