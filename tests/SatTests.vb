@@ -263,18 +263,22 @@ Public Class SatTests
         Return New KeyValuePair(Of String, String()())(Nombre, Renglones)
     End Function
 
-    'Elige el archivo en el diálogo de apertura que abre el botón de buscar.
+    'Elige el archivo en el diálogo de apertura que abre el botón de buscar; pulsa Open mientras el
+    'diálogo siga abierto (Mono puede no haber terminado de llenarlo la primera vez).
     Private Shared Sub ElegirArchivo(F As frmImpCuentasCtbSAT, Ruta As String)
-        Dim Reloj As New Timer With {.Interval = 50}
+        'El diálogo empieza en el Escritorio, que en una máquina sin sesión gráfica no existe.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        Dim Reloj As New Timer With {.Interval = 300}
         AddHandler Reloj.Tick, Sub()
                                    Dim D = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "DialogForm" AndAlso x.Visible)
-                                   If D Is Nothing Then Exit Sub
-                                   Reloj.Stop()
-                                   D.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "Articulos.xlsx").Text = Ruta
+                                   Dim Nombre = D?.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.Text.EndsWith(".xlsx") AndAlso Not c.Text.StartsWith("File Excel"))
+                                   If Nombre Is Nothing Then Exit Sub
+                                   Nombre.Text = Ruta
                                    D.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
                                End Sub
         Reloj.Start()
         F.BtnBuscarArchivoExcel.PerformClick()
+        Reloj.Stop()
     End Sub
 
     'El catálogo del SAT como "Nivel|Cuenta|Nombre", ordenado, sin los renglones de estas pruebas.
