@@ -407,7 +407,7 @@ L0:
                 txtNomProveedor.Text = Trim(rsT.Item("NomProveedor"))
                 txtCurp.Text = Trim(rsT.Item("Curp"))
                 txtRFC.Text = Trim(rsT.Item("RFC"))
-                txtTasa.Text = rsT.Item("Tasa")
+                txtTasa.Text = CDbl(rsT.Item("Tasa"))
                 txtSubtotal.Text = rsT.Item("SubTotal")
                 txtIVA.Text = Trim(rsT.Item("IVA"))
                 txtTotal.Text = Trim(rsT.Item("Total"))

@@ -116,6 +116,8 @@ Partial Public Class frmAbcDevoluciones
                 cmdSalir.Enabled = True
         End Select
         Me.Text = My.Application.Info.ProductName
+        ' Cancelar is disabled under the pointer, so it gets no MouseLeave.
+        BtnCancelar = False
     End Sub
 
     Private Sub cmdSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSalir.Click
@@ -124,7 +126,7 @@ Partial Public Class frmAbcDevoluciones
 
     ''' <summary>
     ''' BtnCancelar is True only while the pointer is over Salir or Cancelar, and it is cleared on
-    ''' leave.
+    ''' leave or once Cancelar has done its work.
     ''' </summary>
     Private Sub CmdSalir_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSalir.MouseEnter
         BtnCancelar = True

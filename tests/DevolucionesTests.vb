@@ -137,6 +137,31 @@ Public Class DevolucionesTests
     End Sub
 
     <Fact>
+    Public Sub NuevoDespuesDeCancelarConElPunteroSobreCancelarBuscaElProveedor()
+        B("cmdNuevo").PerformClick()
+        ' Cancelar se deshabilita bajo el puntero y ya no recibe MouseLeave.
+        GetType(Control).GetMethod("OnMouseEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B("cmdCancela"), {EventArgs.Empty})
+        Responder(DialogResult.OK)
+        B("cmdCancela").PerformClick()
+        B("cmdNuevo").PerformClick()
+        F.txtCodProveedor.Text = "9101"
+        PierdeFoco(F.txtCodProveedor)
+        Assert.Equal({"PROV UNO TDEV", "AAA-010101-AA1"}, {F.txtNomProveedor.Text, F.txtRFC.Text})
+    End Sub
+
+    <Fact>
+    Public Sub NuevoDespuesDeConsultarUnMovimientoAl15VuelveALaTasaDe16()
+        Dim M = Mov(9101, "2024/03/05", 100, "PROVEEDOR", "501", "CAPTURA")
+        Sql("Update DevolucionesIva Set Tasa = 15 Where Movimiento = @p0", CInt(M))
+        Elegir(M)
+        B("cmdConsultar").PerformClick()
+        Assert.Equal("15", F.txtTasa.Text)
+        B("cmdAceptar").PerformClick()
+        B("cmdNuevo").PerformClick()
+        Assert.Equal("16", F.txtTasa.Text)
+    End Sub
+
+    <Fact>
     Public Sub AceptarSinProveedorConProveedorInexistenteOSinChequeNoGuarda()
         B("cmdNuevo").PerformClick()
         Responder(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK)
