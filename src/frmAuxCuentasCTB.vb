@@ -221,7 +221,8 @@ Public Class frmAuxCuentasCTB
     End Sub
 
 
-    Private Sub Grid_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellContentDoubleClick
+    Private Sub Grid_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellDoubleClick
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         ' The last grid row never opens an entry. Closing the default instance first makes the
         ' viewer open again with the newly chosen entry.
         If UCase(Trim(Grid.Columns(e.ColumnIndex).Name)) = "COLVERPOLIZA" And Grid.CurrentCell.RowIndex < (Grid.Rows.Count - 1) And Grid.Rows.Count >= 1 Then

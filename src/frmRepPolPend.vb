@@ -416,8 +416,9 @@ L0:
         MsgBox(Err.Description, , "Error ( GeneraReportePoliza )")
     End Function
 
-    Private Sub Grid_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellContentDoubleClick
+    Private Sub Grid_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellDoubleClick
         'Selecciona la Poliza
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         If Trim(UCase(Grid.Columns(e.ColumnIndex).Name)) = "COLIMPRIMIR" And Grid.Rows.Count >= 2 Then
             ' The entry is taken from the current row's ColPoliza cell.
             Poliza = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPoliza").Value.ToString)

@@ -67,7 +67,7 @@ Public Class AuxiliaresTests
 
     Private Shared Sub DobleClic(G As DataGridView, R As Integer, Columna As String)
         G.CurrentCell = G.Rows(R).Cells(Columna)
-        GetType(DataGridView).GetMethod("OnCellContentDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).
             Invoke(G, {New DataGridViewCellEventArgs(G.Columns(Columna).Index, R)})
         Application.DoEvents()
     End Sub
