@@ -419,7 +419,8 @@ Public Module Conexiones
     ''' <summary>
     ''' Modifica el encabezado de la póliza en captura vDatos(0) con los datos de frmCtbPoliza,
     ''' en una transacción. Si la fecha, la serie o el folio cambian la clave (frmCtbPoliza.TxtPoliza),
-    ''' la póliza y sus renglones pasan a la clave nueva (frmCtbPoliza.Modifica_Poliza); si no, se
+    ''' la póliza y sus renglones pasan a la clave nueva (frmCtbPoliza.Modifica_Poliza) y, salvo en la
+    ''' serie "*", su folio queda apartado en Series; si no, se
     ''' actualiza en su lugar. vDatos: 0 clave anterior, 1 fecha yyyy/MM/dd, 2 serie, 3 concepto,
     ''' 4 beneficiario, 5 importe del cheque, 6 "0", 7 cifra de control, 8 referencia, 9 AutoNumSuc.
     ''' Devuelve (0) la clave y (1) "0", o (1) "1" si se deshizo.
@@ -431,6 +432,14 @@ Public Module Conexiones
         Try
             If Poliza <> Trim(vDatos(0)) Then
                 If Not frmCtbPoliza.Modifica_Poliza(Trim(vDatos(0)), Poliza, Transa) Then Throw New Exception("No se cambió la clave de la póliza.")
+                If Trim(vDatos(2)) <> "*" Then
+                    Using Cmd As New SqlCommand("Update Series Set Folio = @Folio Where id_empresa = @Empresa And Serie = @Serie And Folio < @Folio", Glb_cnnServer, Transa)
+                        Cmd.Parameters.AddWithValue("@Folio", CInt(Val(frmCtbPoliza.TxtFolioPoliza.Text)))
+                        Cmd.Parameters.AddWithValue("@Empresa", Trim(frmCtbPoliza.CmbEmpresa.Text))
+                        Cmd.Parameters.AddWithValue("@Serie", Trim(vDatos(2)))
+                        Cmd.ExecuteNonQuery()
+                    End Using
+                End If
             Else
                 Using Cmd As New SqlCommand("Update PolizasCaptura Set Concepto = @Concepto, NomCheque = @NomCheque, ImpCheque = @ImpCheque, " &
                                             "Cifra = @Cifra, Referencia = @Referencia, Usuario = @Usuario, FUM = @Fum Where Poliza = @Poliza", Glb_cnnServer, Transa)

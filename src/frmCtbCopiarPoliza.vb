@@ -2,7 +2,8 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' Regresa a captura una póliza actualizada (empresa, serie, número y fecha que deja quien la abre):
 ''' la copia a PolizasCaptura / PolizasCapturaDet como pendiente ('AGREGAR') y la quita de
-''' PolizasDet. Avisa con DesactualizoPoliza; con TxtAccion "CERRAR" se cierra al terminar.
+''' PolizasDet; luego rehace CtbSaldos de la empresa en el ejercicio de la póliza. Avisa con
+''' DesactualizoPoliza; con TxtAccion "CERRAR" se cierra al terminar.
 ''' </summary>
 Public Class frmCtbCopiarPoliza
 
@@ -38,6 +39,7 @@ Public Class frmCtbCopiarPoliza
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error ( Desactualizar Poliza )")
             Exit Sub
         End Try
+        SP_Reproceso_ra_SALDOSCTB(Trim(CboEmpresa0.Text), DpFecha0.Value.Year, 1, 12)
         DesactualizoPoliza = True
         MsgBox("La Poliza Se Regreso a Captura Correctamente", MsgBoxStyle.Information, "Poliza Desactualizada")
         If TxtAccion.Text = "CERRAR" Then Me.Close()

@@ -150,7 +150,38 @@ Public Class AuxiliaresTests
         Assert.Equal(0L, CLng(Sql("Select Count(*) From PolizasDet Where Poliza = 'TAUX1-D-2'")))
         Assert.Equal("AGREGAR|2|POLIZA 2", Sql("Select Estatus || '|' || Renglones || '|' || Concepto From PolizasCaptura Where Poliza = 'TAUX1-D-2'"))
         Assert.Equal(2L, CLng(Sql("Select Count(*) From PolizasCapturaDet Where Poliza = 'TAUX1-D-2'")))
-        Assert.Equal("1,650.00", CStr(F.Grid.Rows(3).Cells("ColSaldoActual").Value))
+        ' CtbSaldos se rehízo desde PolizasDet: sin la póliza 2 ni el saldo anterior puesto a mano (1,000).
+        Assert.Equal("650.00", CStr(F.Grid.Rows(3).Cells("ColSaldoActual").Value))
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AuxiliarDeCuentasRevertirDejaLosSaldosSinLaPoliza()
+        ' Octubre de 2025: D-11 (día 5, 5,000) y D-12 (día 20, 2,000), de caja a proveedores, con su saldo en CtbSaldos.
+        For Each P In {"11|5|5000", "12|20|2000"}
+            Dim V = P.Split("|"c)
+            For R = 1 To 2
+                Sql("Insert Into PolizasDet (id_empresa, id_sucursal, Fecha, Serie, Numero, Poliza, Renglon, id_cuentactb, Concepto, Referencia, Debe, Haber) " &
+                    "Values ('TAUX1', 'T1', @p0, 'D', @p1, @p2, @p3, @p4, 'OCTUBRE', '', @p5, @p6)",
+                    New Date(2025, 10, CInt(V(1))), CInt(V(0)), "TAUX1-D-" & V(0), R, If(R = 1, "1101.01", "2101.01"), If(R = 1, CDec(V(2)), 0D), If(R = 1, 0D, CDec(V(2))))
+            Next
+        Next
+        Sql("Insert Into CtbSaldos (id_empresa, id_sucursal, id_cuentactb, ejercicio, debe_oct, saldo_oct) Values ('TAUX1', 'T1', '1101.01', 2025, 7000, 7000)")
+        Dim Auxiliar = Function(Desde As Date, Hasta As Date)
+                           Dim A = Abrir(Of frmAuxCuentasCTB)(Function(M) M.MnuAuxCuentasCTB)
+                           A.TxtCuentaInicial.Text = "1101.01" : A.TxtCuentaFinal.Text = "1101.01"
+                           A.dpFechaIni.Value = Desde : A.dpFechaFin.Value = Hasta
+                           Clic(A, "cmdRefrescar")
+                           Return A
+                       End Function
+        Dim F = Auxiliar(#10/1/2025#, #10/31/2025#)
+        AlAbrir(Of frmCtbCopiarPoliza)(Sub(C) C.BeginInvoke(New Action(Sub() C.CmdAceptar.PerformClick())))
+        Responder(DialogResult.OK)
+        DobleClic(F.Grid, 1, "ColRevertirPoliza")
+        Assert.Equal("La Poliza Se Regreso a Captura Correctamente", Mensajes.Single())
+        F.Close()
+        F = Auxiliar(#11/1/2025#, #11/30/2025#)
+        Assert.Equal("0|1101.01|2,000.00", Fila(F.Grid, 0, "ColOrden", "ColCuentaCtb", "ColSaldoActual"))
         F.Close()
     End Sub
 

@@ -126,6 +126,7 @@ Public Class PolizaTests
         Assert.Equal(0, CInt(Sql("Select Count(*) From PolizasCaptura Where Poliza = @p0", Clave)))
         Assert.Equal("NUEVO", Sql("Select Concepto From PolizasCaptura Where Poliza = @p0", Nueva))
         Assert.Equal(8, CInt(Sql("Select Numero From PolizasCapturaDet Where Poliza = @p0", Nueva)))
+        Assert.Equal(41, CInt(Sql("Select Folio From Series Where id_empresa = 'TPOL1'")))
         Boton(F, "CmdSalir").PerformClick()
 
         ClaveAlPedir(Nueva)
@@ -136,6 +137,36 @@ Public Class PolizaTests
         Assert.True(F.IsDisposed)
         Assert.Equal(0, CInt(Sql("Select Count(*) From PolizasCapturaDet Where Id_Empresa = 'TPOL1'")))
         Assert.Equal(0, CInt(Sql("Select Count(*) From PolizasCaptura Where Id_Empresa = 'TPOL1'")))
+    End Sub
+
+    <Fact>
+    Public Sub PolizaCambiadaDeSerieApartaSuFolioParaLaSiguiente()
+        Datos()
+        Dim Hoy = Format(Date.Today, "yyyyMMdd")
+        Dim Clave = "TPOL1--" & Hoy & "-I-000003"
+        Sql("Insert Into PolizasCaptura (Id_Empresa, Fecha, Serie, Numero, Poliza, Periodo, Renglones, Concepto, Estatus) " &
+            "Values ('TPOL1', @p1, 'I', 3, @p0, @p2, 0, 'INGRESO', 'AGREGAR')", Clave, Format(Date.Today, "yyyy-MM-dd"), Format(Date.Today, "yyyyMM"))
+        Dim Mdi = Inicio("TPOL1")
+        Dim PierdeFoco = Sub(C As Control) GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {EventArgs.Empty})
+
+        ClaveAlPedir(Clave)
+        Dim F = AbrirDesdeMenu(Of frmCtbPoliza)(Mdi.MnuPolizaModificar)
+        F.CmbSerie.Text = "D"
+        PierdeFoco(F.CmbSerie)
+        Responder(DialogResult.OK)
+        Boton(F, "CmdAceptar").PerformClick()
+        Assert.Equal("TPOL1--" & Hoy & "-D-000042", F.TxtPoliza.Text)
+        Assert.Equal(42, CInt(Sql("Select Folio From Series Where id_empresa = 'TPOL1' And Serie = 'D'")))
+        Boton(F, "CmdSalir").PerformClick()
+
+        F = AbrirDesdeMenu(Of frmCtbPoliza)(Mdi.MnuPolizaNueva)
+        F.CmbSerie.Text = "D"
+        PierdeFoco(F.CmbSerie)
+        F.TxtConcepto.Text = "SIGUIENTE"
+        Responder(DialogResult.OK)
+        Boton(F, "CmdAceptar").PerformClick()
+        Assert.Equal("TPOL1--" & Hoy & "-D-000043", F.TxtPoliza.Text)
+        Boton(F, "CmdSalir").PerformClick()
     End Sub
 
     <Fact>
