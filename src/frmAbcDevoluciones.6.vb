@@ -125,15 +125,16 @@ Partial Public Class frmAbcDevoluciones
     End Sub
 
     ''' <summary>
-    ''' BtnCancelar is True only while the pointer is over Salir or Cancelar, and it is cleared on
+    ''' BtnCancelar is True only while the pointer is over Salir or Cancelar while that button is
+    ''' enabled (Mono raises MouseHover on a button disabled under the pointer), and it is cleared on
     ''' leave or once Cancelar has done its work.
     ''' </summary>
     Private Sub CmdSalir_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSalir.MouseEnter
-        BtnCancelar = True
+        BtnCancelar = cmdSalir.Enabled
     End Sub
 
     Private Sub CmdSalir_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSalir.MouseHover
-        BtnCancelar = True
+        BtnCancelar = cmdSalir.Enabled
     End Sub
 
     Private Sub CmdSalir_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSalir.MouseLeave
@@ -141,11 +142,11 @@ Partial Public Class frmAbcDevoluciones
     End Sub
 
     Private Sub CmdCancelar_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseEnter
-        BtnCancelar = True
+        BtnCancelar = cmdCancela.Enabled
     End Sub
 
     Private Sub CmdCancelar_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseHover
-        BtnCancelar = True
+        BtnCancelar = cmdCancela.Enabled
     End Sub
 
     Private Sub CmdCancelar_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseLeave

@@ -138,11 +138,12 @@ Public Class DevolucionesTests
 
     <Fact>
     Public Sub NuevoDespuesDeCancelarConElPunteroSobreCancelarBuscaElProveedor()
-        B("cmdNuevo").PerformClick()
-        ' Cancelar se deshabilita bajo el puntero y ya no recibe MouseLeave.
+        Elegir(Mov(9101, "2024/03/05", 100, "PROVEEDOR", "501", "CAPTURA"))
+        B("cmdConsultar").PerformClick()
+        ' Cancelar se deshabilita bajo el puntero: no recibe MouseLeave y Mono aun le manda MouseHover.
         GetType(Control).GetMethod("OnMouseEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B("cmdCancela"), {EventArgs.Empty})
-        Responder(DialogResult.OK)
         B("cmdCancela").PerformClick()
+        GetType(Control).GetMethod("OnMouseHover", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B("cmdCancela"), {EventArgs.Empty})
         B("cmdNuevo").PerformClick()
         F.txtCodProveedor.Text = "9101"
         PierdeFoco(F.txtCodProveedor)
