@@ -137,8 +137,12 @@ Public Class frmAuxCuentasCTB
             Barra.Value = 80
         End While
         Respuestalocal.Close()
-        ' Rebinding raises Grid_RowsAdded for each row, which applies colors and button labels.
+        ' Grid_RowsAdded applies colors and button labels. It is applied to each row here, since
+        ' Mono raises no RowsAdded for rows that come from the DataSource.
         Grid.DataSource = DtAuxiliar
+        For Fila As Integer = 0 To Grid.Rows.Count - 1
+            Grid_RowsAdded(Grid, New DataGridViewRowsAddedEventArgs(Fila, 1))
+        Next
 
         Me.Cursor = Cursors.Default
         Barra.Value = Barra.Maximum

@@ -88,8 +88,9 @@ Public Class AuxiliaresTests
         Dim F = AbrirAuxiliar()
         Dim Cols = {"ColOrden", "ColCuentaCtb", "ColSucursal", "ColNumeroDet", "ColDebe", "ColHaber", "ColSaldoActual"}
         Dim Filas = Enumerable.Range(0, F.Grid.Rows.Count).Select(Function(R) Fila(F.Grid, R, Cols)).ToList()
-        ' (El DataGridView de Mono no lanza RowsAdded con filas enlazadas: las etiquetas Ver/Revertir y
-        ' los colores de Grid_RowsAdded no se revisan aquí.)
+        ' Ver/Revertir solo en las filas con póliza; el saldo inicial va teñido y el movimiento no.
+        Assert.Equal({"|", "Ver|Revertir"}, {Fila(F.Grid, 0, "ColVerPoliza", "ColRevertirPoliza"), Fila(F.Grid, 1, "ColVerPoliza", "ColRevertirPoliza")})
+        Assert.Equal({Drawing.Color.LightCyan, Drawing.Color.Empty}, {F.Grid.Rows(0).DefaultCellStyle.BackColor, F.Grid.Rows(1).DefaultCellStyle.BackColor})
         ' Saldo inicial = saldo del mes anterior + la póliza del día 2; las acreedoras en positivo; la del T2 entra con TODAS.
         Assert.Equal({"0|1101.01|||0.00|0.00|1,100.00", "1|1101.01|T1|1|500.00|0.00|1,600.00", "1|1101.01|T2|4|50.00|0.00|1,650.00",
                       "1|1101.01|T1|2|0.00|200.00|1,450.00", "2|1101.01|||550.00|200.00|1,450.00",
