@@ -127,7 +127,9 @@ Partial Public Class frmAbcDevoluciones
     ''' <summary>
     ''' BtnCancelar is True only while the pointer is over Salir or Cancelar while that button is
     ''' enabled (Mono raises MouseHover on a button disabled under the pointer), and it is cleared on
-    ''' leave or once Cancelar has done its work.
+    ''' leave or once Cancelar has done its work. Cancelar also sets it on MouseMove: once it was
+    ''' disabled under the pointer, Mono raises no MouseEnter (nor, after a dialog, MouseHover) when
+    ''' the pointer comes back onto it.
     ''' </summary>
     Private Sub CmdSalir_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSalir.MouseEnter
         BtnCancelar = cmdSalir.Enabled
@@ -141,7 +143,7 @@ Partial Public Class frmAbcDevoluciones
         BtnCancelar = False
     End Sub
 
-    Private Sub CmdCancelar_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseEnter
+    Private Sub CmdCancelar_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseEnter, cmdCancela.MouseMove
         BtnCancelar = cmdCancela.Enabled
     End Sub
 

@@ -148,6 +148,14 @@ Public Class DevolucionesTests
         F.txtCodProveedor.Text = "9101"
         PierdeFoco(F.txtCodProveedor)
         Assert.Equal({"PROV UNO TDEV", "AAA-010101-AA1"}, {F.txtNomProveedor.Text, F.txtRFC.Text})
+        ' Vuelto a habilitar bajo el puntero, Cancelar no recibe MouseEnter en Mono; sí MouseMove.
+        Responder(DialogResult.OK)
+        B("cmdCancela").PerformClick()
+        B("cmdNuevo").PerformClick()
+        GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B("cmdCancela"), {New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0)})
+        F.txtCodProveedor.Text = "9101"
+        PierdeFoco(F.txtCodProveedor)
+        Assert.Equal("", F.txtNomProveedor.Text)
     End Sub
 
     <Fact>
