@@ -376,47 +376,57 @@ hell:
 
     End Function
 
+    Private Sub MuestraValidaCuenta(ByVal txtIni As System.Windows.Forms.Control, ByVal txtFin As System.Windows.Forms.Control)
+        If NetVariables.BtnCancelar Or Trim(txtFin.Text) = "" Then
+            Exit Sub
+        End If
+        Dim sMsg As String = ValidaCuenta(txtIni.Text & txtFin.Text)
+        If Not String.IsNullOrEmpty(sMsg) Then
+            Call MsgBox(sMsg, vbExclamation, "Cuenta Contable")
+        End If
+    End Sub
+
     ''' <summary>
-    ''' Validates only the suffix box text, when focus leaves it.
+    ''' Validates the prefix followed by the suffix, when focus leaves the suffix box.
     ''' </summary>
     Private Sub Txt_Almacen_LostFocus(sender As Object, e As System.EventArgs) Handles Txt_Almacen_Fin.LostFocus
-        Call ValidaCuenta(Txt_Almacen_Fin.Text)
+        Call MuestraValidaCuenta(Txt_Almacen_Ini, Txt_Almacen_Fin)
     End Sub
 
     Private Sub Txt_Ventas_LostFocus(sender As Object, e As System.EventArgs) Handles Txt_Ventas_Fin.LostFocus
-        Call ValidaCuenta(Txt_Ventas_Fin.Text)
+        Call MuestraValidaCuenta(Txt_Ventas_Ini, Txt_Ventas_Fin)
     End Sub
 
     Private Sub Txt_Canc_LostFocus(sender As Object, e As System.EventArgs) Handles Txt_Canc_Fin.LostFocus
-        Call ValidaCuenta(Txt_Canc_Fin.Text)
+        Call MuestraValidaCuenta(Txt_Canc_Ini, Txt_Canc_Fin)
     End Sub
 
     Private Sub txt_Devo_LostFocus(sender As Object, e As System.EventArgs) Handles txt_Devo_Fin.LostFocus
-        Call ValidaCuenta(txt_Devo_Fin.Text)
+        Call MuestraValidaCuenta(txt_Devo_Ini, txt_Devo_Fin)
     End Sub
 
     Private Sub txt_DevoRefact_LostFocus(sender As Object, e As System.EventArgs) Handles txt_DevoRefact_Fin.LostFocus
-        Call ValidaCuenta(txt_DevoRefact_Fin.Text)
+        Call MuestraValidaCuenta(txt_DevoRefact_Ini, txt_DevoRefact_Fin)
     End Sub
 
     Private Sub txt_TransferOri_LostFocus(sender As Object, e As System.EventArgs) Handles txt_TransferOri_Fin.LostFocus
-        Call ValidaCuenta(txt_TransferOri_Fin.Text)
+        Call MuestraValidaCuenta(txt_TransferOri_Ini, txt_TransferOri_Fin)
     End Sub
 
     Private Sub txt_TransferDes_LostFocus(sender As Object, e As System.EventArgs) Handles txt_TransferDes_Fin.LostFocus
-        Call ValidaCuenta(txt_TransferDes_Fin.Text)
+        Call MuestraValidaCuenta(txt_TransferDes_Ini, txt_TransferDes_Fin)
     End Sub
 
     Private Sub txt_GtiaNoReem_LostFocus(sender As Object, e As System.EventArgs) Handles txt_GtiaNoReem_Fin.LostFocus
-        Call ValidaCuenta(txt_GtiaNoReem_Fin.Text)
+        Call MuestraValidaCuenta(txt_GtiaNoReem_Ini, txt_GtiaNoReem_Fin)
     End Sub
 
     Private Sub txt_GtiaReem_LostFocus(sender As Object, e As System.EventArgs) Handles txt_GtiaReem_Fin.LostFocus
-        Call ValidaCuenta(txt_GtiaReem_Fin.Text)
+        Call MuestraValidaCuenta(txt_GtiaReem_Ini, txt_GtiaReem_Fin)
     End Sub
 
     Private Sub txt_Costos_LostFocus(sender As Object, e As System.EventArgs) Handles txt_Costos_Fin.LostFocus
-        Call ValidaCuenta(txt_Costos_Fin.Text)
+        Call MuestraValidaCuenta(txt_Costos_Ini, txt_Costos_Fin)
     End Sub
 
 #End Region

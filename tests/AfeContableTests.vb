@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 ''' <summary>
 ''' frmAbcAfeContableAlmacen abierta desde el menú de MdiPrincipal, con la empresa TAFE1 y la
 ''' división TAD (departamento TAP, familias TAF1 y TAF2, artículos TAA1..TAA3) propias.
@@ -232,5 +234,15 @@ Public Class AfeContableTests
         Assert.Equal("La cuenta digitada, no es un nivel afectable", F.ValidaCuenta("1101"))
         Assert.Equal("La cuenta digitada se encuentra dada de baja (logica)", F.ValidaCuenta("1101.02"))
         Assert.Null(F.ValidaCuenta("@ctafamilia"))
+        'Al dejar un sufijo se valida el prefijo seguido del sufijo, y solo se avisa si no sirve.
+        Dim Deja = Sub(C As Control) GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {EventArgs.Empty})
+        F.Txt_Almacen_Ini.Text = "1101"
+        F.Txt_Almacen_Fin.Text = ".01"
+        Deja(F.Txt_Almacen_Fin)
+        Assert.Empty(Mensajes)
+        F.txt_Devo_Fin.Text = ".99"
+        Responder(DialogResult.OK)
+        Deja(F.txt_Devo_Fin)
+        Assert.Equal("No Existe", Mensajes.Single())
     End Sub
 End Class
