@@ -163,6 +163,7 @@ Public Class frmCtbReorgAfect
 ' The rows added before the failure stay in the grid.
 L0:
         Barra.Value = Barra.Maximum
+        If Not RegID Is Nothing Then RegID.Close()
         RegID = Nothing
         Cursor = Nothing
         Me.Cursor = Cursors.Default
@@ -278,6 +279,10 @@ L0:
 
 ' Updates committed before the error are not undone here.
 L0:
+        If Not Transaccion Is Nothing Then
+            If Not Transaccion.Connection Is Nothing Then Transaccion.Rollback()
+            Transaccion.Dispose()
+        End If
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, vbOKOnly, "Error (Error al Actualizar Afectaciones)")
     End Sub
