@@ -88,8 +88,8 @@ L0:
         Cmm = New SqlClient.SqlCommand(StrSql, Glb_cnnServer)
         Cmm.Parameters.AddWithValue("@Id_empresa", Trim(MdiPrincipal.CboEmpresas.Text))
         If Len(Trim(Me.TxtMayor.Text)) > 0 Then Cmm.Parameters.AddWithValue("@id_mayor", Trim(Me.TxtMayor.Text))
-        Dr = Cmm.ExecuteReader
         Cmm.CommandTimeout = Tope
+        Dr = Cmm.ExecuteReader
 
         If Dr.HasRows Then
             While Dr.Read
@@ -156,6 +156,7 @@ L0:
 
 L0:
         Barra.Value = Barra.Maximum
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         Cmm = Nothing
         Me.Cursor = Cursors.Default
@@ -233,10 +234,18 @@ L0:
 
                 Transa = Glb_cnnServer.BeginTransaction()
 
+                Dim Afectadas As Integer
+                Try
+                    Afectadas = ActualizaNivelCuenta(Id_empresa_aux, Id_Cuenta, NivelNew, Transa)
+                Catch
+                    Afectadas = 0
+                End Try
+
                 ' Zero rows affected means no account matched this company and code, and that
                 ' counts as a failure.
-                If Not ActualizaNivelCuenta(Id_empresa_aux, Id_Cuenta, NivelNew, Transa) > 0 Then 'Al querer actualizar la cuenta saco error el sistema
+                If Not Afectadas > 0 Then 'Al querer actualizar la cuenta saco error el sistema
                     Transa.Rollback()
+                    Transa.Dispose()
                     Me.Cursor = Cursors.Default
                     MsgBox("Ocurrio un Error al Actualizar Afectabilidad en la Cuenta '" & Id_Cuenta & "'.", MsgBoxStyle.Critical, "Error (Roll Back en Cuenta Efectuado)")
                     Exit Sub
