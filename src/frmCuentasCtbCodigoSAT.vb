@@ -202,6 +202,7 @@ Public Class frmCuentasCtbCodigoSAT
         Exit Sub
 L0:
         Cursor = Cursors.Default
+        If rdr IsNot Nothing Then rdr.Close()
         rdr = Nothing
         cmd = Nothing
 
@@ -281,6 +282,7 @@ L0:
                 MsgBox("Error Al Actualizar Codigo del SAT, Transaccion Cancelada Por Completo", MsgBoxStyle.Critical, "Actualizacion Cancelada")
                 ' After a rollback the grid stays in edit mode with the user's edits, so they can
                 ' be corrected and saved again.
+                Cursor = Cursors.Default
                 Exit Sub
             End If
         End If

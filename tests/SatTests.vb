@@ -217,6 +217,7 @@ Public Class SatTests
         Responder(DialogResult.Yes, DialogResult.OK)
         Clic(F, "CmdGuardar")
         Assert.Contains("Transaccion Cancelada Por Completo", Mensajes(1))
+        Assert.Equal(Cursors.Default, F.Cursor)
         Assert.Equal({"998", "998.01"}, {"5101", "5101.01"}.Select(Function(c) Campo("CodigoSAT", c)))
         Assert.Equal("998.01", F.Grid.Rows(0).Cells("ColCodigoSAT").Value)
         Responder(DialogResult.OK)
