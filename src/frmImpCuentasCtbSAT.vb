@@ -158,6 +158,8 @@ Public Class frmImpCuentasCtbSAT
         '-----------------------------------------
         If Control = 0 Then
             MsgBox("La hoja especificada : " & Trim(NombreHoja) & " no existe en el Archivo de Excel")
+            L.Close(False)
+            app.Quit()
             Exit Sub
         End If
         '--------------------------------------------------------------------
@@ -231,7 +233,7 @@ Public Class frmImpCuentasCtbSAT
     End Sub
     ''' <summary>
     ''' Offers to replace an existing catalog, then inserts every grid row. Errors after On Error
-    ''' jump to L0, which resets the cursor and shows the message.
+    ''' jump to L0, which resets the cursor, shows the message and rolls back an open transaction.
     ''' </summary>
     Private Sub CmdImportarCuentas_Click(sender As Object, e As EventArgs) Handles CmdImportarCuentas.Click
         '----------------------------------------------------
@@ -302,6 +304,10 @@ Public Class frmImpCuentasCtbSAT
 L0:
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, vbCritical, "Error ( ActualizarColumnas )")
+        If Not Transa Is Nothing Then
+            Transa.Rollback()
+            Transa = Nothing
+        End If
     End Sub
     ''' <summary>
     ''' Inserts one row into CuentasCtbSat within the given transaction and returns True on success.
