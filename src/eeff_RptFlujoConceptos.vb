@@ -347,6 +347,7 @@ Public Class eeff_RptFlujoConceptos
         Exit Function
 L0:
         SQL = Nothing
+        If Not DR Is Nothing Then DR.Close()
         DR = Nothing
         TraerDatos = False
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerDatosReporte )")

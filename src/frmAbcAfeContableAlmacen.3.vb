@@ -323,6 +323,7 @@ Partial Public Class frmAbcAfeContableAlmacen
         Exit Sub
 
 ErrHandler:
+        If Not tmpReader Is Nothing Then tmpReader.Close()
         ' Only the cursor is restored before the message, because the grid may already be partly
         ' filled.
         Cursor = Cursors.Default
@@ -384,6 +385,7 @@ ErrHandler:
 ErrHandler:
 
         cmd = Nothing
+        If Not tmpReader Is Nothing Then tmpReader.Close()
         tmpReader = Nothing
         ' Any error, including a failed query or a bad column name, makes the function report
         ' False.
@@ -445,6 +447,7 @@ ErrHandler:
 ErrHandler:
 
         cmd = Nothing
+        If Not tmpReader Is Nothing Then tmpReader.Close()
         tmpReader = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerCtasCliTipoDoctos )")
     End Sub

@@ -1016,6 +1016,7 @@ Public Class frmBalanzaComFechas
 
 L0:
 
+        If Not Reader Is Nothing Then Reader.Close()
         Reader = Nothing
         Comm = Nothing
         Me.Cursor = Cursors.Default
