@@ -2,7 +2,7 @@ Partial Public Class frmAbcAfeContableAlmacen
     Inherits System.Windows.Forms.Form
 
     Private Function ModificaAfeContable() As Boolean
-        On Error GoTo hell
+        On Error GoTo ErrHandler
         Dim stSql As String = ""
 
         'Modifica el registro
@@ -71,14 +71,14 @@ Partial Public Class frmAbcAfeContableAlmacen
 
 ' Any failure after On Error jumps here, shows the message and returns False. The update is a
 ' single statement, so nothing is partly applied.
-hell:
+ErrHandler:
         cmdGraba = Nothing
         ModificaAfeContable = False
         Call MsgBox(Err.Description, vbCritical, "Error ( ModificaAfeContable )")
     End Function
 
     Private Function EliminaAfeContable() As Boolean
-        On Error GoTo hell
+        On Error GoTo ErrHandler
         Dim stSql As String = ""
 
         'Elimina el registro
@@ -100,7 +100,7 @@ hell:
 
         Return True
 
-hell:
+ErrHandler:
         cmdGraba = Nothing
         EliminaAfeContable = False
         Call MsgBox(Err.Description, vbOKOnly, "Error ( EliminaAfeContable )")
@@ -313,7 +313,7 @@ hell:
         SSTab.SelectedTab = TabConsulta
     End Sub
 
-    Private Sub frmAbcAfeContable_SizeChanged(sender As Object, e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub frmAbcAfeContableAlmacen_SizeChanged(sender As Object, e As System.EventArgs) Handles Me.SizeChanged
         ' Errors raised while resizing are ignored.
         On Error Resume Next
         ' SSTab is sized first because the grid height derives from it. For example, a 600 form
@@ -330,7 +330,7 @@ hell:
     Private Sub CmdSalir_Click(sender As System.Object, e As System.EventArgs) Handles CmdSalir.Click
         Me.Close()
     End Sub
-#Region "DETALLES CUENTAS SCriptases"
+#Region "DETALLES CUENTAS"
     ''' <summary>
     ''' Returns the account name, or an error text, or an empty string, and returns Nothing for a
     ''' blank account.
@@ -389,43 +389,43 @@ hell:
     ''' <summary>
     ''' Validates the prefix followed by the suffix, when focus leaves the suffix box.
     ''' </summary>
-    Private Sub Txt_Almacen_LostFocus(sender As Object, e As System.EventArgs) Handles Txt_Almacen_Fin.LostFocus
+    Private Sub Txt_Almacen_Fin_LostFocus(sender As Object, e As System.EventArgs) Handles Txt_Almacen_Fin.LostFocus
         Call MuestraValidaCuenta(Txt_Almacen_Ini, Txt_Almacen_Fin)
     End Sub
 
-    Private Sub Txt_Ventas_LostFocus(sender As Object, e As System.EventArgs) Handles Txt_Ventas_Fin.LostFocus
+    Private Sub Txt_Ventas_Fin_LostFocus(sender As Object, e As System.EventArgs) Handles Txt_Ventas_Fin.LostFocus
         Call MuestraValidaCuenta(Txt_Ventas_Ini, Txt_Ventas_Fin)
     End Sub
 
-    Private Sub Txt_Canc_LostFocus(sender As Object, e As System.EventArgs) Handles Txt_Canc_Fin.LostFocus
+    Private Sub Txt_Canc_Fin_LostFocus(sender As Object, e As System.EventArgs) Handles Txt_Canc_Fin.LostFocus
         Call MuestraValidaCuenta(Txt_Canc_Ini, Txt_Canc_Fin)
     End Sub
 
-    Private Sub txt_Devo_LostFocus(sender As Object, e As System.EventArgs) Handles txt_Devo_Fin.LostFocus
+    Private Sub txt_Devo_Fin_LostFocus(sender As Object, e As System.EventArgs) Handles txt_Devo_Fin.LostFocus
         Call MuestraValidaCuenta(txt_Devo_Ini, txt_Devo_Fin)
     End Sub
 
-    Private Sub txt_DevoRefact_LostFocus(sender As Object, e As System.EventArgs) Handles txt_DevoRefact_Fin.LostFocus
+    Private Sub txt_DevoRefact_Fin_LostFocus(sender As Object, e As System.EventArgs) Handles txt_DevoRefact_Fin.LostFocus
         Call MuestraValidaCuenta(txt_DevoRefact_Ini, txt_DevoRefact_Fin)
     End Sub
 
-    Private Sub txt_TransferOri_LostFocus(sender As Object, e As System.EventArgs) Handles txt_TransferOri_Fin.LostFocus
+    Private Sub txt_TransferOri_Fin_LostFocus(sender As Object, e As System.EventArgs) Handles txt_TransferOri_Fin.LostFocus
         Call MuestraValidaCuenta(txt_TransferOri_Ini, txt_TransferOri_Fin)
     End Sub
 
-    Private Sub txt_TransferDes_LostFocus(sender As Object, e As System.EventArgs) Handles txt_TransferDes_Fin.LostFocus
+    Private Sub txt_TransferDes_Fin_LostFocus(sender As Object, e As System.EventArgs) Handles txt_TransferDes_Fin.LostFocus
         Call MuestraValidaCuenta(txt_TransferDes_Ini, txt_TransferDes_Fin)
     End Sub
 
-    Private Sub txt_GtiaNoReem_LostFocus(sender As Object, e As System.EventArgs) Handles txt_GtiaNoReem_Fin.LostFocus
+    Private Sub txt_GtiaNoReem_Fin_LostFocus(sender As Object, e As System.EventArgs) Handles txt_GtiaNoReem_Fin.LostFocus
         Call MuestraValidaCuenta(txt_GtiaNoReem_Ini, txt_GtiaNoReem_Fin)
     End Sub
 
-    Private Sub txt_GtiaReem_LostFocus(sender As Object, e As System.EventArgs) Handles txt_GtiaReem_Fin.LostFocus
+    Private Sub txt_GtiaReem_Fin_LostFocus(sender As Object, e As System.EventArgs) Handles txt_GtiaReem_Fin.LostFocus
         Call MuestraValidaCuenta(txt_GtiaReem_Ini, txt_GtiaReem_Fin)
     End Sub
 
-    Private Sub txt_Costos_LostFocus(sender As Object, e As System.EventArgs) Handles txt_Costos_Fin.LostFocus
+    Private Sub txt_Costos_Fin_LostFocus(sender As Object, e As System.EventArgs) Handles txt_Costos_Fin.LostFocus
         Call MuestraValidaCuenta(txt_Costos_Ini, txt_Costos_Fin)
     End Sub
 
@@ -472,7 +472,7 @@ hell:
         Dim Valor As String
         Valor = txtCtaFin.Text
 
-        ' This fires Txt_Almacen_TextChanged, which copies the value into the cost, delivery-note
+        ' This fires Txt_Almacen_Fin_TextChanged, which copies the value into the cost, delivery-note
         ' cost and transfer suffixes before the assignments below repeat them. Unlike txtCtaini,
         ' this fills every suffix box, including VOR.
         Txt_Almacen_Fin.Text = Valor
@@ -502,7 +502,7 @@ hell:
 
     End Sub
 
-    Private Sub Txt_Almacen_TextChanged(sender As Object, e As System.EventArgs) Handles Txt_Almacen_Fin.TextChanged
+    Private Sub Txt_Almacen_Fin_TextChanged(sender As Object, e As System.EventArgs) Handles Txt_Almacen_Fin.TextChanged
         Dim Valor As String
         Valor = Txt_Almacen_Fin.Text
 

@@ -10,7 +10,7 @@ Partial Public Class frmAbcAfeContableAlmacen
 
         ' If a column looked up below is missing, the lookup returns Nothing and the property
         ' access fails. Control then jumps to the handler, and the font line is skipped.
-        On Error GoTo Error_Renamed
+        On Error GoTo ErrHandler
 
         ' Columns are found by their Name string, so these names must match ColFum and
         ' ColId_Usuario as declared above. Renaming a column breaks the lookup.
@@ -25,7 +25,7 @@ Partial Public Class frmAbcAfeContableAlmacen
         ' show a message.
         Exit Sub
 
-Error_Renamed:
+ErrHandler:
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( FormateaGrid )")
     End Sub
     ''' <summary>

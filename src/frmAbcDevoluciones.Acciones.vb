@@ -143,15 +143,15 @@ Partial Public Class frmAbcDevoluciones
         BtnCancelar = False
     End Sub
 
-    Private Sub CmdCancelar_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseEnter, cmdCancela.MouseMove
+    Private Sub CmdCancela_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseEnter, cmdCancela.MouseMove
         BtnCancelar = cmdCancela.Enabled
     End Sub
 
-    Private Sub CmdCancelar_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseHover
+    Private Sub CmdCancela_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseHover
         BtnCancelar = cmdCancela.Enabled
     End Sub
 
-    Private Sub CmdCancelar_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseLeave
+    Private Sub CmdCancela_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancela.MouseLeave
         BtnCancelar = False
     End Sub
 

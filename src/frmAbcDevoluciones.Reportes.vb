@@ -54,7 +54,7 @@ Partial Public Class frmAbcDevoluciones
     ''' True only when at least one row was read.
     ''' </summary>
     Private Function GeneraReporteIVA() As Boolean
-        On Error GoTo Error_Renamed
+        On Error GoTo L0
         Dim vsql As String
         vsql = SqlReporte()
         ' False is set before the query runs, so an error jump or an empty result never reports
@@ -102,7 +102,7 @@ Partial Public Class frmAbcDevoluciones
 
 ' On any error the cursor is restored, False is returned, and the error text is shown with the
 ' function name.
-Error_Renamed:
+L0:
         Cmd = Nothing
         If Not dtr Is Nothing Then dtr.Close()
         dtr = Nothing
@@ -116,7 +116,7 @@ Error_Renamed:
     ''' only when rows were read.
     ''' </summary>
     Private Function GeneraReporteIVADet() As Boolean
-        On Error GoTo Error_Renamed
+        On Error GoTo L0
         Dim vsql As String
         vsql = SqlReporteDet()
         GeneraReporteIVADet = False
@@ -153,7 +153,7 @@ Error_Renamed:
 
         Exit Function
 
-Error_Renamed:
+L0:
         Cmd = Nothing
         If Not dtr Is Nothing Then dtr.Close()
         dtr = Nothing
@@ -167,7 +167,7 @@ Error_Renamed:
     ''' Fills DtCuentas with totals per cheque and month. It returns True only when rows were read.
     ''' </summary>
     Private Function GeneraReporteIVADetCheque() As Boolean
-        On Error GoTo Error_Renamed
+        On Error GoTo L0
         Dim vsql As String
         vsql = SqlReporteDetalle2()
         GeneraReporteIVADetCheque = False
@@ -206,7 +206,7 @@ Error_Renamed:
 
         Exit Function
 
-Error_Renamed:
+L0:
         Cmd = Nothing
         If Not dtr Is Nothing Then dtr.Close()
         dtr = Nothing

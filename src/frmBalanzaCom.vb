@@ -549,7 +549,7 @@ Public Class frmBalanzaCom
 
     End Sub
 
-    Private Sub CmdCancelar_MouseEnter(sender As Object, e As EventArgs) Handles CmdSalir.MouseEnter
+    Private Sub CmdSalir_MouseEnter(sender As Object, e As EventArgs) Handles CmdSalir.MouseEnter
         BtnCancelar = True
     End Sub
 
@@ -704,7 +704,7 @@ Public Class frmBalanzaCom
     End Function
 
 
-    Private Sub BtnCatalogoAlSat_Click(sender As Object, e As EventArgs) Handles BtnBalanzaAlSat.Click
+    Private Sub BtnBalanzaAlSat_Click(sender As Object, e As EventArgs) Handles BtnBalanzaAlSat.Click
 
         txtRfc.Text = Glb_Rfc_Empresa
 

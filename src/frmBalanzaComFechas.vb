@@ -609,7 +609,7 @@ Public Class frmBalanzaComFechas
     ''' <summary>
     ''' Entering or hovering over Salir sets the flag; leaving it clears it.
     ''' </summary>
-    Private Sub CmdCancelar_MouseEnter(sender As Object, e As EventArgs) Handles CmdSalir.MouseEnter
+    Private Sub CmdSalir_MouseEnter(sender As Object, e As EventArgs) Handles CmdSalir.MouseEnter
         BtnCancelar = True
     End Sub
 

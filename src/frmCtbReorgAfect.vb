@@ -32,7 +32,7 @@ Public Class frmCtbReorgAfect
 
     End Sub
 
-    Private Sub frmCtbrReorgAfect_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmCtbReorgAfect_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         VOficina.btnMostrar(cmdRefrescar)
         FormateaGrid()
     End Sub
@@ -194,7 +194,7 @@ L0:
         Return Registros
     End Function
 
-    Private Sub frmCtbrReorgAfect_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
+    Private Sub frmCtbReorgAfect_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
         On Error Resume Next
         SSTab.Height = Me.Height - FrameAcciones.Height - 40
     End Sub

@@ -36,7 +36,7 @@ L0:
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error al Dar Formato al Grid")
     End Sub
 
-    Private Sub frmCtbrReorganizarNiveles_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCtbReorganizarNiveles_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         VOficina.btnMostrar(cmdRefrescar)
 
@@ -187,7 +187,7 @@ L0:
 
         Return count
     End Function
-    Private Sub frmCtbrReorganizarNiveles_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub frmCtbReorganizarNiveles_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         On Error Resume Next
         SSTab.Height = Me.Height - FrameAcciones.Height - 40
     End Sub

@@ -33,7 +33,7 @@ Public Class frmCuentasCtbCodigoSAT
 
     End Sub
 
-    Private Sub frmAbcConceptos_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
+    Private Sub frmCuentasCtbCodigoSAT_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
         On Error Resume Next
 
         SSTab.Height = Me.Height - 40
@@ -221,7 +221,7 @@ L0:
         Close()
     End Sub
 
-    Private Sub BtnActivarEdicion_Click(sender As Object, e As EventArgs) Handles CmdActivarEdicion.Click
+    Private Sub CmdActivarEdicion_Click(sender As Object, e As EventArgs) Handles CmdActivarEdicion.Click
 
         ' Edit mode needs at least one account row besides the blank trailer.
         If Grid.Rows.Count >= 2 Then
@@ -237,7 +237,7 @@ L0:
 
     End Sub
 
-    Private Sub BtnGuardar_Click(sender As Object, e As EventArgs) Handles CmdGuardar.Click
+    Private Sub CmdGuardar_Click(sender As Object, e As EventArgs) Handles CmdGuardar.Click
 
         If MsgBox("Desea Actualizar los Cambios Realizados a las Cuentas Contables", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar Cambios") = MsgBoxResult.Yes Then
 
@@ -304,7 +304,7 @@ L0:
 
     End Sub
 
-    Private Sub BtnCancelar_Click(sender As Object, e As EventArgs) Handles CmdCancelar.Click
+    Private Sub CmdCancelar_Click(sender As Object, e As EventArgs) Handles CmdCancelar.Click
         MsgBox("Edicion Cancelada", MsgBoxStyle.Information, "Edicion Cancelada")
         CmdActivarEdicion.Enabled = True
         Grid.EditMode = DataGridViewEditMode.EditProgrammatically

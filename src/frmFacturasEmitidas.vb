@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Public Class frmFacturasEmitidas
-    Private Sub frmFacturasRecibidas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFacturasEmitidas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         VOficina.btnMostrar(cmdRefrescar)
         FormateaGrid()
         VOficina.CargaRFCEmpresas(CboRfcReceptorConsulta, True)
@@ -41,7 +41,7 @@ Public Class frmFacturasEmitidas
         Grid.Columns("ColFechaTimbrado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.DefaultCellStyle.Font = New Font("Arial", 8.25, FontStyle.Regular)
     End Sub
-    Private Sub frmFacturasRecibidas_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
+    Private Sub frmFacturasEmitidas_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
         On Error Resume Next
         ' Height includes the title bar and borders; the 40 allows for them so the tab fits above
         ' the docked frame.
