@@ -130,7 +130,7 @@ ErrHandler:
         Call Reset()
         ' Action codes used by this form: 1 insert, 2 edit, 3 view, 4 delete. CmdAceptar and
         ' CmdCancela branch on them.
-        NetVariables.AccionAfeContables = 2
+        NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Modificar
 
         ' The key of the current grid row is kept in these fields for TraerDatosAfContable to
         ' reload.
@@ -159,7 +159,7 @@ ErrHandler:
             Exit Sub
         End If
 
-        NetVariables.AccionAfeContables = 3
+        NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Consulta
 
         Empresa = (Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEmpresa").Value.ToString)
         sDiv = (Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColDivision").Value.ToString)
@@ -185,7 +185,7 @@ ErrHandler:
             Exit Sub
         End If
 
-        NetVariables.AccionAfeContables = 4
+        NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Eliminar
 
         Empresa = (Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEmpresa").Value.ToString)
         sDiv = (Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColDivision").Value.ToString)
@@ -206,19 +206,19 @@ ErrHandler:
 
     Private Sub CmdAceptar_Click(sender As System.Object, e As System.EventArgs) Handles CmdAceptar.Click
 
-        If NetVariables.AccionAfeContables = 1 Or NetVariables.AccionAfeContables = 2 Then
+        If NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Altas Or NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Modificar Then
             ' A save in insert or edit mode becomes an update when the five-part key already
             ' exists and an insert when it does not. Changing division, department, family or item
             ' while editing therefore adds a new row and leaves the old one as it was.
             If VOficina.ExisteAfeContable_Almacen(Trim(NetVariables.Glb_Id_Empresa), Trim(txtDiv.Text), Trim(txtDep.Text), Trim(txtFam.Text), Trim(txt_Articulo.Text)) >= 1 Then
-                NetVariables.AccionAfeContables = 2 'se modificara
+                NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Modificar 'se modificara
             Else
-                NetVariables.AccionAfeContables = 1
+                NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Altas
             End If
         End If
 
         Select Case NetVariables.AccionAfeContables
-            Case 1
+            Case Enumerados.ENTIPOACCION.Altas
                 ' On an insert, the grid is refreshed only after success.
                 If InsertaAfeContable() Then
                     Call MsgBox("El Registro Se Inserto Correctamente", vbInformation, "Afectacion Contable Almacen")
@@ -229,7 +229,7 @@ ErrHandler:
                     Call RellenaGrid()
                 End If
 
-            Case 2
+            Case Enumerados.ENTIPOACCION.Modificar
                 If MsgBox("Modificar La Afectacion Contable  ?", vbYesNo + vbQuestion, "Confirmar") = vbYes Then
                     If ModificaAfeContable() Then
                         Call Reset()
@@ -243,13 +243,13 @@ ErrHandler:
                     Call RellenaGrid()
                 End If
 
-            Case 3
+            Case Enumerados.ENTIPOACCION.Consulta
                 Call Reset()
                 SSTab.SelectedTab = TabConsulta
                 Call ActivaAcciones()
                 Call DesActivaOpciones()
 
-            Case 4
+            Case Enumerados.ENTIPOACCION.Eliminar
                 If MsgBox("Deseas Eliminar la Afectacion Contable ?", vbYesNo + vbQuestion, "Confirmar") = vbYes Then
                     If EliminaAfeContable() Then
                         Call Reset()
@@ -296,14 +296,14 @@ ErrHandler:
         Select Case NetVariables.AccionAfeContables
             ' Every action code except view shows the cancel notice. Any other value only returns
             ' to the query tab.
-            Case 1, 2, 4, 5, 6, 7
+            Case Enumerados.ENTIPOACCION.Altas, Enumerados.ENTIPOACCION.Modificar, Enumerados.ENTIPOACCION.Eliminar, Enumerados.ENTIPOACCION.Cancelar, Enumerados.ENTIPOACCION.Actualizar, Enumerados.ENTIPOACCION.DesActualiza
                 Call MsgBox("Accion Cancelada", vbExclamation, "Cancelar")
                 Call Reset()
                 SSTab.SelectedTab = TabConsulta
                 Call ActivaAcciones()
                 Call DesActivaOpciones()
                 Call DesActivaControles()
-            Case 3
+            Case Enumerados.ENTIPOACCION.Consulta
                 Call Reset()
                 SSTab.SelectedTab = TabConsulta
                 Call ActivaAcciones()
@@ -343,7 +343,7 @@ ErrHandler:
 
         ' Existence, "afectable" and "baja" checks run only in insert or edit mode. In other modes
         ' the function returns Nothing.
-        If Trim(NetVariables.AccionAfeContables) = 1 Or Trim(NetVariables.AccionAfeContables) = 2 Then
+        If NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Altas Or NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Modificar Then
             ' An account containing "@" is skipped without a lookup, and the function returns
             ' Nothing.
             If InStr(Trim(sCuenta), "@", CompareMethod.Text) >= 1 Or Trim(sCuenta) = "" Then
@@ -440,7 +440,7 @@ ErrHandler:
     ''' not loop.
     ''' </summary>
     Private Sub chkPorArtiE_CheckedChanged(sender As Object, e As System.EventArgs) Handles chkPorArtiE.CheckedChanged
-        If NetVariables.AccionAfeContables = 1 Or NetVariables.AccionAfeContables = 2 Then
+        If NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Altas Or NetVariables.AccionAfeContables = Enumerados.ENTIPOACCION.Modificar Then
             If Not chkPorArtiE.Checked Then
                 If ValidaAfContableNivelInferior() Then
                     MsgBox("No es posible quitar la afectacion por Articulo ya que ahi configurados registros de nuvel inferior")

@@ -193,7 +193,7 @@ Partial Public Class frmAbcDevoluciones
                 DatosProveedorRfc = Trim(rsT.Item("Nombre"))
                 ' Only while creating (1) or modifying (2) is the RFC dialog offered and the tax
                 ' fields are filled. A lookup in any other mode only returns the name.
-                If AccionDevoluciones = "1" Or AccionDevoluciones = "2" Then
+                If AccionDevoluciones = Enumerados.ENTIPOACCION.Altas Or AccionDevoluciones = Enumerados.ENTIPOACCION.Modificar Then
                     ' With an empty RFC, frmActualizarRFC opens modally while this reader is still
                     ' open; the RFC shown is then the one captured in the dialog.
                     txtRFC.Text = Trim(rsT.Item("RFC"))
@@ -304,7 +304,7 @@ L0:
 
 
         ' Action 1 tells DatosProveedorRfc to fill the RFC and email and to offer the RFC dialog.
-        AccionDevoluciones = 1
+        AccionDevoluciones = Enumerados.ENTIPOACCION.Altas
         DesActivaAcciones()
         ActivaOpciones()
         ActivaControles()
@@ -332,7 +332,7 @@ L0:
             Exit Sub
         End If
         ' Action 2 is set before the status check, so it stays set even when the edit is refused.
-        AccionDevoluciones = 2
+        AccionDevoluciones = Enumerados.ENTIPOACCION.Modificar
         ' The status is read from the grid row, not from the database, so it is only as current as
         ' the last query.
         EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString

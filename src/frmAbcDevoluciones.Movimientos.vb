@@ -131,7 +131,7 @@ Problemas:
 
         ' The action code is set before the status checks, so it keeps this value even when the
         ' movement is rejected below.
-        AccionDevoluciones = 3
+        AccionDevoluciones = Enumerados.ENTIPOACCION.Consulta
         EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString
 
@@ -363,7 +363,7 @@ Problemas:
 
         ' Delete uses code 4, cancel 5, post 6 and consult 3. Each handler sets its own code
         ' before any check.
-        AccionDevoluciones = 4
+        AccionDevoluciones = Enumerados.ENTIPOACCION.Eliminar
         EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString
 
@@ -393,7 +393,7 @@ Problemas:
             Exit Sub
         End If
 
-        AccionDevoluciones = 5
+        AccionDevoluciones = Enumerados.ENTIPOACCION.Cancelar
         EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString
 
@@ -422,7 +422,7 @@ Problemas:
             Exit Sub
         End If
 
-        AccionDevoluciones = 6
+        AccionDevoluciones = Enumerados.ENTIPOACCION.Actualizar
         EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString
 
