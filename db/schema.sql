@@ -1,8 +1,8 @@
 -- elraVia database schema.
 --
--- Every table and column that the SQL of the first commit (src/*.vb) names, plus the tables the
--- missing helpers (Conexiones, VOficina, NetVariables, MdiPrincipal, ...) read, as their callers
--- imply. Plain SQL that SQL Server and PostgreSQL 15 both accept:
+-- Every table and column that the forms' SQL (src/*.vb) names, plus the tables the helpers
+-- (Conexiones, VOficina, NetVariables, MdiPrincipal, ...) read. Plain SQL that SQL Server and
+-- PostgreSQL 15 both accept:
 --   * `datetime` is a SQL Server type; on PostgreSQL the loader first creates
 --       CREATE DOMAIN datetime AS timestamp(3);
 --   * flags are smallint 0/1, or varchar 'SI'/'NO' where the code compares text;
@@ -21,7 +21,7 @@ CREATE SCHEMA alm;
 CREATE SCHEMA eeff;
 
 -- ---------------------------------------------------------------------------------------------
--- Companies, branches, users, profiles (read by the missing start and helpers)
+-- Companies, branches, users, profiles (read by the start and the helpers)
 -- ---------------------------------------------------------------------------------------------
 
 -- MdiPrincipal.CboEmpresas, ExisteEmpresa, pubRellenarCboEmpresas, TraerNombreEmpresa,

@@ -296,7 +296,7 @@ error_folio:
                 FrameAcciones.Enabled = True
             Case "MODIFICA"
                 ' The key is rebuilt from company, date as yyyyMMdd, series and folio. It is
-                ' overwritten at 291 by the key the update returns, which can differ from
+                ' overwritten below by the key the update returns, which can differ from
                 ' PolizaAnt when those fields changed.
                 Poliza = Conexiones.FormaPoliza(CmbEmpresa.Text, "", Format(DpFecha.Value, "yyyyMMdd"), CmbSerie.Text, TxtFolioPoliza.Text)
                 TxtPoliza.Text = Poliza
@@ -609,7 +609,7 @@ error_aceptar:
         frmCtbPolizaDet.TxtSerie.Text = Trim(CmbSerie.Text)
         frmCtbPolizaDet.TxtFolioPoliza.Text = Trim(TxtFolioPoliza.Text)
         frmCtbPolizaDet.TxtConcepto.Text = Trim(TxtConcepto.Text)
-        frmCtbPolizaDet.DpFecha.Value = CDate(DpFecha.Value)
+        frmCtbPolizaDet.DpFecha.Value = DpFecha.Value
         ' ShowDialog is modal, so the detail grid is refreshed only after the detail form closes.
         frmCtbPolizaDet.ShowDialog()
         MuestraPolizaDet(CmbEmpresa.Text, TxtPoliza.Text)
@@ -747,7 +747,7 @@ error_aceptar:
         frmCtbPolizaDet.TxtEmpresa.Text = Trim(CmbEmpresa.Text)
         frmCtbPolizaDet.TxtSerie.Text = Trim(CmbSerie.Text)
         frmCtbPolizaDet.TxtFolioPoliza.Text = Trim(TxtFolioPoliza.Text)
-        frmCtbPolizaDet.DpFecha.Value = CDate(DpFecha.Value)
+        frmCtbPolizaDet.DpFecha.Value = DpFecha.Value
         frmCtbPolizaDet.ShowDialog()
         MuestraPolizaDet(CmbEmpresa.Text, TxtPoliza.Text)
     End Sub

@@ -279,7 +279,7 @@ Module SqlText
             Dim hasStar As Boolean = False
             Dim j As Integer = sel + 1
             If j < toks.Count AndAlso (toks(j).Is_("distinct") OrElse toks(j).Is_("all")) Then j += 1
-            Dim last As Tok = Nothing, prev As Tok = Nothing
+            Dim last As Tok = Nothing
             depth = 0
             While True
                 Dim atEnd As Boolean = j >= toks.Count OrElse
