@@ -28,7 +28,7 @@ Public Class CFDI_x33
     Dim cImpuestos As New ComprobanteImpuestosv3
     Dim cCFDIRelacionados As New ComprobanteCfdiRelacionadosv3
     Dim cPagos As New Pagos
-    Dim cSchemma As String
+    Dim cSchema As String
     Dim Tasa As Double
     Dim Conceptos As New List(Of ComprobanteConceptov3)
     Dim cPagosPago As New List(Of PagosPagov3)
@@ -41,12 +41,12 @@ Public Class CFDI_x33
     ''' A new Hashtable is built on every read. The value is a schemaLocation pair: the namespace,
     ''' then the XSD URL, separated by whitespace.
     ''' </summary>
-    Public ReadOnly Property Schemma As Hashtable
+    Public ReadOnly Property Schema As Hashtable
         Get
-            Dim cSchemma As New Hashtable
-            cSchemma.Add("CFDv33", "http://www.sat.gob.mx/cfd/3  http://www.sat.gob.mx/sitio_internet/cfd/3/cfdv33.xsd")
-            cSchemma.Add("Pagos10", "http://www.sat.gob.mx/Pagos http://www.sat.gob.mx/sitio_internet/cfd/Pagos/Pagos10.xsd")
-            Return cSchemma
+            Dim cSchema As New Hashtable
+            cSchema.Add("CFDv33", "http://www.sat.gob.mx/cfd/3  http://www.sat.gob.mx/sitio_internet/cfd/3/cfdv33.xsd")
+            cSchema.Add("Pagos10", "http://www.sat.gob.mx/Pagos http://www.sat.gob.mx/sitio_internet/cfd/Pagos/Pagos10.xsd")
+            Return cSchema
         End Get
     End Property
 
@@ -70,7 +70,7 @@ Public Class CFDI_x33
             'si se trata d ecomplemento se indica si es pago
             If cComplementoPagos IsNot Nothing Then
                 .Complemento = cComplementoPagos
-                .schemaLocation = String.Join(" ", Me.Schemma("CFDv33"), Me.Schemma("Pagos10"))
+                .schemaLocation = String.Join(" ", Me.Schema("CFDv33"), Me.Schema("Pagos10"))
             Else
                 .Complemento = cComplemento
             End If
@@ -87,7 +87,7 @@ Public Class CFDI_x33
 
         With cComprobante
             .Version = "3.3"
-            .schemaLocation = Me.Schemma("CFDv33")
+            .schemaLocation = Me.Schema("CFDv33")
             .LugarExpedicion = c_CodigoPostal
             .Fecha = fecha
             If Len(Trim(c_MetodoPago)) > 0 Then

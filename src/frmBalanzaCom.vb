@@ -87,161 +87,161 @@ Public Class frmBalanzaCom
             CampoMesAnterior = LCase(pubMesCorto(ma))
         End If
 
-        Dim loquesea As String = ""
-        loquesea &= " select id_Cuentactb,CodigoSAT, id_mayor,id_sucursal,      "
-        loquesea &= " nombre,  naturaleza, Afectable, saldo_ant1, debe_mes,     "
-        loquesea &= " haber_mes, movto_neto, saldo_act              "
-        loquesea &= " From ("
-        loquesea &= " Select 1 as Opt, C.id_Cuentactb, C.CodigoSAT, "
-        loquesea &= " C.id_mayor, '' as id_sucursal   ,   C.nombre, "
-        loquesea &= " C.naturaleza,      C.Afectable,               "
-        loquesea &= " Sum(Saldo_" & CampoMesAnterior & ")  As saldo_ant1,    "
+        Dim Sql As String = ""
+        Sql &= " select id_Cuentactb,CodigoSAT, id_mayor,id_sucursal,      "
+        Sql &= " nombre,  naturaleza, Afectable, saldo_ant1, debe_mes,     "
+        Sql &= " haber_mes, movto_neto, saldo_act              "
+        Sql &= " From ("
+        Sql &= " Select 1 as Opt, C.id_Cuentactb, C.CodigoSAT, "
+        Sql &= " C.id_mayor, '' as id_sucursal   ,   C.nombre, "
+        Sql &= " C.naturaleza,      C.Afectable,               "
+        Sql &= " Sum(Saldo_" & CampoMesAnterior & ")  As saldo_ant1,    "
 
         ' Closing entries (Debe_Cie, Haber_Cie) are added only for month 12 with the box checked.
         ' The month is tested again here because the box keeps its checked state when another
         ' month disables it.
         If chkPolizaCierre.Checked = True And MC = 12 Then
-            loquesea &= " Sum(Debe_" & CampoMes & ") + SUM(Debe_Cie)   As debe_mes,      "
-            loquesea &= " Sum(Haber_" & CampoMes & ") + SUM(Haber_Cie)  As haber_mes,     "
-            loquesea &= " (Sum(Debe_" & CampoMes & ")+ SUM(Debe_Cie))  - (Sum(Haber_" & CampoMes & ") + SUM(Haber_Cie)) As Movto_Neto,"
-            loquesea &= " Sum(Saldo_" & CampoMes & ") +(SUM(Debe_Cie) - SUM(Haber_Cie))  As saldo_act   "
+            Sql &= " Sum(Debe_" & CampoMes & ") + SUM(Debe_Cie)   As debe_mes,      "
+            Sql &= " Sum(Haber_" & CampoMes & ") + SUM(Haber_Cie)  As haber_mes,     "
+            Sql &= " (Sum(Debe_" & CampoMes & ")+ SUM(Debe_Cie))  - (Sum(Haber_" & CampoMes & ") + SUM(Haber_Cie)) As Movto_Neto,"
+            Sql &= " Sum(Saldo_" & CampoMes & ") +(SUM(Debe_Cie) - SUM(Haber_Cie))  As saldo_act   "
 
         Else
 
-            loquesea &= " Sum(Debe_" & CampoMes & ")   As debe_mes,      "
-            loquesea &= " Sum(Haber_" & CampoMes & ")  As haber_mes,     "
-            loquesea &= " Sum(Debe_" & CampoMes & ") - Sum(Haber_" & CampoMes & ") As Movto_Neto,"
-            loquesea &= " Sum(Saldo_" & CampoMes & ")  As saldo_act      "
+            Sql &= " Sum(Debe_" & CampoMes & ")   As debe_mes,      "
+            Sql &= " Sum(Haber_" & CampoMes & ")  As haber_mes,     "
+            Sql &= " Sum(Debe_" & CampoMes & ") - Sum(Haber_" & CampoMes & ") As Movto_Neto,"
+            Sql &= " Sum(Saldo_" & CampoMes & ")  As saldo_act      "
 
         End If
 
-        loquesea &= " From CuentasCtb C, CtbSaldos S        "
-        loquesea &= " Where S.id_cuentactb = C.id_cuentactb "
-        loquesea &= " And S.id_empresa = C.id_Empresa       "
-        loquesea &= " And S.id_empresa = @Empresa  "
-        loquesea &= " And C.id_empresa = @Empresa  "
+        Sql &= " From CuentasCtb C, CtbSaldos S        "
+        Sql &= " Where S.id_cuentactb = C.id_cuentactb "
+        Sql &= " And S.id_empresa = C.id_Empresa       "
+        Sql &= " And S.id_empresa = @Empresa  "
+        Sql &= " And C.id_empresa = @Empresa  "
 
-        loquesea &= " And S.ejercicio  = @Ejercicio      "
-        loquesea &= " And C.Nivel <= @Nivel          "
+        Sql &= " And S.ejercicio  = @Ejercicio      "
+        Sql &= " And C.Nivel <= @Nivel          "
 
         If Not (Trim(CboSucursal.Text) = "" Or Trim(CboSucursal.Text) = "TODAS" Or Trim(CboSucursal.Text) = "TODOS") Then
-            loquesea &= " And S.Id_Sucursal = @Sucursal "
+            Sql &= " And S.Id_Sucursal = @Sucursal "
         End If
 
         ' Without the zero-balance box, a saldos row is kept when the month's balance, debit or
         ' credit, or saldo_ant, is nonzero. The test runs on rows before grouping.
         If Chk_SaldoCero.Checked = False Then
-            loquesea &= " And (saldo_" & CampoMes & " <> 0 "
-            loquesea &= " Or haber_" & CampoMes & " <> 0 "
-            loquesea &= " Or debe_" & CampoMes & " <> 0 "
-            loquesea &= " or saldo_ant <>0) "
+            Sql &= " And (saldo_" & CampoMes & " <> 0 "
+            Sql &= " Or haber_" & CampoMes & " <> 0 "
+            Sql &= " Or debe_" & CampoMes & " <> 0 "
+            Sql &= " or saldo_ant <>0) "
         End If
 
         If Len(Trim(TxtCuentaInicial.Text)) > 0 Then
             ' A "%" in the initial account turns the bound into a LIKE pattern. Without it, the
             ' text is a lower bound compared as a string.
             If InStr(TxtCuentaInicial.Text, "%") > 0 Then
-                loquesea &= " And S.id_cuentactb Like  @CuentaInicial    "
+                Sql &= " And S.id_cuentactb Like  @CuentaInicial    "
             Else
-                loquesea &= " And S.id_cuentactb >= @CuentaInicial       "
+                Sql &= " And S.id_cuentactb >= @CuentaInicial       "
             End If
         End If
 
         If Len(Trim(TxtCuentaFinal.Text)) > 0 Then
             If InStr(TxtCuentaFinal.Text, "%") > 0 Then
-                loquesea &= " And S.id_cuentactb Like (@CuentaFinal)   "
+                Sql &= " And S.id_cuentactb Like (@CuentaFinal)   "
             Else
-                loquesea &= " And S.id_cuentactb <= @CuentaFinal       "
+                Sql &= " And S.id_cuentactb <= @CuentaFinal       "
             End If
 
         End If
 
-        loquesea &= " And C.Nivel <= @Nivel          "
-        loquesea &= " Group By          "
-        loquesea &= " C.id_Cuentactb,   "
-        loquesea &= " C.CodigoSAT,      "
-        loquesea &= " C.Id_mayor,       "
-        loquesea &= " C.Nombre,         "
-        loquesea &= " C.Naturaleza,     "
-        loquesea &= " C.Afectable,      "
-        loquesea &= " C.Nivel           "
+        Sql &= " And C.Nivel <= @Nivel          "
+        Sql &= " Group By          "
+        Sql &= " C.id_Cuentactb,   "
+        Sql &= " C.CodigoSAT,      "
+        Sql &= " C.Id_mayor,       "
+        Sql &= " C.Nombre,         "
+        Sql &= " C.Naturaleza,     "
+        Sql &= " C.Afectable,      "
+        Sql &= " C.Nivel           "
 
         ' With branch detail, a second block gives one row per account and branch (Opt 2) over the
         ' same filters. These rows are added to the consolidated rows, not put in their place.
         If ChkIncluirSucursal.Checked Then
-            loquesea &= " Union all "
-            loquesea &= " Select 2 as Opt, C.id_Cuentactb,C.CodigoSAT,  "
-            loquesea &= " C.id_mayor, s.id_sucursal, C.nombre,          "
-            loquesea &= " C.naturaleza,      C.Afectable,               "
-            loquesea &= " Sum(Saldo_" & CampoMesAnterior & ") AS saldo_ant1,     "
+            Sql &= " Union all "
+            Sql &= " Select 2 as Opt, C.id_Cuentactb,C.CodigoSAT,  "
+            Sql &= " C.id_mayor, s.id_sucursal, C.nombre,          "
+            Sql &= " C.naturaleza,      C.Afectable,               "
+            Sql &= " Sum(Saldo_" & CampoMesAnterior & ") AS saldo_ant1,     "
 
             If chkPolizaCierre.Checked = True And MC = 12 Then
-                loquesea &= " Sum(Debe_" & CampoMes & ") + SUM(Debe_Cie)   As debe_mes,      "
-                loquesea &= " Sum(Haber_" & CampoMes & ") + SUM(Haber_Cie)  As haber_mes,     "
-                loquesea &= " (Sum(Debe_" & CampoMes & ")+ SUM(Debe_Cie))  - (Sum(Haber_" & CampoMes & ") + SUM(Haber_Cie)) As Movto_Neto,"
-                loquesea &= " Sum(Saldo_" & CampoMes & ") +(SUM(Debe_Cie) - SUM(Haber_Cie))  As saldo_act   "
+                Sql &= " Sum(Debe_" & CampoMes & ") + SUM(Debe_Cie)   As debe_mes,      "
+                Sql &= " Sum(Haber_" & CampoMes & ") + SUM(Haber_Cie)  As haber_mes,     "
+                Sql &= " (Sum(Debe_" & CampoMes & ")+ SUM(Debe_Cie))  - (Sum(Haber_" & CampoMes & ") + SUM(Haber_Cie)) As Movto_Neto,"
+                Sql &= " Sum(Saldo_" & CampoMes & ") +(SUM(Debe_Cie) - SUM(Haber_Cie))  As saldo_act   "
 
             Else
 
 
-                loquesea &= " Sum(Debe_" & CampoMes & " ) AS debe_mes,       "
-                loquesea &= " Sum(Haber_" & CampoMes & ") AS haber_mes,      "
-                loquesea &= " Sum(Debe_" & CampoMes & " ) - Sum(Haber_" & CampoMes & ") As movto_neto,    "
-                loquesea &= " Sum(Saldo_" & CampoMes & ") AS saldo_act       "
+                Sql &= " Sum(Debe_" & CampoMes & " ) AS debe_mes,       "
+                Sql &= " Sum(Haber_" & CampoMes & ") AS haber_mes,      "
+                Sql &= " Sum(Debe_" & CampoMes & " ) - Sum(Haber_" & CampoMes & ") As movto_neto,    "
+                Sql &= " Sum(Saldo_" & CampoMes & ") AS saldo_act       "
             End If
-            loquesea &= " From CuentasCtb C  inner join CtbSaldos S "
-            loquesea &= " on S.id_cuentactb = C.id_cuentactb  And S.id_empresa = C.id_Empresa"
-            loquesea &= " Where S.id_empresa = @Empresa "
+            Sql &= " From CuentasCtb C  inner join CtbSaldos S "
+            Sql &= " on S.id_cuentactb = C.id_cuentactb  And S.id_empresa = C.id_Empresa"
+            Sql &= " Where S.id_empresa = @Empresa "
             If Not (Trim(CboSucursal.Text) = "" Or Trim(CboSucursal.Text) = "TODAS" Or Trim(CboSucursal.Text) = "TODOS") Then
-                loquesea &= " And S.Id_Sucursal = @Sucursal "
+                Sql &= " And S.Id_Sucursal = @Sucursal "
             End If
-            loquesea &= " And   S.ejercicio  = @Ejercicio    "
+            Sql &= " And   S.ejercicio  = @Ejercicio    "
 
             If Chk_SaldoCero.Checked = False Then
-                loquesea &= " And (saldo_" & CampoMes & " <> 0 "
-                loquesea &= " Or haber_" & CampoMes & " <> 0 "
-                loquesea &= " Or debe_" & CampoMes & " <> 0  "
-                loquesea &= " or saldo_ant <>0) "
+                Sql &= " And (saldo_" & CampoMes & " <> 0 "
+                Sql &= " Or haber_" & CampoMes & " <> 0 "
+                Sql &= " Or debe_" & CampoMes & " <> 0  "
+                Sql &= " or saldo_ant <>0) "
             End If
 
             If Len(Trim(TxtCuentaInicial.Text)) > 0 Then
                 If InStr(TxtCuentaInicial.Text, "%") > 0 Then
-                    loquesea &= " And S.id_cuentactb Like  @CuentaInicial    "
+                    Sql &= " And S.id_cuentactb Like  @CuentaInicial    "
                 Else
-                    loquesea &= " And S.id_cuentactb >= @CuentaInicial       "
+                    Sql &= " And S.id_cuentactb >= @CuentaInicial       "
                 End If
             End If
 
             If Len(Trim(TxtCuentaFinal.Text)) > 0 Then
                 If InStr(TxtCuentaFinal.Text, "%") > 0 Then
-                    loquesea &= " And S.id_cuentactb Like (@CuentaFinal)   "
+                    Sql &= " And S.id_cuentactb Like (@CuentaFinal)   "
                 Else
-                    loquesea &= " And S.id_cuentactb <= @CuentaFinal       "
+                    Sql &= " And S.id_cuentactb <= @CuentaFinal       "
                 End If
 
             End If
 
-            loquesea &= " And C.Nivel <= @Nivel          "
-            loquesea &= " Group By C.id_Cuentactb,  "
-            loquesea &= " C.CodigoSAT,      "
-            loquesea &= " C.Id_mayor,       "
-            loquesea &= " S.id_sucursal,    "
-            loquesea &= " C.Nombre,         "
-            loquesea &= " C.Naturaleza,     "
-            loquesea &= " C.Afectable,      "
-            loquesea &= " C.Nivel           "
+            Sql &= " And C.Nivel <= @Nivel          "
+            Sql &= " Group By C.id_Cuentactb,  "
+            Sql &= " C.CodigoSAT,      "
+            Sql &= " C.Id_mayor,       "
+            Sql &= " S.id_sucursal,    "
+            Sql &= " C.Nombre,         "
+            Sql &= " C.Naturaleza,     "
+            Sql &= " C.Afectable,      "
+            Sql &= " C.Nivel           "
         End If
-        loquesea &= " ) X "
+        Sql &= " ) X "
         ' Rows come out by account and then by Opt. Each account's consolidated row (Opt 1, empty
         ' id_sucursal) therefore comes right before its branch rows (Opt 2). RellenaGrid depends
         ' on this order twice: it grays a row whose account equals the previous one, and it totals
         ' only rows with an empty id_sucursal.
-        loquesea &= " Order By x.id_cuentactb, X.Opt "
+        Sql &= " Order By x.id_cuentactb, X.Opt "
 
 
-        Debug.Print(loquesea)
+        Debug.Print(Sql)
 
-        Return loquesea
+        Return Sql
 
     End Function
 
@@ -281,7 +281,7 @@ Public Class frmBalanzaCom
 
         mibackWorkIntro.IniciarModal(2)
 
-        Dim loquesea As String = EstableceSql()
+        Dim Sql As String = EstableceSql()
 
         Dim myCommand As SqlClient.SqlCommand          'Declara Objeto Command
         Dim myReader As SqlClient.SqlDataReader     'Declara Objeto DataReader
@@ -313,7 +313,7 @@ Public Class frmBalanzaCom
         'Declara Objeto Command
         Glb_cnnServer.Dispose()
 
-        myCommand = New SqlClient.SqlCommand(loquesea, Glb_cnnServer)
+        myCommand = New SqlClient.SqlCommand(Sql, Glb_cnnServer)
         AgregaParametrosSql(myCommand)
 
         'Declara Objeto DataReader
@@ -831,14 +831,14 @@ Public Class frmBalanzaCom
         Dim myCommand As New SqlClient.SqlCommand      'Declara Objeto Command
         Dim myReader As SqlClient.SqlDataReader        'Declara Objeto DataReader
 
-        Dim loquesea As String = ""
+        Dim Sql As String = ""
         Dim NumReg As Integer = 0
 
-        loquesea = EstableceSql()
+        Sql = EstableceSql()
         Try
             Me.Cursor = Cursors.WaitCursor
 
-            myCommand = New SqlClient.SqlCommand(loquesea, Glb_cnnServer)
+            myCommand = New SqlClient.SqlCommand(Sql, Glb_cnnServer)
             AgregaParametrosSql(myCommand)
             myReader = myCommand.ExecuteReader         'Declara Objeto DataReader
 
@@ -962,7 +962,7 @@ Public Class frmBalanzaCom
     ''' </summary>
     Private Function GeneraBalanzaComprobacion() As Boolean
 
-        Dim loquesea As String = EstableceSql()
+        Dim Sql As String = EstableceSql()
         Dim myCommand As SqlClient.SqlCommand          'Declara Objeto Command
         Dim myReader As SqlClient.SqlDataReader     'Declara Objeto DataReader
         Dim NumReg As Integer
@@ -979,7 +979,7 @@ Public Class frmBalanzaCom
         GeneraBalanzaComprobacion = False
 
         'Declara Objeto Command
-        myCommand = New SqlClient.SqlCommand(loquesea, Glb_cnnServer)
+        myCommand = New SqlClient.SqlCommand(Sql, Glb_cnnServer)
         AgregaParametrosSql(myCommand)
 
         'Declara Objeto DataReader
