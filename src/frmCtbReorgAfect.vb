@@ -61,7 +61,7 @@ Public Class frmCtbReorgAfect
     Public Sub RellenaGrid()
 
         On Error GoTo L0
-        Dim Cursor As New SqlCommand
+        Dim Cmd As New SqlCommand
         Dim RegID As SqlDataReader
         Dim TotReg As String
         Dim Sql As String = EstableceSql()
@@ -74,13 +74,13 @@ Public Class frmCtbReorgAfect
         Grid.Rows.Clear()
         Barra.Value = 0
 
-        Cursor.Connection = Glb_cnnServer
-        Cursor.CommandText = Sql
-        Cursor.Parameters.AddWithValue("@id_empresa", Trim(NetVariables.Glb_Id_Empresa))
+        Cmd.Connection = Glb_cnnServer
+        Cmd.CommandText = Sql
+        Cmd.Parameters.AddWithValue("@id_empresa", Trim(NetVariables.Glb_Id_Empresa))
         If Len(Trim(TxtMayor.Text)) > 0 Then
-            Cursor.Parameters.AddWithValue("@id_mayor", Trim(TxtMayor.Text))
+            Cmd.Parameters.AddWithValue("@id_mayor", Trim(TxtMayor.Text))
         End If
-        RegID = Cursor.ExecuteReader
+        RegID = Cmd.ExecuteReader
 
         If RegID.HasRows = True Then
             Do While RegID.Read
@@ -165,7 +165,7 @@ L0:
         Barra.Value = Barra.Maximum
         If Not RegID Is Nothing Then RegID.Close()
         RegID = Nothing
-        Cursor = Nothing
+        Cmd = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, vbOKOnly, "Error (Error al Cargar Grid)")
 
@@ -176,7 +176,7 @@ L0:
     ''' </summary>
     Private Function ActualizaAfectacionCuenta(ByVal Id_empresa As String, ByVal Id_Cuenta As String, ByVal Afectable As String, ByVal Transa As SqlClient.SqlTransaction) As Integer
         Dim Sql As String = ""
-        Dim Cursor As SqlClient.SqlCommand
+        Dim Cmd As SqlClient.SqlCommand
         Dim Registros As Integer
 
         Sql = ""
@@ -185,12 +185,12 @@ L0:
         Sql = Sql & " Where id_empresa  = @id_empresa"
         Sql = Sql & " And id_cuentactb  = @id_cuentactb"
 
-        Cursor = New SqlClient.SqlCommand(Sql, Glb_cnnServer, Transa)
-        Cursor.Parameters.AddWithValue("@afectable", Trim(Afectable))
-        Cursor.Parameters.AddWithValue("@id_empresa", Trim(Id_empresa))
-        Cursor.Parameters.AddWithValue("@id_cuentactb", Trim(Id_Cuenta))
-        Registros = Cursor.ExecuteNonQuery
-        Cursor = Nothing
+        Cmd = New SqlClient.SqlCommand(Sql, Glb_cnnServer, Transa)
+        Cmd.Parameters.AddWithValue("@afectable", Trim(Afectable))
+        Cmd.Parameters.AddWithValue("@id_empresa", Trim(Id_empresa))
+        Cmd.Parameters.AddWithValue("@id_cuentactb", Trim(Id_Cuenta))
+        Registros = Cmd.ExecuteNonQuery
+        Cmd = Nothing
         Return Registros
     End Function
 

@@ -7,7 +7,7 @@ Imports System.Data.SqlClient
 Public Class frmCtbReorganizarNiveles
 
     Private Id_Empresa As String, Id_Sucursal As String, Id_Cuenta As String
-    Private I As Long, Afectable As String, Afectable1 As Boolean, Afectable2 As Boolean
+    Private I As Long, ResultadoNivel As String, Afectable1 As Boolean, Afectable2 As Boolean
     Private NivelCuenta As Integer, Cuentas As Long
 
     Private Sub FormateaGrid()
@@ -98,10 +98,10 @@ L0:
                 ' A mismatch between the stored level and the level worked out from the code marks
                 ' the row "DIFIERE" and adds to Cuentas.
                 If NivelCuenta <> Dr!Nivel Then
-                    Afectable = "DIFIERE"
+                    ResultadoNivel = "DIFIERE"
                     Me.Cuentas = Me.Cuentas + 1
                 Else
-                    Afectable = "OK"
+                    ResultadoNivel = "OK"
                 End If
 
                 ' Indents the name by two spaces for each level above 1, so level 3 gets four
@@ -119,19 +119,19 @@ L0:
                 ' still count every row read, so the title reports totals for the whole query.
                 If Not Me.ChkDifiere.Checked Then
                     Me.Grid.Rows.Add(Dr!id_empresa, Dr!id_cuentactb, Selecciona, Dr!Nivel, _
-                                     Trim(NivelCuenta), Afectable)
+                                     Trim(NivelCuenta), ResultadoNivel)
 
-                    If Afectable <> "OK" Then
+                    If ResultadoNivel <> "OK" Then
                         Grid.Rows(Grid.Rows.Count - 1).Cells("ColNivel").Style.BackColor = Color.LightPink
                         Grid.Rows(Grid.Rows.Count - 1).Cells("ColNivelNew").Style.BackColor = Color.LightPink
                     End If
 
                 Else
-                    If Afectable = "DIFIERE" Then
+                    If ResultadoNivel = "DIFIERE" Then
                         Me.Grid.Rows.Add(Dr!id_empresa, Dr!id_cuentactb, Selecciona, Dr!Nivel, _
-                                         Trim(NivelCuenta), Afectable)
+                                         Trim(NivelCuenta), ResultadoNivel)
 
-                        If Afectable <> "OK" Then
+                        If ResultadoNivel <> "OK" Then
                             Grid.Rows(Grid.Rows.Count - 1).Cells("ColNivel").Style.BackColor = Color.LightPink
                             Grid.Rows(Grid.Rows.Count - 1).Cells("ColNivelNew").Style.BackColor = Color.LightPink
                         End If
@@ -217,7 +217,7 @@ L0:
     ''' </summary>
     Private Sub BtnReorganizarCuentas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnReorganizarCuentas.Click
         Dim Fila As Integer, Transa As SqlClient.SqlTransaction, Resultado As String
-        Dim clave As Integer, NivelNew As String, Id_empresa_aux As String
+        Dim numRec As Integer, NivelNew As String, Id_empresa_aux As String
 
         If MsgBox("Deseas Actualizar la Informacion de los Niveles de Cuentas", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar Organizacion de Niveles") = MsgBoxResult.No Then Exit Sub
 
@@ -260,12 +260,12 @@ L0:
                 ' written if a later row fails.
                 Grid.Rows(Fila).Cells("ColResultado").Value = "OK"
 
-                clave = clave + 1
+                numRec = numRec + 1
             End If
         Next
 
         Me.Cursor = Cursors.Default
-        MsgBox("Proceso Terminado. Se actualizaron : " & clave & " Cuentas Contables", MsgBoxStyle.Information, "Reorganizar Niveles de Cuenta")
+        MsgBox("Proceso Terminado. Se actualizaron : " & numRec & " Cuentas Contables", MsgBoxStyle.Information, "Reorganizar Niveles de Cuenta")
 
         ' Reloading reads the stored levels again, which recomputes every Resultado and the counts
         ' in the title.
