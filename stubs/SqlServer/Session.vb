@@ -148,8 +148,7 @@ Class Session
     Function Batch(payload As Byte()) As TdsWriter
         Dim r As New TdsReader(payload)
         r.SkipAllHeaders()
-        Dim sql As String = Encoding.Unicode.GetString(r.Rest())
-        Return Execute(sql, New List(Of NpgsqlParameter))
+        Return Execute(Encoding.Unicode.GetString(r.Rest()), New List(Of NpgsqlParameter))
     End Function
 
     Function Rpc(payload As Byte()) As TdsWriter
