@@ -119,15 +119,28 @@ Public Module Conexiones
     ''' Caja de "procesando" en su propio hilo; queda a la vista hasta que quien inició el hilo lo aborta.
     ''' </summary>
     Public Sub MostrarBoxLoading()
-        Dim Caja As New Form With {.Text = "Procesando", .Size = New Size(320, 100), .StartPosition = FormStartPosition.CenterScreen,
-                                   .FormBorderStyle = FormBorderStyle.FixedToolWindow, .ControlBox = False, .TopMost = True}
-        Caja.Controls.Add(New Label With {.Text = "Procesando, espere por favor...", .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter})
+        Dim Caja As Form = Nothing
+        ' La caja se crea y atiende sus mensajes dentro de un Finally, donde el aborto espera: así cae
+        ' en el Sleep y no dentro del manejo de un mensaje, donde Windows Forms de Mono lo trataría como
+        ' excepción del hilo y cerraría la aplicación.
         Try
-            Application.Run(Caja)
+            Do
+                Try
+                Finally
+                    If Caja Is Nothing Then
+                        Caja = New Form With {.Text = "Procesando", .Size = New Size(320, 100), .StartPosition = FormStartPosition.CenterScreen,
+                                              .FormBorderStyle = FormBorderStyle.FixedToolWindow, .ControlBox = False, .TopMost = True}
+                        Caja.Controls.Add(New Label With {.Text = "Procesando, espere por favor...", .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter})
+                        Caja.Show()
+                    End If
+                    Application.DoEvents()
+                End Try
+                Threading.Thread.Sleep(50)
+            Loop
         Catch ex As Threading.ThreadAbortException
             Threading.Thread.ResetAbort()
         Finally
-            Caja.Dispose()
+            If Caja IsNot Nothing Then Caja.Dispose()
         End Try
     End Sub
 
