@@ -357,7 +357,7 @@ Public Class frmBalanzaComFechas
         AgregaParametros(Comm)
         Dim Reader As SqlDataReader = Comm.ExecuteReader
 
-        If dpFechaFin.Value < dpFechaIni.Value Then
+        If dpFechaFin.Value.Date < dpFechaIni.Value.Date Then
             MsgBox("La fecha inicial es mayor a la fecha final, verifica periodo a consultar", MsgBoxStyle.Critical, "Periodo de Consulta Incorrecto")
             Reader.Close()
             Me.Cursor = Cursors.Default
@@ -911,7 +911,7 @@ Public Class frmBalanzaComFechas
 
         GeneraBalanzaComprobacion = False
 
-        If dpFechaIni.Value > dpFechaFin.Value Then
+        If dpFechaIni.Value.Date > dpFechaFin.Value.Date Then
             MsgBox("La Fecha Inicial es Mayor a la Fecha Final, Verifica Periodo a Consultar", MsgBoxStyle.Critical, "Periodo de Consulta Incorrecto")
             Reader.Close()
             Me.Cursor = Cursors.Default
