@@ -284,8 +284,8 @@ L0:
         ' total 1160.58, shown as "1,160.58". The total adds the IVA text after it has been
         ' formatted to two decimals, so it uses the rounded IVA.
         Dim Tasa As Double = CDbl(txtTasa.Text) / 100
-        txtIVA.Text = Format(CDbl(txtSubtotal.Text) * Tasa, "###,###.##")
-        txtTotal.Text = Format(CDbl(txtSubtotal.Text) + CDbl(txtIVA.Text), "###,###.##")
+        txtIVA.Text = Format(CDbl(txtSubtotal.Text) * Tasa, "###,##0.##")
+        txtTotal.Text = Format(CDbl(txtSubtotal.Text) + CDbl(txtIVA.Text), "###,##0.##")
     End Sub
 
     Private Sub txtTotal_GotFocus() Handles txtTotal.GotFocus

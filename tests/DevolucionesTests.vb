@@ -101,6 +101,12 @@ Public Class DevolucionesTests
         F.txtSubtotal.Text = "1000.50"
         PierdeFoco(F.txtSubtotal)
         Assert.Equal({"160.08", "1,160.58"}, {F.txtIVA.Text, F.txtTotal.Text})
+        'Un subtotal de 0 da IVA y total en 0, no el total anterior.
+        F.txtSubtotal.Text = "0"
+        PierdeFoco(F.txtSubtotal)
+        Assert.Equal({"0", "0"}, {F.txtIVA.Text, F.txtTotal.Text})
+        F.txtSubtotal.Text = "1000.50"
+        PierdeFoco(F.txtSubtotal)
         F.txtCheque.Text = "9001"
         Responder(DialogResult.OK)
         B("cmdAceptar").PerformClick()
