@@ -141,7 +141,7 @@ L0:
                 RowTemp.Item("Periodo") = Trim(dtr.Item("Periodo"))
                 RowTemp.Item("SubTotal") = FormatNumber(dtr.Item("SubTotal"), 2)
                 RowTemp.Item("Importe") = FormatNumber(dtr.Item("Importe"), 2)
-                RowTemp.Item("IVA") = FormatNumber(dtr.Item("IVA"), 0)
+                RowTemp.Item("IVA") = FormatNumber(dtr.Item("IVA"), 2)
                 DtCuentas.Rows.Add(RowTemp)
             Loop
             GeneraReporteIVADet = True

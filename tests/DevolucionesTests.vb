@@ -298,6 +298,7 @@ Public Class DevolucionesTests
         Dim Casos = {(B("BtnReporteResumen"), "rptDevolucionesIVA2", 2, "Proveedor='9101'", "SubTotal", "300"),
                      (B("btnReporteProv"), "rptDevolucionesIVADetGer2", 2, "Proveedor='9101'", "Fact", "2"),
                      (B("BtnReporteDetallado"), "rptDevolucionesIVADet2", 3, "FechaFact='06/03/2024'", "Importe", "232.00"),
+                     (B("BtnReporteDetallado"), "rptDevolucionesIVADet2", 3, "FechaFact='06/03/2024'", "IVA", "32.00"),
                      (B("cmdReporteSilvia"), "rptDevolucionesIVADetMarta", 2, "Periodo='FEBRERO'", "IVA", "8.00")}
         For Each Caso In Casos
             Responder(DialogResult.Yes)
