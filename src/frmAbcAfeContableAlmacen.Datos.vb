@@ -94,6 +94,8 @@ Partial Public Class frmAbcAfeContableAlmacen
         txt_GtiaReem_Ini.Text = ""
         txt_Costos_Ini.Text = ""
         txt_CostoRemision_Ini.Text = ""
+        txt_AlmRemision_Ini.Text = ""
+        txt_VOR_Ini.Text = ""
         Txt_Almacen_Fin.Text = ""
         Txt_Ventas_Fin.Text = ""
         Txt_Canc_Fin.Text = ""
@@ -105,6 +107,8 @@ Partial Public Class frmAbcAfeContableAlmacen
         txt_GtiaReem_Fin.Text = ""
         txt_Costos_Fin.Text = ""
         txt_CostoRemision_Fin.Text = ""
+        txt_AlmRemision_Fin.Text = ""
+        txt_VOR_Fin.Text = ""
 
         Txt_Almacen.Text = ""
         Txt_Ventas.Text = ""
@@ -118,6 +122,8 @@ Partial Public Class frmAbcAfeContableAlmacen
         txt_GtiaReem.Text = ""
         txt_Costos.Text = ""
         txt_CostoRemision.Text = ""
+        txt_AlmRemision.Text = ""
+        txt_VOR.Text = ""
         txtCtaini.Text = ""
         txtCtaFin.Text = ""
 
@@ -127,6 +133,8 @@ Partial Public Class frmAbcAfeContableAlmacen
         txtDivision.Text = ""
         txtFam.Text = ""
         txtFamilia.Text = ""
+        txt_Articulo.Text = ""
+        txtDescripcion.Text = ""
         chkPorArtiE.Checked = False
     End Sub
 

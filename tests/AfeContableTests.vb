@@ -125,14 +125,22 @@ Public Class AfeContableTests
     <Fact>
     Public Sub ModificarUnArticuloSinAfectacionLaInsertaConSuClave()
         Abrir(True)
+        'Lo tecleado en TAA1 y cancelado no pasa al alta de TAA2.
+        Elegir("TAA1", "CmdModificar")
+        F.txt_AlmRemision_Ini.Text = "1101"
+        F.txt_AlmRemision_Fin.Text = ".02"
+        Responder(DialogResult.OK)
+        Pulsar("CmdCancela")
         Elegir("TAA2", "CmdModificar")
         Assert.Equal("TAA2", F.txt_Articulo.Text)
         Assert.Equal("TAF1", F.txtFam.Text)
         Assert.False(F.chkPorArtiE.Enabled)
+        F.btn_.PerformClick()
         F.Txt_Almacen.Text = "1101.01"
         Responder(DialogResult.OK)
         Pulsar("CmdAceptar")
         Assert.Equal("1101.01", Cuenta("TAF1", "TAA2"))
+        Assert.Equal("", Cuenta("TAF1", "TAA2", "ctactb_AlmRemision"))
         Assert.Equal("TAP", Cuenta("TAF1", "TAA2", "Depto"))
     End Sub
 
